@@ -1,0 +1,3 @@
+Module Globals_Renamed
+    Public CSR_XNASETUP As Short
+End Module

@@ -1,0 +1,303 @@
+' Stand-in for the host's detail grid (DSLGrid) and its record toolbar (DSLUpdate: New, Save,
+' Delete, Cancel, Close). The grid shows the rows of its memory array, one column per control of its
+' level; the toolbar raises the screen's level events and writes each level to its cursor's table.
+Imports Solomon.Kernel
+
+Namespace Microsoft.Dynamics.SL.Controls
+
+    Public Class DSLGrid
+        Inherits UserControl
+
+        Public Event LineGotFocusEvent(ByRef MaintFlg As Short, ByRef RetVal As Short)
+        Public Event LineChkEvent(ByRef Action As Short, ByRef MaintFlg As Short, ByRef RetVal As Short)
+
+        Public ReadOnly View As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .RowHeadersWidth = 24}
+        Public Property SLDBNav As String = ""
+        Public Property OcxState As AxHost.State
+        Public Memory As MemArray
+        Private columnsOf As New List(Of SLField)
+        Private showing As Boolean
+        Private lineChanged As Boolean
+
+        Public Sub New()
+            Controls.Add(View)
+            AddHandler View.RowEnter, AddressOf OnRowEnter
+            AddHandler View.CellValueChanged, AddressOf OnCellValueChanged
+            AddHandler View.RowValidating, AddressOf OnRowValidating
+        End Sub
+
+        Public Sub SetSLDBNav(ByVal grid As DSLGrid, ByVal nav As String)
+            grid.SLDBNav = nav
+        End Sub
+
+        ''' <summary>The controls of the grid's level become its columns.</summary>
+        Friend Sub Setup(ByVal m As MemArray)
+            Memory = m
+            columnsOf = BoundControls.Where(Function(c) c.FindForm() Is FindForm() AndAlso c.Ref IsNot Nothing AndAlso c.LevelNumber = m.Level).OrderBy(Function(c) c.TabIndex).ToList()
+            View.Columns.Clear()
+            For Each c As SLField In columnsOf
+                c.Visible = False
+                View.Columns.Add(c.Name, If(c.Heading <> "", c.Heading, c.Name))
+            Next
+            ShowRows()
+        End Sub
+
+        Public ReadOnly Property Level As Short
+            Get
+                Return If(Memory Is Nothing, 1S, Memory.Level)
+            End Get
+        End Property
+
+        ''' <summary>Shows every row of the memory array, then one blank line for a new row.</summary>
+        Friend Sub ShowRows()
+            If Memory Is Nothing Then Return
+            showing = True
+            Dim keep As Integer = Memory.Current
+            View.Rows.Clear()
+            For i As Integer = 0 To Memory.Rows.Count - 1
+                Memory.Load(i)
+                View.Rows.Add(columnsOf.Select(Function(c) CObj(c.BufferText())).ToArray())
+            Next
+            View.Rows.Add()
+            If keep >= 0 AndAlso keep < Memory.Rows.Count Then Memory.Load(keep) Else Memory.Current = keep
+            showing = False
+        End Sub
+
+        Friend Sub RefreshCurrentRow()
+            If Memory Is Nothing OrElse Memory.Current < 0 OrElse Memory.Current >= View.Rows.Count Then Return
+            showing = True
+            For i As Integer = 0 To columnsOf.Count - 1
+                View.Rows(Memory.Current).Cells(i).Value = columnsOf(i).BufferText()
+            Next
+            showing = False
+        End Sub
+
+        Private Sub OnRowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+            If showing OrElse Memory Is Nothing Then Return
+            ActiveLevel = Level
+            Dim flg As Short = NEWROW, ret As Short = 0
+            lineChanged = False
+            If e.RowIndex < Memory.Rows.Count Then
+                Memory.Load(e.RowIndex)
+                flg = Memory.Rows(e.RowIndex).Status
+            Else
+                Memory.Current = e.RowIndex
+                For Each b In Memory.Buffers
+                    Dim entry = Buffers.Values.FirstOrDefault(Function(x) x.Buffer Is b)
+                    If entry IsNot Nothing AndAlso entry.NullBuffer IsNot Nothing Then b.CopyClass(entry.NullBuffer)
+                Next
+                For Each c In columnsOf
+                    c.ApplyDefault()
+                Next
+            End If
+            RaiseEvent LineGotFocusEvent(flg, ret)
+        End Sub
+
+        ''' <summary>A cell's new value goes through its control's check; refused, the old value is back.</summary>
+        Private Sub OnCellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+            If showing OrElse Memory Is Nothing OrElse e.RowIndex < 0 Then Return
+            If Memory.Current <> e.RowIndex Then OnRowEnter(sender, e)
+            Dim c As SLField = columnsOf(e.ColumnIndex)
+            Dim v As Object = View.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+            If c.Check(If(v Is Nothing, "", CStr(v))) Then
+                If e.RowIndex >= Memory.Rows.Count Then
+                    If Memory.LineNbrOffset >= 0 Then
+                        Dim f As FieldLayout = Memory.Buffers(0).FieldAt(Memory.LineNbrOffset)
+                        Dim last As Integer = Memory.Rows.Select(Function(r) CInt(r.Values(0).GetField(f.Name))).DefaultIfEmpty(0).Max()
+                        Memory.Buffers(0).SetField(f.Name, last + 1)
+                    End If
+                    MInsert(Memory.Handle)
+                    showing = True
+                    View.Rows.Add()
+                    showing = False
+                Else
+                    MUpdate(Memory.Handle)
+                End If
+                lineChanged = True
+            End If
+            RefreshCurrentRow()
+        End Sub
+
+        Private Sub OnRowValidating(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
+            If showing OrElse Not lineChanged OrElse Memory Is Nothing Then Return
+            lineChanged = False
+            Dim action As Short = UPDATED, flg As Short = MGetLineStatus(Memory.Handle), ret As Short = 0
+            If flg = INSERTED Then action = INSERTED
+            RaiseEvent LineChkEvent(action, flg, ret)
+        End Sub
+
+        ''' <summary>Deletes the current line; the record goes from the table at the next Save.</summary>
+        Friend Function DeleteLine() As Boolean
+            If Memory Is Nothing OrElse Memory.Current < 0 OrElse Memory.Current >= Memory.Rows.Count Then Return False
+            Dim flg As Short = Memory.Rows(Memory.Current).Status, action As Short = DELETED, ret As Short = 0
+            RaiseEvent LineChkEvent(action, flg, ret)
+            If ret = RETURN_CANCEL Then Return False
+            If flg <> INSERTED Then Memory.Deleted.Add(Memory.Rows(Memory.Current))
+            Memory.Rows.RemoveAt(Memory.Current)
+            ShowRows()
+            LevelChanged(Level) = UPDATED
+            Return True
+        End Function
+    End Class
+
+    ''' <summary>The record toolbar: its buttons are the host's New, Save, Delete, Cancel and Close.</summary>
+    Public Class DSLUpdate
+        Inherits UserControl
+        Implements System.ComponentModel.ISupportInitialize
+
+        Public Event UpdateEvent(ByVal Level As Short, ByVal InsertFlg As Short, ByVal LevelsDone As Short, ByVal LevelsLeft As Short, ByRef RetVal As Short)
+        Public Event DeleteEvent(ByVal Level As Short, ByVal LevelsDone As Short, ByRef RetVal As Short)
+        Public Event CancelEvent(ByVal Level As Short, ByRef RetVal As Short)
+        Public Event NewLevelEvent(ByVal Level As Short, ByRef RetVal As Short)
+        Public Event FinishEvent(ByVal Level As Short, ByVal Updated As Short, ByRef RetVal As Short)
+
+        Public Property Levels As String = ""
+        Public Property Customizable As Boolean
+        Public Property Image As Image
+        Public Property SizeMode As PictureBoxSizeMode
+        Public Property OcxState As AxHost.State
+
+        Public Sub New()
+            Dim bar As New FlowLayoutPanel With {.Dock = DockStyle.Fill}
+            For Each name As String In {"New", "Save", "Delete", "Cancel", "Close"}
+                Dim b As New Button With {.Text = name, .Name = "tb" & name, .AutoSize = True, .CausesValidation = True}
+                AddHandler b.Click, AddressOf OnButton
+                bar.Controls.Add(b)
+            Next
+            Controls.Add(bar)
+            Size = New Size(360, 30)
+        End Sub
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+
+        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            If Width < 360 Then Width = 360
+            If Height < 30 Then Height = 30
+            BringToFront()
+        End Sub
+
+        Private ReadOnly Property LevelCount As Short
+            Get
+                Return CShort(If(Levels = "", 1, Levels.Split(","c).Length))
+            End Get
+        End Property
+
+        Private Function FormGrids() As List(Of MemArray)
+            Return MemArrays.Values.Where(Function(m) m.Grid IsNot Nothing AndAlso m.Grid.FindForm() Is FindForm()).ToList()
+        End Function
+
+        Private Sub OnButton(ByVal sender As Object, ByVal e As EventArgs)
+            FindForm().ValidateChildren()
+            Select Case CType(sender, Button).Text
+                Case "New" : DoNew()
+                Case "Save" : Save()
+                Case "Delete" : Delete()
+                Case "Cancel" : Cancel()
+                Case "Close" : FindForm().Close()
+            End Select
+        End Sub
+
+        ''' <summary>Raises UpdateEvent level by level, writes each level, then UpdateEvent(32000) and FinishEvent.</summary>
+        Public Function Save() As Boolean
+            Dim n As Short = LevelCount
+            For level As Short = 0 To n - 1S
+                Dim ret As Short = 0
+                RaiseEvent UpdateEvent(level, 0, level, n - level - 1S, ret)
+                If ret <> 0 Then Return False
+                WriteLevel(level)
+            Next
+            Dim last As Short = 0
+            RaiseEvent UpdateEvent(RETURN_CANCEL, 0, n, 0, last)
+            For level As Short = 0 To n - 1S
+                Dim ret As Short = 0
+                RaiseEvent FinishEvent(level, 1, ret)
+                LevelChanged(level) = NOTCHANGED
+            Next
+            DispFields(FindForm(), Nothing, Nothing)
+            Return True
+        End Function
+
+        Private Shared Function TableOf(ByVal level As Short) As String
+            Dim c As CursorEntry = Cursors.Values.FirstOrDefault(Function(x) x.Level = level AndAlso x.UpdateTable <> "")
+            Return If(c Is Nothing, "", c.UpdateTable)
+        End Function
+
+        Private Sub WriteLevel(ByVal level As Short)
+            Dim table As String = TableOf(level)
+            If table = "" OrElse table.Contains(",") Then Return
+            Dim grid As MemArray = FormGrids().FirstOrDefault(Function(m) m.Level = level)
+            If grid Is Nothing Then
+                For Each b As BufferEntry In Buffers.Values.Where(Function(x) x.Level = level)
+                    Db.WriteRecord(table, b.Buffer)
+                Next
+                Return
+            End If
+            For Each row As MemRow In grid.Deleted
+                Db.DeleteRecord(table, row.Values(0))
+            Next
+            grid.Deleted.Clear()
+            For Each row As MemRow In grid.Rows
+                Db.WriteRecord(table, row.Values(0))
+                row.Status = NOTCHANGED
+            Next
+        End Sub
+
+        ''' <summary>Deletes the current grid line, or the level-0 record with every detail line.</summary>
+        Public Sub Delete()
+            Dim grid As MemArray = FormGrids().FirstOrDefault(Function(m) m.Level = ActiveLevel AndAlso ActiveLevel > 0)
+            If grid IsNot Nothing Then
+                grid.Grid.DeleteLine()
+                Return
+            End If
+            Dim ret As Short = 0
+            RaiseEvent DeleteEvent(0, 0, ret)
+            If ret <> 0 Then Return
+            Dim table As String = TableOf(0)
+            For Each m As MemArray In FormGrids()
+                Dim t As String = TableOf(m.Level)
+                For Each row As MemRow In m.Rows.Concat(m.Deleted)
+                    If t <> "" Then Db.DeleteRecord(t, row.Values(0))
+                Next
+            Next
+            If table <> "" Then
+                For Each b As BufferEntry In Buffers.Values.Where(Function(x) x.Level = 0)
+                    Db.DeleteRecord(table, b.Buffer)
+                Next
+            End If
+            DoNew()
+        End Sub
+
+        Public Sub Cancel()
+            For level As Short = 0 To LevelCount - 1S
+                Dim ret As Short = 0
+                RaiseEvent CancelEvent(level, ret)
+            Next
+            DispFields(FindForm(), Nothing, Nothing)
+        End Sub
+
+        ''' <summary>Resets the buffers from their null copies and the controls' defaults, and empties the grids.</summary>
+        Public Sub DoNew()
+            For Each b As BufferEntry In Buffers.Values
+                If b.NullBuffer IsNot Nothing AndAlso b.Level <> NOLEVEL Then b.Buffer.CopyClass(b.NullBuffer)
+            Next
+            For Each c As SLField In ControlsOf(FindForm())
+                c.ApplyDefault()
+            Next
+            Dim ret As Short = 0
+            RaiseEvent NewLevelEvent(0, ret)
+            For Each m As MemArray In FormGrids()
+                m.Rows.Clear()
+                m.Deleted.Clear()
+                m.Current = -1
+                m.Grid.ShowRows()
+            Next
+            DispFields(FindForm(), Nothing, Nothing)
+        End Sub
+    End Class
+
+End Namespace

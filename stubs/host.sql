@@ -1,0 +1,2 @@
+-- Stand-in for the host ERP's own tables and procedures that the screens read, with only the
+-- columns that they use (MariaDB).

@@ -1,0 +1,26 @@
+#!/usr/bin/env bash
+# Stand-in for the host's database server and install: starts MariaDB on this machine, creates the
+# database and its user, and loads the host's schema (stubs/host.sql) and the project's (db/schema.sql).
+set -euo pipefail
+here=$(cd "$(dirname "$0")" && pwd)
+# The screens' SQL names tables in any case, as the host's server allowed.
+conf=/etc/mysql/mariadb.conf.d/60-nationalaccounts.cnf
+if [ ! -f "$conf" ]; then
+  printf '[mysqld]\nlower_case_table_names=1\n' > "$conf"
+  mysqladmin --protocol=socket shutdown >/dev/null 2>&1 || true
+  sleep 2
+fi
+if ! mysqladmin --protocol=socket ping >/dev/null 2>&1; then
+  mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld 2>/dev/null || true
+  (mysqld_safe --user=mysql >/dev/null 2>&1 &)
+  for _ in $(seq 60); do mysqladmin --protocol=socket ping >/dev/null 2>&1 && break; sleep 1; done
+fi
+mysql --protocol=socket <<SQL
+CREATE DATABASE IF NOT EXISTS nationalaccounts;
+CREATE USER IF NOT EXISTS 'na'@'localhost' IDENTIFIED BY 'na';
+CREATE USER IF NOT EXISTS 'na'@'127.0.0.1' IDENTIFIED BY 'na';
+GRANT ALL ON nationalaccounts.* TO 'na'@'localhost';
+GRANT ALL ON nationalaccounts.* TO 'na'@'127.0.0.1';
+SQL
+mysql --protocol=socket nationalaccounts < "$here/host.sql"
+mysql --protocol=socket nationalaccounts < "$here/../db/schema.sql"

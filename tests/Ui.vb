@@ -1,0 +1,154 @@
+Imports System.Reflection
+Imports System.Threading
+Imports Microsoft.Dynamics.SL.Controls
+Imports MySqlConnector
+
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Runs the screens on one UI thread and acts on them as a user does: types into fields,
+''' presses the toolbar's buttons, answers the dialogs, and reads the database.</summary>
+Public Module Ui
+    Private uiThread As Thread
+    Private host As Form
+    ''' <summary>The text of every dialog shown, in order; each is answered with the first of Answers, else its first button.</summary>
+    Public ReadOnly Dialogs As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of String)
+
+    Private Sub Start()
+        If host IsNot Nothing Then Return
+        Dim ready As New ManualResetEvent(False)
+        uiThread = New Thread(Sub()
+                                  host = New Form With {.ShowInTaskbar = False}
+                                  Dim h = host.Handle
+                                  Dim t As New Windows.Forms.Timer With {.Interval = 150}
+                                  AddHandler t.Tick, AddressOf AnswerDialogs
+                                  t.Start()
+                                  ready.Set()
+                                  Application.Run()
+                              End Sub)
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.IsBackground = True
+        uiThread.Start()
+        ready.WaitOne()
+    End Sub
+
+    ''' <summary>Runs a test's steps on the UI thread.</summary>
+    Public Sub Run(ByVal steps As Action)
+        Start()
+        Dialogs.Clear()
+        Answers.Clear()
+        Dim failure As Exception = Nothing
+        host.Invoke(Sub()
+                        Try
+                            steps()
+                        Catch ex As Exception
+                            failure = ex
+                        Finally
+                            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                If f IsNot host Then f.Dispose()
+                            Next
+                        End Try
+                    End Sub)
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If Not f.Modal OrElse Not f.GetType().Name.Contains("MessageBox") Then Continue For
+            Dim texts = AllControls(f).Where(Function(c) Not TypeOf c Is Button).Select(Function(c) c.Text).Where(Function(s) s <> "")
+            Dim text As String = String.Join(" ", texts)
+            If text = "" Then text = TextOf(f)
+            Dialogs.Add(text)
+            Dim buttons = AllControls(f).OfType(Of Button)().ToList()
+            Dim wanted As String = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+            Dim b As Button = If(buttons.FirstOrDefault(Function(x) wanted IsNot Nothing AndAlso x.Text.Replace("&", "") = wanted), buttons.FirstOrDefault())
+            If b IsNot Nothing Then b.PerformClick() Else f.Close()
+        Next
+    End Sub
+
+    ''' <summary>A message box draws its text itself: read it from the form's fields.</summary>
+    Private Function TextOf(ByVal f As Form) As String
+        For Each fi In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
+            If fi.FieldType Is GetType(String) AndAlso fi.Name.ToLower().Contains("text") Then Return CStr(fi.GetValue(f))
+        Next
+        Return f.Text
+    End Function
+
+    Private Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ''' <summary>Starts a screen as its start does: My.Forms' Form1, shown.</summary>
+    Public Function OpenScreen(ByVal exe As String, Optional ByVal formName As String = "Form1") As Form
+        Dim asm As Assembly = Assembly.Load(exe)
+        Dim myProject As Type = asm.GetType(exe & ".My.MyProject")
+        Dim forms As Object = myProject.GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim prop = forms.GetType().GetProperty(formName)
+        prop.SetValue(forms, Nothing)
+        Dim form As Form = CType(prop.GetValue(forms), Form)
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    Public Function Find(Of T As Control)(ByVal form As Form, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True).Single(), T)
+    End Function
+
+    ''' <summary>Types a value into a field and leaves it.</summary>
+    Public Sub Type(ByVal form As Form, ByVal name As String, ByVal value As String)
+        Dim f As SLField = Find(Of SLField)(form, name)
+        f.Value = value
+        form.ValidateChildren()
+        Application.DoEvents()
+    End Sub
+
+    Public Function Shown(ByVal form As Form, ByVal name As String) As String
+        Return Find(Of SLField)(form, name).Value
+    End Function
+
+    ''' <summary>Presses one of the record toolbar's buttons: New, Save, Delete, Cancel or Close.</summary>
+    Public Sub Press(ByVal form As Form, ByVal button As String)
+        Find(Of Button)(form, "tb" & button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private ReadOnly Property ConnectionString As String
+        Get
+            Dim s As String = Environment.GetEnvironmentVariable("SL_SESSION")
+            If String.IsNullOrEmpty(s) OrElse s.Split("|"c)(0).Trim() = "" Then Return Solomon.Kernel.Db.ConnectionString
+            Return s.Split("|"c)(0)
+        End Get
+    End Property
+
+    Public Sub Sql(ByVal text As String, ParamArray values As Object())
+        Using c As New MySqlConnection(ConnectionString)
+            c.Open()
+            Using cmd As New MySqlCommand(text, c)
+                For i As Integer = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("@" & i, values(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>The rows of a query, each a list of its values as text.</summary>
+    Public Function Rows(ByVal text As String, ParamArray values As Object()) As List(Of String())
+        Dim result As New List(Of String())
+        Using c As New MySqlConnection(ConnectionString)
+            c.Open()
+            Using cmd As New MySqlCommand(text, c)
+                For i As Integer = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("@" & i, values(i))
+                Next
+                Using r = cmd.ExecuteReader()
+                    While r.Read()
+                        result.Add(Enumerable.Range(0, r.FieldCount).Select(Function(i) Convert.ToString(r.GetValue(i), Globalization.CultureInfo.InvariantCulture).TrimEnd()).ToArray())
+                    End While
+                End Using
+            End Using
+        End Using
+        Return result
+    End Function
+End Module
