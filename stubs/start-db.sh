@@ -1,8 +1,9 @@
 #!/usr/bin/env bash
 # Stand-in for the host's database server and install: starts MariaDB on this machine, creates the
-# database and its user, and loads the host's schema (stubs/host.sql) and the project's (db/schema.sql).
+# database (nationalaccounts, or the name given) and its user, and loads the host's schema (stubs/host.sql) and the project's (db/schema.sql).
 set -euo pipefail
 here=$(cd "$(dirname "$0")" && pwd)
+db=${1:-nationalaccounts}
 # The screens' SQL names tables in any case, as the host's server allowed.
 conf=/etc/mysql/mariadb.conf.d/60-nationalaccounts.cnf
 if [ ! -f "$conf" ]; then
@@ -16,11 +17,11 @@ if ! mysqladmin --protocol=socket ping >/dev/null 2>&1; then
   for _ in $(seq 60); do mysqladmin --protocol=socket ping >/dev/null 2>&1 && break; sleep 1; done
 fi
 mysql --protocol=socket <<SQL
-CREATE DATABASE IF NOT EXISTS nationalaccounts;
+CREATE DATABASE IF NOT EXISTS \`$db\`;
 CREATE USER IF NOT EXISTS 'na'@'localhost' IDENTIFIED BY 'na';
 CREATE USER IF NOT EXISTS 'na'@'127.0.0.1' IDENTIFIED BY 'na';
-GRANT ALL ON nationalaccounts.* TO 'na'@'localhost';
-GRANT ALL ON nationalaccounts.* TO 'na'@'127.0.0.1';
+GRANT ALL ON *.* TO 'na'@'localhost';
+GRANT ALL ON *.* TO 'na'@'127.0.0.1';
 SQL
-mysql --protocol=socket nationalaccounts < "$here/host.sql"
-mysql --protocol=socket nationalaccounts < "$here/../db/schema.sql"
+mysql --protocol=socket "$db" < "$here/host.sql"
+mysql --protocol=socket "$db" < "$here/../db/schema.sql"
