@@ -209,3 +209,155 @@ CREATE TABLE IF NOT EXISTS XSSREG (
   PRIMARY KEY (MODULE)
 );
 
+
+-- 006_XA18900: the imported check's header, and the lines of one check for its grid (Spread1.SLDBNav).
+CREATE TABLE IF NOT EXISTS XNAImportHdr (
+  `CheckAmt` DOUBLE NOT NULL DEFAULT 0,
+  `CheckNbr` CHAR(10) NOT NULL DEFAULT '',
+  `NACustID` CHAR(15) NOT NULL DEFAULT '',
+  `Status` CHAR(1) NOT NULL DEFAULT '',
+  PRIMARY KEY (NACustID,CheckNbr)
+);
+
+DELIMITER //
+CREATE OR REPLACE PROCEDURE XNAImport_DBNav(IN parm1 VARCHAR(15), IN parm2 VARCHAR(10), IN parm3 VARCHAR(10))
+BEGIN
+  SELECT * FROM XNAImport WHERE NACustID = parm1 AND CheckNbr = parm2 AND ApplyLineNbr LIKE parm3 ORDER BY ApplyLineNbr;
+END //
+DELIMITER ;
+
+-- 005_XA18800 (inquiry): the lookups that its fields' PV name.
+DELIMITER //
+-- An NA customer's checks: the batches' check numbers (cCheckNbr).
+CREATE OR REPLACE PROCEDURE xnachknbr_all(IN parm1 VARCHAR(15), IN parm2 VARCHAR(10))
+BEGIN
+  SELECT * FROM XNAHeader WHERE CustId LIKE parm1 AND RefNbr LIKE parm2 ORDER BY RefNbr;
+END //
+-- The invoices that batches applied to (cInvcNbr).
+CREATE OR REPLACE PROCEDURE XNAREFNBR_ALL(IN parm1 VARCHAR(15))
+BEGIN
+  SELECT * FROM XNADetail WHERE RefNbr LIKE parm1 ORDER BY RefNbr;
+END //
+-- An AR customer's checks in AR: the detail lines' AR check numbers (cCheckNbr2).
+CREATE OR REPLACE PROCEDURE xnasolchknbr_all(IN parm1 VARCHAR(15), IN parm2 VARCHAR(10))
+BEGIN
+  SELECT * FROM XNADetail WHERE CustId LIKE parm1 AND ARRefNbr LIKE parm2 ORDER BY ARRefNbr;
+END //
+DELIMITER ;
+
+-- 002_XA18100: every customer of a national account, the parent itself included, with its parent.
+CREATE OR REPLACE VIEW XVNACustomers_ALL AS
+  SELECT PrimaryCustId, SecondaryCustId FROM XNACustS
+  UNION SELECT PrimaryCustId, PrimaryCustId FROM XNACustP;
+
+DELIMITER //
+CREATE OR REPLACE PROCEDURE XNACustP_DBNav(IN parm1 VARCHAR(15))
+BEGIN
+  SELECT * FROM XNACustP WHERE PrimaryCustId LIKE parm1 ORDER BY PrimaryCustId;
+END //
+
+CREATE OR REPLACE PROCEDURE XNACustS_Primary(IN parm1 VARCHAR(15), IN parm2 VARCHAR(15))
+BEGIN
+  SELECT * FROM XNACustS WHERE PrimaryCustId LIKE parm1 AND SecondaryCustId LIKE parm2 ORDER BY PrimaryCustId, SecondaryCustId;
+END //
+
+-- A parent's child lines, each with the child's customer fields that the grid shows.
+CREATE OR REPLACE PROCEDURE XNACustS_DBNav(IN parm1 VARCHAR(15), IN parm2 VARCHAR(15))
+BEGIN
+  SELECT s.*, c.CustId, c.Name, c.City, c.State, c.Phone, c.BillPhone, c.StmtCycleId
+    FROM XNACustS s LEFT JOIN Customer c ON c.CustId = s.SecondaryCustId
+   WHERE s.PrimaryCustId = parm1 AND s.SecondaryCustId LIKE parm2 ORDER BY s.SecondaryCustId;
+END //
+
+-- The parent's finance-charge flag, given to each of its children.
+CREATE OR REPLACE PROCEDURE XNAUpdateFinChrg(IN parm1 VARCHAR(15), IN parm2 SMALLINT)
+BEGIN
+  UPDATE Customer SET ApplFinChrg = parm2 WHERE CustId IN (SELECT SecondaryCustId FROM XNACustS WHERE PrimaryCustId = parm1);
+END //
+DELIMITER ;
+
+-- 004_XA18300 (payment application): its log, and the procedures that it calls.
+CREATE TABLE IF NOT EXISTS XNALog (
+  `LogId` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `Crtd_DateTime` INT NOT NULL DEFAULT 0,
+  `Crtd_Prog` CHAR(8) NOT NULL DEFAULT '',
+  `Crtd_User` CHAR(10) NOT NULL DEFAULT '',
+  `CustId` CHAR(15) NOT NULL DEFAULT '',
+  `LogDescr` CHAR(60) NOT NULL DEFAULT '',
+  `LUpd_DateTime` INT NOT NULL DEFAULT 0,
+  `LUpd_Prog` CHAR(8) NOT NULL DEFAULT '',
+  `LUpd_User` CHAR(10) NOT NULL DEFAULT '',
+  `NABatNbr` CHAR(10) NOT NULL DEFAULT '',
+  `SolBatNbr` CHAR(10) NOT NULL DEFAULT '',
+  `SolRefNbr` CHAR(10) NOT NULL DEFAULT '',
+  `SolScreenId` CHAR(8) NOT NULL DEFAULT ''
+);
+
+DELIMITER //
+-- The next batch number: the setup's last one plus one, kept as wide as it was (6 when blank).
+CREATE OR REPLACE PROCEDURE XNAPaymentAutoNbr()
+BEGIN
+  UPDATE XNASetup SET LastNABatNbr = LPAD(CAST(LastNABatNbr AS UNSIGNED) + 1, GREATEST(CHAR_LENGTH(LastNABatNbr), 6), '0');
+  SELECT LastNABatNbr FROM XNASetup;
+END //
+CREATE OR REPLACE PROCEDURE xNAHeader_all(IN parm1 VARCHAR(10), IN parm2 VARCHAR(10))
+BEGIN
+  SELECT * FROM XNAHeader WHERE CpnyId LIKE parm1 AND NABatNbr LIKE parm2 ORDER BY NABatNbr;
+END //
+-- Batches by NA reference (check) number and customer.
+CREATE OR REPLACE PROCEDURE XNAHeader_RefNbr(IN parm1 VARCHAR(10), IN parm2 VARCHAR(10), IN parm3 VARCHAR(15))
+BEGIN
+  SELECT * FROM XNAHeader WHERE CpnyId LIKE parm1 AND RefNbr = parm2 AND CustId LIKE parm3;
+END //
+-- The open, released invoices, debit memos and finance charges of a parent's national account.
+CREATE OR REPLACE PROCEDURE XNAARDoc_OpenDetails(IN parm1 VARCHAR(15))
+BEGIN
+  SELECT d.* FROM ARDoc d JOIN XVNACustomers_ALL v ON v.SecondaryCustId = d.CustId
+   WHERE v.PrimaryCustId = parm1 AND d.Rlsed = 1 AND d.OpenDoc = 1 AND d.DocType IN ('IN', 'DM', 'FI')
+   ORDER BY d.CustId, d.RefNbr;
+END //
+CREATE OR REPLACE PROCEDURE XNAARDoc_Closed(IN parm1 VARCHAR(10), IN parm2 VARCHAR(15))
+BEGIN
+  SELECT * FROM ARDoc WHERE RefNbr = parm1 AND CustId = parm2;
+END //
+-- A document with an unreleased payment line applied to it.
+CREATE OR REPLACE PROCEDURE UnrlsedPayCheck(IN parm1 VARCHAR(10), IN parm2 VARCHAR(2), IN parm3 VARCHAR(15))
+BEGIN
+  SELECT * FROM ARTran WHERE SiteId = parm1 AND CostType = parm2 AND CustId = parm3 AND Rlsed = 0;
+END //
+CREATE OR REPLACE PROCEDURE XNADetail_BatNbr(IN parm1 VARCHAR(10))
+BEGIN
+  SELECT * FROM XNADetail WHERE NABatNbr = parm1 ORDER BY CustId, RefNbr;
+END //
+-- A document's line in a batch that is not closed.
+CREATE OR REPLACE PROCEDURE XNADetail_RefNbr(IN parm1 VARCHAR(15), IN parm2 VARCHAR(10), IN parm3 VARCHAR(2))
+BEGIN
+  SELECT d.* FROM XNADetail d JOIN XNAHeader h ON h.NABatNbr = d.NABatNbr
+   WHERE d.CustId = parm1 AND d.RefNbr = parm2 AND d.DocType = parm3 AND h.Status <> 'C';
+END //
+CREATE OR REPLACE PROCEDURE XNADetail_DeleteBatch(IN parm1 VARCHAR(10))
+BEGIN
+  DELETE FROM XNADetail WHERE NABatNbr = parm1;
+END //
+-- The open balance of a source document (credit memo, payment, prepayment) as amt.
+CREATE OR REPLACE PROCEDURE XGet_OpenBal(IN parm1 VARCHAR(10), IN parm2 VARCHAR(2), IN parm3 VARCHAR(15))
+BEGIN
+  SELECT CuryDocBal AS amt FROM ARDoc WHERE RefNbr = parm1 AND DocType = parm2 AND CustId = parm3;
+END //
+-- The imported checks of an NA customer still to be applied.
+CREATE OR REPLACE PROCEDURE XNAIMPORTLOOKUP(IN parm1 VARCHAR(15))
+BEGIN
+  SELECT CheckAmt, NACustID AS CustID, CheckNbr FROM XNAImportHdr WHERE NACustID = parm1 AND Status <> 'P' ORDER BY CheckNbr;
+END //
+DELIMITER ;
+
+DELIMITER //
+-- 004_XA18300: the source documents (cCMRefNbr's list) of a type for a national account, each as "RefNbr | CustID".
+CREATE OR REPLACE PROCEDURE XNAShowAllClosedDocsCustIDRef(IN parm1 VARCHAR(15), IN parm2 VARCHAR(15), IN parm3 VARCHAR(2), IN parm4 VARCHAR(30))
+BEGIN
+  SELECT CONCAT(RTRIM(d.RefNbr), ' | ', d.CustId) AS RefNbrCust, d.* FROM ARDoc d
+   WHERE (d.CustId = parm2 OR d.CustId IN (SELECT SecondaryCustId FROM XVNACustomers_ALL WHERE PrimaryCustId = parm1))
+     AND d.DocType = parm3 AND d.Rlsed = 1 AND d.CuryDocBal > 0 AND CONCAT(RTRIM(d.RefNbr), ' | ', d.CustId) LIKE parm4
+   ORDER BY d.RefNbr;
+END //
+DELIMITER ;

@@ -25,3 +25,11 @@ GRANT ALL ON *.* TO 'na'@'127.0.0.1';
 SQL
 mysql --protocol=socket "$db" < "$here/host.sql"
 mysql --protocol=socket "$db" < "$here/../db/schema.sql"
+# The host's install that the screens read: its registry key (Mono keeps LocalMachine in files under
+# MONO_REGISTRY_PATH or /etc/mono/registry: a lower-case folder a key, its values in values.xml) with
+# ParentDirectory and Version, and solinst.cfg in that directory.
+hostdir=/opt/host-erp
+key="${MONO_REGISTRY_PATH:-/etc/mono/registry}/LocalMachine/software/microsoft/dynamicssl"
+mkdir -p "$key" "$hostdir"
+printf '<values>\n<value name="ParentDirectory"\ntype="string">%s</value>\n<value name="Version"\ntype="string">6.0</value>\n</values>\n' "$hostdir" > "$key/values.xml"
+printf '[Version]\n6.0\n' > "$hostdir/solinst.cfg"

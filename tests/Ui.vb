@@ -81,6 +81,12 @@ Public Module Ui
     ''' <summary>Starts a screen as its start does: My.Forms' Form1, shown.</summary>
     Public Function OpenScreen(ByVal exe As String, Optional ByVal formName As String = "Form1") As Form
         Dim asm As Assembly = Assembly.Load(exe)
+        ' Form1's start is a new process: the records in the screen's modules start blank.
+        If formName = "Form1" Then
+            For Each fi In asm.GetTypes().Where(Function(t) Not t.ContainsGenericParameters).SelectMany(Function(t) t.GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static))
+                If GetType(Solomon.Kernel.SolomonDataObject).IsAssignableFrom(fi.FieldType) AndAlso Not fi.IsInitOnly AndAlso fi.FieldType.GetConstructor(System.Type.EmptyTypes) IsNot Nothing Then fi.SetValue(Nothing, Activator.CreateInstance(fi.FieldType))
+            Next
+        End If
         Dim myProject As Type = asm.GetType(exe & ".My.MyProject")
         Dim forms As Object = myProject.GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         Dim prop = forms.GetType().GetProperty(formName)
@@ -110,6 +116,14 @@ Public Module Ui
     ''' <summary>Presses one of the record toolbar's buttons: New, Save, Delete, Cancel or Close.</summary>
     Public Sub Press(ByVal form As Form, ByVal button As String)
         Find(Of Button)(form, "tb" & button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types a value into a grid's cell: its row (from 0) and its column (the name of the control it shows).</summary>
+    Public Sub TypeCell(ByVal form As Form, ByVal grid As String, ByVal row As Integer, ByVal column As String, ByVal value As String)
+        Dim v As DataGridView = Find(Of DSLGrid)(form, grid).View
+        v.CurrentCell = v.Rows(row).Cells(column)
+        v.CurrentCell.Value = value
         Application.DoEvents()
     End Sub
 

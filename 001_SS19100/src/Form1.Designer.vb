@@ -17,15 +17,15 @@ Partial Friend Class Form1
 	Private components As System.ComponentModel.IContainer
 
 	Public ToolTip1 As System.Windows.Forms.ToolTip
-	Public WithEvents cUsrCount As Interop.SAF.SAFInteger
-	Public WithEvents cKey As Interop.SAF.SAFMaskedText
-	Public WithEvents cModule As Interop.SAF.SAFMaskedText
-	Public WithEvents spread1 As Interop.SAF.SAFGrid
+	Public WithEvents cUsrCount As Microsoft.Dynamics.SL.Controls.DSLInteger
+	Public WithEvents cKey As Microsoft.Dynamics.SL.Controls.DSLMaskedText
+	Public WithEvents cModule As Microsoft.Dynamics.SL.Controls.DSLMaskedText
+	Public WithEvents spread1 As Microsoft.Dynamics.SL.Controls.DSLGrid
 	Public WithEvents lUsrCount As System.Windows.Forms.Label
 	Public WithEvents Label1 As System.Windows.Forms.Label
 	Public WithEvents lModule As System.Windows.Forms.Label
 	Public WithEvents fraModules As System.Windows.Forms.GroupBox
-	Public WithEvents Update1 As Interop.SAF.SAFUpdate
+	Public WithEvents Update1 As Microsoft.Dynamics.SL.Controls.DSLUpdate
 	'NOTE: The following procedure is required by the Windows Form Designer
 	'It can be modified using the Windows Form Designer.
 	'Do not modify it using the code editor.
@@ -34,14 +34,14 @@ Partial Friend Class Form1
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.fraModules = New System.Windows.Forms.GroupBox
-        Me.cUsrCount = New Interop.SAF.SAFInteger
-        Me.cKey = New Interop.SAF.SAFMaskedText
-        Me.cModule = New Interop.SAF.SAFMaskedText
-        Me.spread1 = New Interop.SAF.SAFGrid
+        Me.cUsrCount = New Microsoft.Dynamics.SL.Controls.DSLInteger
+        Me.cKey = New Microsoft.Dynamics.SL.Controls.DSLMaskedText
+        Me.cModule = New Microsoft.Dynamics.SL.Controls.DSLMaskedText
+        Me.spread1 = New Microsoft.Dynamics.SL.Controls.DSLGrid
         Me.lUsrCount = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.lModule = New System.Windows.Forms.Label
-        Me.Update1 = New Interop.SAF.SAFUpdate
+        Me.Update1 = New Microsoft.Dynamics.SL.Controls.DSLUpdate
         Me.SAFHelpProvider = New System.Windows.Forms.HelpProvider
         Me.fraModules.SuspendLayout()
         CType(Me.cUsrCount, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -74,7 +74,8 @@ Partial Friend Class Form1
         '
         Me.cUsrCount.Location = New System.Drawing.Point(108, 85)
         Me.cUsrCount.Name = "cUsrCount"
-        Me.cUsrCount.OcxState = CType(resources.GetObject("cUsrCount.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.cUsrCount.FieldName = """bxssreg.UsrCnt""; 120; 1; 2"
+        Me.cUsrCount.Level = "0"
         Me.cUsrCount.Size = New System.Drawing.Size(86, 20)
         Me.cUsrCount.TabIndex = 10
         Me.cUsrCount.Visible = False
@@ -83,7 +84,8 @@ Partial Friend Class Form1
         '
         Me.cKey.Location = New System.Drawing.Point(107, 57)
         Me.cKey.Name = "cKey"
-        Me.cKey.OcxState = CType(resources.GetObject("cKey.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.cKey.FieldName = """bxssreg.RegKey""; 20; 0; 50"
+        Me.cKey.Level = "0"
         Me.cKey.Size = New System.Drawing.Size(323, 21)
         Me.cKey.TabIndex = 9
         '
@@ -91,7 +93,8 @@ Partial Friend Class Form1
         '
         Me.cModule.Location = New System.Drawing.Point(107, 28)
         Me.cModule.Name = "cModule"
-        Me.cModule.OcxState = CType(resources.GetObject("cModule.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.cModule.FieldName = """bxssreg.Module""; 0; 0; 10"
+        Me.cModule.Level = "0"
         Me.cModule.Size = New System.Drawing.Size(157, 21)
         Me.cModule.TabIndex = 6
         '
@@ -99,7 +102,6 @@ Partial Friend Class Form1
         '
         Me.spread1.Location = New System.Drawing.Point(359, 170)
         Me.spread1.Name = "spread1"
-        Me.spread1.OcxState = CType(resources.GetObject("spread1.OcxState"), System.Windows.Forms.AxHost.State)
         Me.spread1.Size = New System.Drawing.Size(138, 57)
         Me.spread1.TabIndex = 5
         '
@@ -148,7 +150,7 @@ Partial Friend Class Form1
         Me.Update1.Enabled = True
         Me.Update1.Location = New System.Drawing.Point(-1, 0)
         Me.Update1.Name = "Update1"
-        Me.Update1.OcxState = CType(resources.GetObject("Update1.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Update1.Levels = "XSSREG;D"
         Me.Update1.Size = New System.Drawing.Size(26, 26)
         Me.Update1.TabIndex = 5
         '

@@ -41,19 +41,19 @@ Partial Friend Class Form1
         Dim SQLstring As String
         Dim strRegCust As String
         SQLstring = "Select * from Registration"
-        rc = VBTools.SqlFetch1(CSR_Registration, SQLstring, MelneNiaTypes.bRegistration)
+        rc = VBTools.SqlFetch1(CSR_Registration, SQLstring, RegistrationDH.bRegistration)
         VBTools.serr1 = rc
         If VBTools.serr1 = 9 Then GoTo Get_Out
 
-        strRegCust = Trim(MelneNiaTypes.bRegistration.CustomerId)
+        strRegCust = Trim(RegistrationDH.bRegistration.CustomerId)
         strCustomerID = ""
         For i = Len(strRegCust) To 1 Step -1
             tchar = Mid(strRegCust, i, 1)
             strCustomerID = strCustomerID & Mid(RealCust, InStr(CustCode, tchar), 1)
         Next
 
-        strPlatform = MelneNiaTypes.bRegistration.ProductCode
-        intAuthUsers = MelneNiaTypes.bRegistration.AuthorizedUsers
+        strPlatform = RegistrationDH.bRegistration.ProductCode
+        intAuthUsers = RegistrationDH.bRegistration.AuthorizedUsers
 
 Get_Out:
         VBTools.SqlFree(CSR_Registration)

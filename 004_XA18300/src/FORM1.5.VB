@@ -34,6 +34,7 @@ Partial Friend Class Form1
             If Val(ChkStrg) > 100 Then
                 MsgBox("A maximum payment of $100 until module is registered." & vbCrLf & vbCrLf & "Please contact Northwind Business Solutions at 1 800 555 0100 for assistance.", MsgBoxStyle.Information, "Trial Version")
                 RetVal = 32000
+                Exit Sub
             End If
 		End If
 		
@@ -144,13 +145,13 @@ Partial Friend Class Form1
             bolPCInstalledAndSetup = True
             serr1 = SqlFetch1(CSR_PJContrl, "PJCONTRL_SPK0" & SParm("PA") & SParm("NO-POST-PROJECT"), bpjCONTRL)
             If serr1 = 0 Then
-                g_NoPostProj = Left(bpjCONTRL.CONTROL_DATA, 32)
+                g_NoPostProj = Strings.Left(bpjCONTRL.CONTROL_DATA, 32)
             Else
                 g_NoPostProj = ""
             End If
             serr1 = SqlFetch1(CSR_PJContrl, "PJCONTRL_SPK0" & SParm("PA") & SParm("DEFAULT-TASK"), bpjCONTRL)
             If serr1 = 0 Then
-                g_Default_Task = Left(bpjCONTRL.CONTROL_DATA, 32)
+                g_Default_Task = Strings.Left(bpjCONTRL.CONTROL_DATA, 32)
                 g_Default_Flag = Mid(bpjCONTRL.CONTROL_DATA, 33, 1)
             Else
                 g_Default_Task = ""

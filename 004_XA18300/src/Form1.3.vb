@@ -43,7 +43,7 @@ Partial Friend Class Form1
         End If
 
         g_Last = "New Data Entry"
-        ARPayment.New(sLevel)
+        ARPayment.[New](sLevel)
         ' The new document starts at zero so amounts added by SearchGrid apply only to it.
         dDocTotal = 0
 
@@ -220,7 +220,7 @@ ErrorHandler:
             ARPayment.Save()
             If Trim(ProcessingBatNbr) = "" Then ProcessingBatNbr = Trim(ARPayment.Controls("cBatNbr").Value)
         End If
-        ARPayment.New(sLevel)
+        ARPayment.[New](sLevel)
         dDocTotal = 0
         ' clear header to default values
 
@@ -267,7 +267,7 @@ ErrorHandler:
             Call InsertXNALog("End creating Payment Document", ARPayment.Controls("cCustID").Value, ARPayment.Controls("cBatNbr").Value, ARPayment.Controls("cRefNbr").Value, "0803000")
             If Trim(ProcessingBatNbr) = "" Then ProcessingBatNbr = Trim(ARPayment.Controls("cBatNbr").Value)
         End If
-        ARPayment.New(sLevel)
+        ARPayment.[New](sLevel)
         ' Log process
         Call InsertXNALog("Begin creating a new Unapplied Payment", Trim(bXNAHeader.CustId), ARPayment.Controls("cBatNbr").Value, Trim(bXNAHeader.RefNbr), "0803000")
 

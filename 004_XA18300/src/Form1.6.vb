@@ -63,7 +63,7 @@ Partial Friend Class Form1
                             ARMemo.Save()
                             ' Starting a new batch is what triggers the release. Any text left in
                             ' EventLog afterward is taken to mean the release did not happen.
-                            ARMemo.New("Batch")
+                            ARMemo.[New]("Batch")
                             If Trim(ARMemo.EventLog) <> "" Then
                                 MessBox("The Solomon Credit Memo Transfer Batch was not released.", 48, "Error")
                             End If
@@ -225,7 +225,7 @@ Partial Friend Class Form1
                         ' leaves this status in place.
                         sql(c1, "UPDATE XNAHeader SET Status = 'C', ARBatNbr = " & SParm(Trim(ARPayment.Controls.Item("cBatNbr").Value)) & " WHERE NABatNbr = " & SParm(bXNAHeader.NABatNbr))
 
-                        ARPayment.New("Batch")
+                        ARPayment.[New]("Batch")
                         If Trim(ARPayment.EventLog) <> "" Then
                             MessBox("The Solomon Payment Application Batch was not released.", 48, "Error")
                         End If

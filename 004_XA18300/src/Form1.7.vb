@@ -97,7 +97,7 @@ ErrTrap:
         Ctl = ARMemo.Controls("crefnbr")
         ' A New at the level of the reference number control starts the memo header. All header
         ' fields must be set before the detail level is started below.
-        ARMemo.New(Ctl.Properties("Level").Value)
+        ARMemo.[New](Ctl.Properties("Level").Value)
 
 
         g.Ctl_Last = "cDocType"
@@ -130,7 +130,7 @@ ErrTrap:
         Dim sDesc As String
         ' Example: batch 000123, type NP, reference INV45 gives "NA000123-NPINV45". Anything past
         ' 30 characters is cut off.
-        sDesc = Left("NA" _
+        sDesc = Strings.Left("NA" _
                       & Trim(bXNAHeader.NABatNbr) & "-" _
                       & Trim(bXNAHeader.TranType) _
                       & Trim(bXNAHeader.RefNbrToApply), 30)
@@ -148,7 +148,7 @@ ErrTrap:
         Ctl = ARMemo.Controls("cunitprice")
         ' A New at the unit price control's level starts the single detail line that carries the
         ' whole applied total.
-        ARMemo.New(Ctl.Properties("Level").Value)
+        ARMemo.[New](Ctl.Properties("Level").Value)
 
         ARMemo.Controls("cARAcct").Value = Trim(bXNASetup.SSYH1)
         ARMemo.Controls("cARSub").Value = Trim(bXNASetup.SSYH2)

@@ -28,9 +28,9 @@ Friend Class Form1
     End Sub
 
     Dim bRegistered As Boolean
+    Dim memHandle As Short
     Private Sub cmdRefresh_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRefresh.Click
         Dim baderr As Boolean
-        Dim memHandle As Short
         Dim srow As Short
         Dim cSQL As String
 
@@ -177,7 +177,7 @@ Friend Class Form1
         Dim RetVal As Object
         ' Binds spread1 to CSR_XNAINQUIRY and the header and detail buffers, so it must come after
         ' the SetAddr and SqlCursorEx calls above.
-        RetVal = VBTools.DetailSetup(CSR_XNAINQUIRY, spread1, VBTools.PNULL, bXNAHeader, bXNADetail, VBTools.PNULL, VBTools.PNULL)
+        memHandle = VBTools.DetailSetup(CSR_XNAINQUIRY, spread1, VBTools.PNULL, bXNAHeader, bXNADetail, VBTools.PNULL, VBTools.PNULL)
 
         VBTools.SetButton(15, -1, 0)
     End Sub

@@ -7,6 +7,14 @@ Namespace Microsoft.Dynamics.SL.Controls
 
     Public Enum TextFieldClassConstants
         Normal = 0
+        Table = 1
+        fcCHARLIT
+        fcNAME
+        fcSTATE
+        Customer_Id
+        Subacct
+        Period_Id
+        Account_Id
     End Enum
 
     ''' <summary>A FieldName, PV, Default or SLDBNav string: a procedure or value and the buffer fields that it names.</summary>
@@ -62,6 +70,7 @@ Namespace Microsoft.Dynamics.SL.Controls
     ''' <summary>The base of every bound field control.</summary>
     Public MustInherit Class SLField
         Inherits UserControl
+        Implements System.ComponentModel.ISupportInitialize
 
         Public Event ChkEvent(ByRef ChkStrg As String, ByRef RetVal As Short)
         Public Event DefaultEvent(ByVal OldValue As String, ByRef RetVal As Short)
@@ -89,6 +98,12 @@ Namespace Microsoft.Dynamics.SL.Controls
             Controls.Add(editor)
             Size = New Size(100, 21)
             BoundControls.Add(Me)
+        End Sub
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -128,6 +143,9 @@ Namespace Microsoft.Dynamics.SL.Controls
             Dim spec As SLSpec = SLSpec.Parse(FieldName)
             Ref = New SLRef(spec.Procedure)
             If Ref.Entry Is Nothing Then Ref = Nothing
+            ' A name that the buffer lacks: the field at the FieldName's byte offset, as the host binds.
+            Dim at As String() = FieldName.Split(";"c)
+            If Ref IsNot Nothing AndAlso Ref.Entry.Buffer.Field(Ref.FieldName) Is Nothing AndAlso at.Length > 1 AndAlso IsNumeric(at(1)) AndAlso Ref.Entry.Buffer.FieldAt(CInt(Val(at(1)))) IsNot Nothing Then Ref.FieldName = Ref.Entry.Buffer.FieldAt(CInt(Val(at(1)))).Name
         End Sub
 
         Public ReadOnly Property Entry As BufferEntry
@@ -161,9 +179,12 @@ Namespace Microsoft.Dynamics.SL.Controls
         Public Function Check(ByVal v As String) As Boolean
             Dim retVal As Short = 0
             Dim chk As String = v
+            CheckingField = Me
             RaiseEvent ChkEvent(chk, retVal)
             If retVal = RETURN_CANCEL Then Return False
+            Dim old As Object = If(Ref Is Nothing, Nothing, Ref.Value())
             Store(chk)
+            RunTriggers(Me, old)
             If IsKey AndAlso LevelNumber = 0 Then KeyFetch(chk)
             LevelChanged(LevelNumber) = UPDATED
             Return True
@@ -195,7 +216,7 @@ Namespace Microsoft.Dynamics.SL.Controls
         End Sub
 
         ''' <summary>Takes a changed value, as leaving the field does.</summary>
-        Protected Sub Commit()
+        Protected Overridable Sub Commit()
             If Ref Is Nothing OrElse Value = shown Then Return
             If Check(Value) Then
                 DispFields(FindForm(), Nothing, Nothing)
@@ -212,13 +233,20 @@ Namespace Microsoft.Dynamics.SL.Controls
         ''' <summary>Sets the buffer from the control's Default ("0; ""value""; ..." or a buffer field).</summary>
         Friend Sub ApplyDefault()
             Dim d As SLSpec = SLSpec.Parse([Default])
-            If Ref Is Nothing OrElse d.Procedure = "" Then Return
+            If Ref Is Nothing OrElse d.Procedure = "" Then RaiseDefault() : Return
             Dim r As New SLRef(d.Procedure)
             If r.Entry IsNot Nothing OrElse String.Equals(r.BufferName, "bpes", StringComparison.OrdinalIgnoreCase) Then
                 Ref.Entry.Buffer.SetField(Ref.FieldName, r.Value())
             Else
                 Ref.Entry.Buffer.SetField(Ref.FieldName, Parse(d.Procedure))
             End If
+            RaiseDefault()
+        End Sub
+
+        ''' <summary>Tells the screen that the field took its default, as the host does for a new record or line.</summary>
+        Private Sub RaiseDefault()
+            Dim ret As Short = 0
+            RaiseEvent DefaultEvent(BufferText(), ret)
         End Sub
     End Class
 
@@ -276,7 +304,7 @@ Namespace Microsoft.Dynamics.SL.Controls
             End Set
         End Property
         Protected Overrides Function Format(ByVal v As Object) As String
-            Dim d As Date = CDate(v)
+            Dim d As Date = If(TypeOf v Is Integer, Date.FromOADate(CInt(v)), CDate(v)) ' an Integer date: days as GetSysDate gives
             Return If(d <= NULLDATE, "", d.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture))
         End Function
         Protected Overrides Function Parse(ByVal v As String) As Object
@@ -325,7 +353,20 @@ Namespace Microsoft.Dynamics.SL.Controls
         Private Displaying As Boolean
         Public Sub New()
             MyBase.New(New RadioButton() With {.AutoCheck = True})
-            AddHandler CType(Editor, RadioButton).CheckedChanged, Sub() If Not Displaying AndAlso CType(Editor, RadioButton).Checked Then Commit()
+            AddHandler CType(Editor, RadioButton).CheckedChanged, Sub() If Not Displaying AndAlso CType(Editor, RadioButton).Checked Then Chosen()
+        End Sub
+        ''' <summary>The other options of its control array (_name_0, _name_1... in one container) that have no FieldName of their own.</summary>
+        Private Function ArrayMates() As List(Of DSLOption)
+            Dim i As Integer = Name.LastIndexOf("_"c)
+            If Parent Is Nothing OrElse Not Name.StartsWith("_") OrElse i <= 0 Then Return New List(Of DSLOption)
+            Return Parent.Controls.OfType(Of DSLOption)().Where(Function(o) o IsNot Me AndAlso o.FieldName = "" AndAlso o.Name.StartsWith(Name.Substring(0, i + 1))).ToList()
+        End Function
+        ''' <summary>Chosen by the user: an option without a FieldName is checked through the array's option that has one.</summary>
+        Private Sub Chosen()
+            If Ref IsNot Nothing Then Commit() : Return
+            Dim owner As DSLOption = If(Parent Is Nothing, Nothing, Parent.Controls.OfType(Of DSLOption)().FirstOrDefault(Function(o) o.Ref IsNot Nothing AndAlso o.ArrayMates().Contains(Me)))
+            If owner Is Nothing Then Return
+            If owner.Check(TrueText) Then DispFields(FindForm(), Nothing, Nothing) Else owner.Display()
         End Sub
         Public Overrides Property Text As String
             Get
@@ -343,6 +384,13 @@ Namespace Microsoft.Dynamics.SL.Controls
                 Displaying = True
                 CType(Editor, RadioButton).Checked = (Trim(v) = Trim(TrueText))
                 Displaying = False
+                If Ref IsNot Nothing Then
+                    For Each o As DSLOption In ArrayMates()
+                        o.Displaying = True
+                        CType(o.Editor, RadioButton).Checked = (Trim(v) = Trim(o.TrueText))
+                        o.Displaying = False
+                    Next
+                End If
             End Set
         End Property
         Protected Overrides Function Format(ByVal v As Object) As String

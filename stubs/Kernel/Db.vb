@@ -43,14 +43,15 @@ Namespace Solomon.Kernel
             End Get
         End Property
 
-        ''' <summary>Turns "ProcName arg, arg" into "CALL ProcName(arg, arg)"; other SQL is left as given.</summary>
+        ''' <summary>Turns "ProcName arg, arg" (or "ProcName arg arg") into "CALL ProcName(arg, arg)"; other SQL is left as given.</summary>
         Public Function Translate(ByVal sqlText As String) As String
             Dim s As String = sqlText.Trim()
             Dim m = Text.RegularExpressions.Regex.Match(s, "^([A-Za-z_][A-Za-z0-9_]*)(\s+(.*))?$", Text.RegularExpressions.RegexOptions.Singleline)
             If Not m.Success OrElse Array.IndexOf(sqlWords, m.Groups(1).Value.ToUpperInvariant()) >= 0 Then Return s
-            Dim args As String = m.Groups(3).Value.Trim()
-            If args.EndsWith(",") Then args = args.Substring(0, args.Length - 1)
-            Return "CALL " & m.Groups(1).Value & "(" & args & ")"
+            ' The arguments are the quoted strings and other words, with or without commas between them
+            ' (SParm(a) & SParm(b) gives " 'a'  'b' ").
+            Dim args = Text.RegularExpressions.Regex.Matches(m.Groups(3).Value, "'(?:[^']|'')*'|[^\s,']+").Cast(Of Text.RegularExpressions.Match)().Select(Function(a) a.Value)
+            Return "CALL " & m.Groups(1).Value & "(" & String.Join(", ", args) & ")"
         End Function
 
         Public Function Command(ByVal sqlText As String) As MySqlCommand
@@ -60,12 +61,18 @@ Namespace Solomon.Kernel
         ''' <summary>Runs a query and returns its rows, each a column-name to value map.</summary>
         Public Function Query(ByVal sqlText As String) As List(Of Dictionary(Of String, Object))
             Dim rows As New List(Of Dictionary(Of String, Object))
+            Dim schema As DataTable = Nothing
             Using cmd = Command(sqlText), r = cmd.ExecuteReader()
                 Do
                     While r.Read()
                         Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
                         For i As Integer = 0 To r.FieldCount - 1
-                            If Not row.ContainsKey(r.GetName(i)) Then row(r.GetName(i)) = r.GetValue(i)
+                            If Not row.ContainsKey(r.GetName(i)) Then
+                                row(r.GetName(i)) = r.GetValue(i)
+                            Else ' a column that a joined table repeats is kept as table.column too
+                                schema = If(schema, r.GetSchemaTable())
+                                row(CStr(schema.Rows(i)("BaseTableName")) & "." & r.GetName(i)) = r.GetValue(i)
+                            End If
                         Next
                         rows.Add(row)
                     End While
@@ -119,6 +126,7 @@ Namespace Solomon.Kernel
         ''' <summary>Writes a record to a table: inserted, or updated where its primary key is there.</summary>
         Public Sub WriteRecord(ByVal table As String, ParamArray buffers As SolomonDataObject())
             LoadTable(table)
+            If tableColumns(table).Count = 0 Then Return ' no such table: a level with nothing to store
             Dim names As New List(Of String), cmd As New MySqlCommand("", Connection)
             For Each c As String In tableColumns(table)
                 For Each b In buffers
@@ -139,6 +147,7 @@ Namespace Solomon.Kernel
         ''' <summary>Deletes a record from a table by its primary key.</summary>
         Public Sub DeleteRecord(ByVal table As String, ParamArray buffers As SolomonDataObject())
             LoadTable(table)
+            If tableColumns(table).Count = 0 Then Return
             Dim cmd As New MySqlCommand("", Connection), conds As New List(Of String)
             For Each k As String In tableKeys(table)
                 Dim v As Object = buffers.Where(Function(b) b IsNot Nothing).Select(Function(b) ColumnValue(b, k)).FirstOrDefault(Function(x) x IsNot Nothing)

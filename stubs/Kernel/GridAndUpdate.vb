@@ -7,6 +7,7 @@ Namespace Microsoft.Dynamics.SL.Controls
 
     Public Class DSLGrid
         Inherits UserControl
+        Implements System.ComponentModel.ISupportInitialize
 
         Public Event LineGotFocusEvent(ByRef MaintFlg As Short, ByRef RetVal As Short)
         Public Event LineChkEvent(ByRef Action As Short, ByRef MaintFlg As Short, ByRef RetVal As Short)
@@ -26,14 +27,22 @@ Namespace Microsoft.Dynamics.SL.Controls
             AddHandler View.RowValidating, AddressOf OnRowValidating
         End Sub
 
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+
         Public Sub SetSLDBNav(ByVal grid As DSLGrid, ByVal nav As String)
             grid.SLDBNav = nav
         End Sub
 
-        ''' <summary>The controls of the grid's level become its columns.</summary>
+        ''' <summary>The controls of the grid's level (and those without a level in its frame) become its
+        ''' columns; in a frame the grid fills it, as the host's grid view does.</summary>
         Friend Sub Setup(ByVal m As MemArray)
             Memory = m
-            columnsOf = BoundControls.Where(Function(c) c.FindForm() Is FindForm() AndAlso c.Ref IsNot Nothing AndAlso c.LevelNumber = m.Level).OrderBy(Function(c) c.TabIndex).ToList()
+            columnsOf = BoundControls.Where(Function(c) c.FindForm() Is FindForm() AndAlso c.Ref IsNot Nothing AndAlso (c.LevelNumber = m.Level OrElse (c.Level = "" AndAlso c.Parent Is Parent))).OrderBy(Function(c) c.TabIndex).ToList()
+            If Parent IsNot Nothing AndAlso Not TypeOf Parent Is Form Then Dock = DockStyle.Fill : BringToFront()
             View.Columns.Clear()
             For Each c As SLField In columnsOf
                 c.Visible = False
@@ -119,12 +128,18 @@ Namespace Microsoft.Dynamics.SL.Controls
         End Sub
 
         Private Sub OnRowValidating(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
-            If showing OrElse Not lineChanged OrElse Memory Is Nothing Then Return
-            lineChanged = False
+            If Not LineOk() Then e.Cancel = True
+        End Sub
+
+        ''' <summary>Checks a changed line through LineChkEvent, on leaving it or at Save: false when refused (RetVal 32000), and it stays to be mended.</summary>
+        Friend Function LineOk() As Boolean
+            If showing OrElse Not lineChanged OrElse Memory Is Nothing Then Return True
             Dim action As Short = UPDATED, flg As Short = MGetLineStatus(Memory.Handle), ret As Short = 0
             If flg = INSERTED Then action = INSERTED
             RaiseEvent LineChkEvent(action, flg, ret)
-        End Sub
+            lineChanged = (ret = RETURN_CANCEL)
+            Return Not lineChanged
+        End Function
 
         ''' <summary>Deletes the current line; the record goes from the table at the next Save.</summary>
         Friend Function DeleteLine() As Boolean
@@ -178,8 +193,18 @@ Namespace Microsoft.Dynamics.SL.Controls
             MyBase.OnLayout(e)
             If Width < 360 Then Width = 360
             If Height < 30 Then Height = 30
+            If Parent IsNot Nothing AndAlso Right > Parent.ClientSize.Width Then Left = Math.Max(0, Parent.ClientSize.Width - Width)
             BringToFront()
         End Sub
+
+        ''' <summary>The host shows its toolbar whatever the screen sets: Visible = False is not applied.</summary>
+        Public Shadows Property Visible As Boolean
+            Get
+                Return MyBase.Visible
+            End Get
+            Set(ByVal v As Boolean)
+            End Set
+        End Property
 
         Private ReadOnly Property LevelCount As Short
             Get
@@ -204,6 +229,8 @@ Namespace Microsoft.Dynamics.SL.Controls
 
         ''' <summary>Raises UpdateEvent level by level, writes each level, then UpdateEvent(32000) and FinishEvent.</summary>
         Public Function Save() As Boolean
+            If FormGrids().Any(Function(m) Not m.Grid.LineOk()) Then Return False
+            AutoNumber(FindForm())
             Dim n As Short = LevelCount
             For level As Short = 0 To n - 1S
                 Dim ret As Short = 0

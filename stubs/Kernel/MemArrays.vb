@@ -125,13 +125,14 @@ Namespace Solomon.Kernel
         End Sub
 
         ''' <summary>Writes the buffers back into the current row.</summary>
-        Public Sub MUpdate(ByVal handle As Short)
+        Public Function MUpdate(ByVal handle As Short) As Short
             Dim m As MemArray = MemOf(handle)
-            If m.Current < 0 OrElse m.Current >= m.Rows.Count Then Return
+            If m.Current < 0 OrElse m.Current >= m.Rows.Count Then Return 0
             Dim row As MemRow = m.Rows(m.Current)
             m.Store(row)
             If row.Status = NOTCHANGED Then row.Status = UPDATED
-        End Sub
+            Return 0
+        End Function
 
         ''' <summary>Removes the current row; the next one becomes current.</summary>
         Public Function MDelete(ByVal handle As Short, ByRef status As Short) As Short
@@ -145,10 +146,11 @@ Namespace Solomon.Kernel
             Return CShort(MemOf(handle).Current + 1)
         End Function
 
-        Public Sub MSetRow(ByVal handle As Short, ByVal rowNum As Short)
+        Public Function MSetRow(ByVal handle As Short, ByVal rowNum As Short) As Short
             Dim m As MemArray = MemOf(handle)
             m.Load(rowNum - 1)
-        End Sub
+            Return 0
+        End Function
 
         Public Function MGetLineStatus(ByVal handle As Short) As Short
             Dim m As MemArray = MemOf(handle)
@@ -164,15 +166,17 @@ Namespace Solomon.Kernel
         End Function
 
         ''' <summary>Shows the array's rows in its grid.</summary>
-        Public Sub MDisplay(ByVal handle As Short)
+        Public Function MDisplay(ByVal handle As Short) As Short
             Dim m As MemArray = MemOf(handle)
             If m.Grid IsNot Nothing Then m.Grid.ShowRows()
-        End Sub
+            Return 0
+        End Function
 
         ''' <summary>Loads a grid's rows through its SLDBNav procedure and the key fields that it names.</summary>
         Public Sub DetailLoad(ByVal grid As Microsoft.Dynamics.SL.Controls.DSLGrid)
             Dim m As MemArray = grid.Memory
-            If m Is Nothing Then Return
+            ' A grid without an SLDBNav procedure is loaded by the screen's own code.
+            If m Is Nothing OrElse SLSpec.Parse(grid.SLDBNav).Procedure = "" Then Return
             m.Rows.Clear()
             m.Current = -1
             Dim nav As SLSpec = SLSpec.Parse(grid.SLDBNav)

@@ -4,11 +4,13 @@ Namespace Solomon.Kernel
 
     Partial Public Module VBTools
         Public Function MessBox(ByVal text As String, ByVal style As Integer, ByVal title As String) As Integer
-            Return MsgBox(text, CType(style, MsgBoxStyle), title)
+            LastResponse = MsgBox(text, CType(style, MsgBoxStyle), title)
+            Return LastResponse
         End Function
 
         Public Function MessBox(ByVal text As String, ByVal style As MsgBoxStyle, ByVal title As String) As Integer
-            Return MsgBox(text, style, title)
+            LastResponse = MsgBox(text, style, title)
+            Return LastResponse
         End Function
     End Module
 

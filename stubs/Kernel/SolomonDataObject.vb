@@ -106,8 +106,10 @@ Namespace Solomon.Kernel
             Return result
         End Function
 
+        ''' <summary>A field by name; X_Renamed stands for X, as for the columns.</summary>
         Public Function Field(ByVal name As String) As FieldLayout
-            Return Layout.Find(Function(f) String.Equals(f.Name, name, StringComparison.OrdinalIgnoreCase))
+            Return If(Layout.Find(Function(f) String.Equals(f.Name, name, StringComparison.OrdinalIgnoreCase)),
+                      Layout.Find(Function(f) String.Equals(f.Name, name & "_Renamed", StringComparison.OrdinalIgnoreCase)))
         End Function
 
         Public Function FieldAt(ByVal offset As Integer) As FieldLayout
@@ -160,6 +162,9 @@ Namespace Solomon.Kernel
                 Return If(t Is GetType(String), "", Activator.CreateInstance(t))
             End If
             If t Is GetType(String) Then Return CStr(value).TrimEnd()
+            ' Integer dates are day numbers (0: none), as GetSysDate gives them.
+            If t Is GetType(Integer) AndAlso TypeOf value Is Date Then Return If(CDate(value) <= NULLDATE, 0, CInt(CDate(value).ToOADate()))
+            If t Is GetType(Date) AndAlso TypeOf value Is Integer Then Return If(CInt(value) <= 0, NULLDATE, Date.FromOADate(CInt(value)))
             If t Is GetType(Date) Then
                 If TypeOf value Is String AndAlso Trim(CStr(value)) = "" Then Return NULLDATE
                 Return CDate(value)

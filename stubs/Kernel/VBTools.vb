@@ -36,8 +36,12 @@ Namespace Solomon.Kernel
         ''' <summary>The level of the control or grid that the user last entered.</summary>
         Public ActiveLevel As Short
 
+        ''' <summary>Starts a screen: the session values, with the screen's number from its program.</summary>
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)>
         Public Sub ApplInit()
+            bpes = New SessionValues
             Db.LoadSession()
+            If bpes.ScrnNbr = "" Then bpes.ScrnNbr = Reflection.Assembly.GetCallingAssembly().GetName().Name
             Buffers.Clear()
             Cursors.Clear()
             MemArrays.Clear()
@@ -143,6 +147,7 @@ Namespace Solomon.Kernel
         Public Sub ScreenInit()
             For Each f As SLField In BoundControls.ToArray()
                 f.Bind()
+                f.Display() ' the screen starts showing its buffers, so only a user's change is checked
             Next
             For Each b As BufferEntry In Buffers.Values
                 If b.NullBuffer IsNot Nothing AndAlso b.Buffer IsNot Nothing Then b.NullBuffer.CopyClass(b.Buffer)
@@ -176,6 +181,7 @@ Namespace Solomon.Kernel
         Public Sub DispField(ByVal control As Object)
             Dim f As SLField = TryCast(control, SLField)
             If f IsNot Nothing Then f.Display()
+            If f IsNot Nothing AndAlso GridOf(f) IsNot Nothing Then GridOf(f).Grid.RefreshCurrentRow() ' a grid column: its current line
         End Sub
 
         ''' <summary>Records whether a level has unsaved changes (set) or returns it (test).</summary>
