@@ -4,7 +4,7 @@ Imports Xunit
 ''' across the open documents of a national account's customers.</summary>
 Public Class PaymentScreenTests
     ''' <summary>A parent P1 with children C1 and C2, their open invoices, and the setups.</summary>
-    Private Shared Sub StoreAccounts()
+    Friend Shared Sub StoreAccounts()
         For Each t In {"XNASetup", "ARSetup", "GLSetup", "CASetup", "CashAcct", "AcctSub", "XNALog"}
             Sql("DELETE FROM " & t)
         Next
@@ -43,7 +43,7 @@ Public Class PaymentScreenTests
     End Function
 
     ''' <summary>Opens the screen on a new batch for the parent P1.</summary>
-    Private Shared Function NewBatch() As Form
+    Friend Shared Function NewBatch() As Form
         Dim f = OpenScreen("XA18300")
         Press(f, "New")
         Type(f, "cCustId", "P1")

@@ -13,6 +13,8 @@ Public Module Ui
     ''' <summary>The text of every dialog shown, in order; each is answered with the first of Answers, else its first button.</summary>
     Public ReadOnly Dialogs As New List(Of String)
     Public ReadOnly Answers As New Queue(Of String)
+    ''' <summary>What to do on each of the next forms shown modal that are not message boxes, in order.</summary>
+    Public ReadOnly OnModal As New Queue(Of Action(Of Form))
 
     Private Sub Start()
         If host IsNot Nothing Then Return
@@ -37,6 +39,7 @@ Public Module Ui
         Start()
         Dialogs.Clear()
         Answers.Clear()
+        OnModal.Clear()
         Dim failure As Exception = Nothing
         host.Invoke(Sub()
                         Try
@@ -54,6 +57,7 @@ Public Module Ui
 
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If f.Modal AndAlso f.Visible AndAlso Not f.GetType().Name.Contains("MessageBox") AndAlso OnModal.Count > 0 Then OnModal.Dequeue()(f)
             If Not f.Modal OrElse Not f.GetType().Name.Contains("MessageBox") Then Continue For
             Dim texts = AllControls(f).Where(Function(c) Not TypeOf c Is Button).Select(Function(c) c.Text).Where(Function(s) s <> "")
             Dim text As String = String.Join(" ", texts)

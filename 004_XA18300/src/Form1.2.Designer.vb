@@ -113,7 +113,6 @@ Partial Class Form1
         Me.cbImport.TabIndex = 78
         Me.ToolTip1.SetToolTip(Me.cbImport, "Launch search screen that will  display checks that are available for import.")
         Me.cbImport.UseVisualStyleBackColor = True
-        Me.cbImport.Visible = False
         '
         'frmNADetail
         '

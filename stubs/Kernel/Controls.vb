@@ -112,7 +112,14 @@ Namespace Microsoft.Dynamics.SL.Controls
         End Sub
 
         ''' <summary>The value as the control shows it, and as ChkStrg gives it.</summary>
-        Public MustOverride Property Value As String
+        Public Overridable Property Value As String
+            Get
+                Return Editor.Text
+            End Get
+            Set(ByVal v As String)
+                Editor.Text = v
+            End Set
+        End Property
 
         Protected MustOverride Function Format(ByVal v As Object) As String
 
@@ -255,14 +262,6 @@ Namespace Microsoft.Dynamics.SL.Controls
         Public Sub New()
             MyBase.New(New TextBox())
         End Sub
-        Public Overrides Property Value As String
-            Get
-                Return Editor.Text
-            End Get
-            Set(ByVal v As String)
-                Editor.Text = v
-            End Set
-        End Property
         Protected Overrides Function Format(ByVal v As Object) As String
             Return CStr(v).TrimEnd()
         End Function
@@ -274,14 +273,6 @@ Namespace Microsoft.Dynamics.SL.Controls
         Public Sub New()
             MyBase.New(New TextBox() With {.TextAlign = HorizontalAlignment.Right})
         End Sub
-        Public Overrides Property Value As String
-            Get
-                Return Editor.Text
-            End Get
-            Set(ByVal v As String)
-                Editor.Text = v
-            End Set
-        End Property
         Protected Overrides Function Format(ByVal v As Object) As String
             Return CDbl(v).ToString("F" & DecimalPlaces, Globalization.CultureInfo.InvariantCulture)
         End Function
@@ -295,14 +286,6 @@ Namespace Microsoft.Dynamics.SL.Controls
         Public Sub New()
             MyBase.New(New TextBox())
         End Sub
-        Public Overrides Property Value As String
-            Get
-                Return Editor.Text
-            End Get
-            Set(ByVal v As String)
-                Editor.Text = v
-            End Set
-        End Property
         Protected Overrides Function Format(ByVal v As Object) As String
             Dim d As Date = If(TypeOf v Is Integer, Date.FromOADate(CInt(v)), CDate(v)) ' an Integer date: days as GetSysDate gives
             Return If(d <= NULLDATE, "", d.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture))

@@ -2,24 +2,10 @@
 Namespace Microsoft.Dynamics.SL.Controls
 
     Public Class DSLInteger
-        Inherits SLField
+        Inherits DSLFloat
         Public Sub New()
-            MyBase.New(New TextBox() With {.TextAlign = HorizontalAlignment.Right})
+            DecimalPlaces = 0
         End Sub
-        Public Overrides Property Value As String
-            Get
-                Return Editor.Text
-            End Get
-            Set(ByVal v As String)
-                Editor.Text = v
-            End Set
-        End Property
-        Protected Overrides Function Format(ByVal v As Object) As String
-            Return CLng(v).ToString(Globalization.CultureInfo.InvariantCulture)
-        End Function
-        Protected Overrides Function Parse(ByVal v As String) As Object
-            Return If(Trim(v) = "", 0L, Long.Parse(v, Globalization.CultureInfo.InvariantCulture))
-        End Function
     End Class
 
 End Namespace

@@ -165,7 +165,14 @@ Namespace Solomon.Kernel
 
         ''' <summary>Shows one of the screen's other forms, modal or not.</summary>
         Public Sub DispForm(ByVal form As Form, ByVal modal As Boolean)
-            If modal Then form.ShowDialog() Else form.Show()
+            If Not modal Then
+                form.Show()
+                Return
+            End If
+            ' Mono leaves the other forms disabled when a dialog ends by Hide, as the screens' dialogs do.
+            Dim others As List(Of Form) = Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot form AndAlso x.Enabled).ToList()
+            form.ShowDialog()
+            others.ForEach(Sub(x) x.Enabled = True)
         End Sub
 
         Public Sub HideForm(ByVal form As Form)
