@@ -361,3 +361,16 @@ BEGIN
    ORDER BY d.RefNbr;
 END //
 DELIMITER ;
+
+DELIMITER //
+-- 004_XA18300's release, after a fatal error: the AR batch's unreleased documents (DeleteRefNbr) and its
+-- applied lines (XNAApp_DeleteBatch) are removed.
+CREATE OR REPLACE PROCEDURE DeleteRefNbr(IN parm1 VARCHAR(10))
+BEGIN
+  DELETE FROM ARDoc WHERE BatNbr = parm1 AND Rlsed = 0;
+END //
+CREATE OR REPLACE PROCEDURE XNAApp_DeleteBatch(IN parm1 VARCHAR(10))
+BEGIN
+  DELETE FROM ARTran WHERE BatNbr = parm1 AND Rlsed = 0;
+END //
+DELIMITER ;

@@ -79,7 +79,8 @@ CREATE TABLE IF NOT EXISTS ARDoc (
   PRIMARY KEY (CustId, DocType, RefNbr)
 );
 
--- A payment's lines: SiteId and CostType hold the reference and type of the document it pays.
+-- A payment's lines: SiteId and CostType hold the reference and type of the document it pays, CuryTranAmt
+-- the amount applied and CuryUnitPrice the discount taken.
 CREATE TABLE IF NOT EXISTS ARTran (
   `CustId` CHAR(15) NOT NULL DEFAULT '',
   `RefNbr` CHAR(10) NOT NULL DEFAULT '',
@@ -88,6 +89,9 @@ CREATE TABLE IF NOT EXISTS ARTran (
   `SiteId` CHAR(10) NOT NULL DEFAULT '',
   `CostType` CHAR(8) NOT NULL DEFAULT '',
   `Rlsed` SMALLINT NOT NULL DEFAULT 0,
+  `BatNbr` CHAR(10) NOT NULL DEFAULT '',
+  `CuryTranAmt` DOUBLE NOT NULL DEFAULT 0,
+  `CuryUnitPrice` DOUBLE NOT NULL DEFAULT 0,
   PRIMARY KEY (CustId, TranType, RefNbr, LineNbr)
 );
 

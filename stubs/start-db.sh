@@ -17,7 +17,8 @@ if ! mysqladmin --protocol=socket ping >/dev/null 2>&1; then
   for _ in $(seq 60); do mysqladmin --protocol=socket ping >/dev/null 2>&1 && break; sleep 1; done
 fi
 mysql --protocol=socket <<SQL
-CREATE DATABASE IF NOT EXISTS \`$db\`;
+DROP DATABASE IF EXISTS \`$db\`;
+CREATE DATABASE \`$db\`;
 CREATE USER IF NOT EXISTS 'na'@'localhost' IDENTIFIED BY 'na';
 CREATE USER IF NOT EXISTS 'na'@'127.0.0.1' IDENTIFIED BY 'na';
 GRANT ALL ON *.* TO 'na'@'localhost';

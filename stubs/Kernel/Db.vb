@@ -120,6 +120,8 @@ Namespace Solomon.Kernel
             If f Is Nothing Then Return Nothing
             Dim v As Object = buffer.GetField(f.Name)
             If TypeOf v Is Date AndAlso CDate(v) < #1/1/1900# Then v = #1/1/1900#
+            ' A record's string holds its StringSize characters, as the host's fixed-length buffer does.
+            If TypeOf v Is String AndAlso f.StringSize > 0 AndAlso CStr(v).Length > f.StringSize Then v = CStr(v).Substring(0, f.StringSize)
             Return v
         End Function
 

@@ -175,12 +175,12 @@ Namespace Microsoft.Dynamics.SL.Controls
         Public Sub New()
             Dim bar As New FlowLayoutPanel With {.Dock = DockStyle.Fill}
             For Each name As String In {"New", "Save", "Delete", "Cancel", "Close"}
-                Dim b As New Button With {.Text = name, .Name = "tb" & name, .AutoSize = True, .CausesValidation = True}
+                Dim b As New Button With {.Text = name, .Name = "tb" & name, .Size = New Size(60, 23), .CausesValidation = True}
                 AddHandler b.Click, AddressOf OnButton
                 bar.Controls.Add(b)
             Next
             Controls.Add(bar)
-            Size = New Size(360, 30)
+            Size = New Size(345, 30)
         End Sub
 
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
@@ -191,7 +191,7 @@ Namespace Microsoft.Dynamics.SL.Controls
 
         Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
             MyBase.OnLayout(e)
-            If Width < 360 Then Width = 360
+            If Width < 345 Then Width = 345
             If Height < 30 Then Height = 30
             If Parent IsNot Nothing AndAlso Right > Parent.ClientSize.Width Then Left = Math.Max(0, Parent.ClientSize.Width - Width)
             BringToFront()
@@ -227,23 +227,25 @@ Namespace Microsoft.Dynamics.SL.Controls
             End Select
         End Sub
 
-        ''' <summary>Raises UpdateEvent level by level, writes each level, then UpdateEvent(32000) and FinishEvent.</summary>
-        Public Function Save() As Boolean
+        ''' <summary>Raises UpdateEvent level by level, writes each level, then UpdateEvent(32000) and FinishEvent.
+        ''' changedOnly (Edit_Save) leaves out the levels that have no change since they were last written.</summary>
+        Public Function Save(Optional ByVal changedOnly As Boolean = False) As Boolean
             If FormGrids().Any(Function(m) Not m.Grid.LineOk()) Then Return False
             AutoNumber(FindForm())
             Dim n As Short = LevelCount
-            For level As Short = 0 To n - 1S
+            Dim levels = Enumerable.Range(0, n).Select(Function(l) CShort(l)).Where(Function(l) Not changedOnly OrElse TestLevelChg(l) <> NOTCHANGED).ToList()
+            For Each level As Short In levels
                 Dim ret As Short = 0
                 RaiseEvent UpdateEvent(level, 0, level, n - level - 1S, ret)
                 If ret <> 0 Then Return False
                 WriteLevel(level)
+                LevelChanged(level) = NOTCHANGED
             Next
             Dim last As Short = 0
             RaiseEvent UpdateEvent(RETURN_CANCEL, 0, n, 0, last)
-            For level As Short = 0 To n - 1S
+            For Each level As Short In levels
                 Dim ret As Short = 0
                 RaiseEvent FinishEvent(level, 1, ret)
-                LevelChanged(level) = NOTCHANGED
             Next
             DispFields(FindForm(), Nothing, Nothing)
             Return True

@@ -179,12 +179,12 @@ Namespace Solomon.Kernel
             form.Hide()
         End Sub
 
-        ''' <summary>Saves the open screen, as its toolbar's Save does.</summary>
+        ''' <summary>Saves the open screen's changes, as its toolbar's Save does.</summary>
         Public Sub Edit_Save()
             For Each f As Form In Application.OpenForms
                 Dim u As DSLUpdate = f.Controls.Find("Update1", True).OfType(Of DSLUpdate)().FirstOrDefault()
                 If u IsNot Nothing Then
-                    u.Save()
+                    u.Save(True)
                     Return
                 End If
             Next

@@ -115,7 +115,8 @@ Namespace Solomon.Kernel
         End Function
 
         Public Function DParm(ByVal value As Object) As String
-            Return SqlSpace & "'" & CDate(value).ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "'" & SqlSpace
+            Dim d As Date = If(TypeOf value Is Integer, Date.FromOADate(CInt(value)), CDate(value)) ' an Integer date: days as GetSysDate gives
+            Return SqlSpace & "'" & d.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "'" & SqlSpace
         End Function
 
         Public ReadOnly Property NULLDATE As Date
