@@ -81,12 +81,6 @@ Namespace Solomon.Kernel
             Return rows
         End Function
 
-        Public Function Execute(ByVal sqlText As String) As Integer
-            Using cmd = Command(sqlText)
-                Return cmd.ExecuteNonQuery()
-            End Using
-        End Function
-
         ''' <summary>Fills a record from a row: each column goes to the property of its name, or X_Renamed for X.</summary>
         Public Sub Fill(ByVal buffer As SolomonDataObject, ByVal row As Dictionary(Of String, Object))
             If buffer Is Nothing Then Return

@@ -105,16 +105,6 @@ Namespace Solomon.Kernel
             Return MoveTo(m, m.Current + 1, status)
         End Function
 
-        Public Function MPrev(ByVal handle As Short, ByRef status As Short) As Short
-            Dim m As MemArray = MemOf(handle)
-            Return MoveTo(m, m.Current - 1, status)
-        End Function
-
-        Public Function MLast(ByVal handle As Short, ByRef status As Short) As Short
-            Dim m As MemArray = MemOf(handle)
-            Return MoveTo(m, m.Rows.Count - 1, status)
-        End Function
-
         ''' <summary>Adds the buffers as a new row, which becomes the current one.</summary>
         Public Sub MInsert(ByVal handle As Short)
             Dim m As MemArray = MemOf(handle)

@@ -110,10 +110,6 @@ Namespace Solomon.Kernel
             Return SqlSpace & CLng(value).ToString(Globalization.CultureInfo.InvariantCulture) & SqlSpace
         End Function
 
-        Public Function FParm(ByVal value As Object) As String
-            Return SqlSpace & CDbl(value).ToString("R", Globalization.CultureInfo.InvariantCulture) & SqlSpace
-        End Function
-
         Public Function DParm(ByVal value As Object) As String
             Dim d As Date = If(TypeOf value Is Integer, Date.FromOADate(CInt(value)), CDate(value)) ' an Integer date: days as GetSysDate gives
             Return SqlSpace & "'" & d.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "'" & SqlSpace
@@ -131,10 +127,6 @@ Namespace Solomon.Kernel
 
         Public Sub GetSysDate(ByRef value As Date)
             value = Date.Today
-        End Sub
-
-        Public Sub GetSysTime(ByRef value As Date)
-            value = Date.Now
         End Sub
 
         Public Function IS_AppServer() As Short
