@@ -123,14 +123,18 @@ Namespace Microsoft.Dynamics.SL.Controls
 
         Protected MustOverride Function Format(ByVal v As Object) As String
 
+        ''' <summary>The editor's own text: a field's value, or the caption of a check box or option.</summary>
         Public Overrides Property Text As String
             Get
-                Return Value
+                Return Editor.Text
             End Get
             Set(ByVal v As String)
-                Value = v
+                Editor.Text = v
             End Set
         End Property
+
+        ''' <summary>Set while a value is shown, so that showing it is not taken as the user's change.</summary>
+        Protected Displaying As Boolean
 
         ''' <summary>The level number, from "n" or "n,k".</summary>
         Public ReadOnly Property LevelNumber As Short
@@ -302,15 +306,6 @@ Namespace Microsoft.Dynamics.SL.Controls
             MyBase.New(New CheckBox())
             AddHandler CType(Editor, CheckBox).CheckedChanged, Sub() If Not Displaying Then Commit()
         End Sub
-        Private Displaying As Boolean
-        Public Overrides Property Text As String
-            Get
-                Return Editor.Text
-            End Get
-            Set(ByVal v As String)
-                Editor.Text = v
-            End Set
-        End Property
         Public Overrides Property Value As String
             Get
                 Return If(CType(Editor, CheckBox).Checked, "1", "0")
@@ -333,7 +328,6 @@ Namespace Microsoft.Dynamics.SL.Controls
     Public Class DSLOption
         Inherits SLField
         Public Property TrueText As String = ""
-        Private Displaying As Boolean
         Public Sub New()
             MyBase.New(New RadioButton() With {.AutoCheck = True})
             AddHandler CType(Editor, RadioButton).CheckedChanged, Sub() If Not Displaying AndAlso CType(Editor, RadioButton).Checked Then Chosen()
@@ -351,14 +345,6 @@ Namespace Microsoft.Dynamics.SL.Controls
             If owner Is Nothing Then Return
             If owner.Check(TrueText) Then DispFields(FindForm(), Nothing, Nothing) Else owner.Display()
         End Sub
-        Public Overrides Property Text As String
-            Get
-                Return Editor.Text
-            End Get
-            Set(ByVal v As String)
-                Editor.Text = v
-            End Set
-        End Property
         Public Overrides Property Value As String
             Get
                 Return If(CType(Editor, RadioButton).Checked, TrueText, BufferText())
@@ -385,7 +371,6 @@ Namespace Microsoft.Dynamics.SL.Controls
     Public Class DSLCombo
         Inherits SLField
         Private ReadOnly values As New List(Of String)
-        Private Displaying As Boolean
         Public Sub New()
             MyBase.New(New ComboBox() With {.DropDownStyle = ComboBoxStyle.DropDownList})
             AddHandler CType(Editor, ComboBox).SelectedIndexChanged, Sub() If Not Displaying Then Commit()
