@@ -3,7 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
-export SL_SESSION="${SL_SESSION:-Server=127.0.0.1;Port=3306;Database=nationalaccounts;User ID=na;Password=na;SslMode=None|UserId=SYSADMIN;CpnyID=NA10;DBName=nationalaccounts;BaseCuryID=USD}"
+export SL_SESSION="${SL_SESSION:-Server=127.0.0.1;Port=3306;Database=nationalaccounts;User ID=na;Password=na;SslMode=None|UserId=SYSADMIN;CpnyID=NA10;BaseCuryID=USD}"
 dotnet build NationalAccounts.slnx -nologo -v q
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 x=(); xdpyinfo >/dev/null 2>&1 || x=(xvfb-run -a -s "-screen 0 1280x1024x24")

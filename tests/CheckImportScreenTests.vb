@@ -60,6 +60,27 @@ Public Class CheckImportScreenTests
         Assert.Equal({"2", "000112", "C2", "45", "0", "", "250", "O"}, saved(1))
     End Sub
 
+    ''' <summary>Check Nbr is required, and so is a line's Apply To Doc.</summary>
+    <Fact> Public Sub SaveWithABlankRequiredFieldOrColumnNamesItAndWritesNothing()
+        Sql("DELETE FROM XNAImport WHERE NACustID = 'NAT1'")
+        Sql("DELETE FROM XNAImportHdr WHERE NACustID = 'NAT1'")
+        Run(Sub()
+                Dim f = OpenScreen("XA18900")
+                Dialogs.Clear()
+                Type(f, "cPrimaryCustId", "NAT1")
+                Type(f, "cCheckAmt", "250")
+                Press(f, "Save")
+                Assert.StartsWith("Check Nbr is required", Dialogs.Single())
+                Type(f, "cCheckNbr", "CHK9")
+                TypeInCell(f, "Spread1", 0, "cApplyToCustID", "C1", Keys.Tab)
+                TypeInCell(f, "Spread1", 0, "cApplyAmt", "200", Keys.Enter)
+                Press(f, "Save")
+                Assert.StartsWith("Apply To Doc is required", Dialogs.Last())
+            End Sub)
+        Assert.Empty(Rows("SELECT * FROM XNAImportHdr WHERE NACustID = 'NAT1'"))
+        Assert.Empty(Rows(Lines))
+    End Sub
+
     <Fact> Public Sub DeleteOnALineRemovesThatLineAtSave()
         StoreCheck()
         Run(Sub()

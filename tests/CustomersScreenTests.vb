@@ -84,6 +84,25 @@ Public Class CustomersScreenTests
         Assert.Equal({"T2P5", today, "SYSADMIN", today, "SYSADMIN"}, Rows("SELECT PrimaryCustId, CRTD_DateTime, CRTD_User, LUPD_DateTime, LUPD_User FROM XNACustS WHERE SecondaryCustId = 'T2C4'").Single())
     End Sub
 
+    ''' <summary>After Save the blank line is the new line: it shows nothing, and a child typed there is saved as typed.</summary>
+    <Fact> Public Sub AfterSaveTheBlankLineIsNewAndTakesAnotherChild()
+        Seed()
+        Sql("INSERT INTO Customer (CustId, Name, City, State, Phone, StmtCycleId) VALUES ('T2C5', 'Child Five', 'Ely', 'NV', '7755550107', '01')")
+        Run(Sub()
+                Dim f = OpenScreen("XA18100")
+                Type(f, "cPrimaryCustId", "T2P5")
+                TypeInCell(f, "Spread1", 0, "cSecondaryCustId", "T2C4", Keys.Tab)
+                ClickCell(f, "Spread1", 1, "cSecondaryCustId")
+                Press(f, "Save")
+                Dim v = Find(Of DSLGrid)(f, "Spread1").View
+                Assert.Equal("", String.Concat(v.Rows(1).Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value))))
+                TypeInCell(f, "Spread1", 1, "cSecondaryCustId", "T2C5", Keys.Tab)
+                Assert.Equal({"T2C4|Child Four|Elko|NV|7755550106", "T2C5|Child Five|Ely|NV|7755550107"}, Lines(f))
+                Press(f, "Save")
+            End Sub)
+        Assert.Equal({"T2C4", "T2C5"}, Children("T2P5"))
+    End Sub
+
     <Fact> Public Sub SaveWithNoChildLineIsTold()
         Seed()
         Run(Sub()

@@ -22,12 +22,13 @@ Public Class ImportScreenTests
                 e.Close()
 
                 Dim f = PaymentScreenTests.NewBatch()
+                Type(f, "cNARefNbr", "CHK7") ' required: the batch is saved, so numbered, before the import
                 Press(f, "Save")
                 Dim import As Action = Sub() Find(Of Button)(f, "cbImport").PerformClick()
                 ' Cancel first: nothing changes.
                 OnModal.Enqueue(Sub(d) Find(Of Button)(d, "cbCancel").PerformClick())
                 import()
-                Assert.Equal({"", "0.00"}, {Shown(f, "cNARefNbr"), Shown(f, "cOrigDocAmt")})
+                Assert.Equal({"CHK7", "0.00"}, {Shown(f, "cNARefNbr"), Shown(f, "cOrigDocAmt")})
                 OnModal.Enqueue(Sub(d)
                                     Dim v = Find(Of Microsoft.Dynamics.SL.Controls.DSLGrid)(d, "spread2").View
                                     choices = v.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)))).Where(Function(s) s.Trim() <> "").ToArray()

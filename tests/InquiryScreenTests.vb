@@ -65,11 +65,14 @@ Public Class InquiryScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>The search type's Default, C, is chosen at start.</summary>
     <Fact> Public Sub SearchByNACustomerAndCheckListsTheBatchLines()
         SaveBatches()
         Run(Sub()
                 Dim f = OpenScreen("XA18800")
-                Choose(f, "_optSearchType_0")
+                Assert.True(CType(Find(Of DSLOption)(f, "_optSearchType_0").Controls(0), RadioButton).Checked)
+                Refresh(f)
+                Assert.Contains(Dialogs, Function(d) d.Contains("Customer ID and Check Number fields must be filled in."))
                 Type(f, "cCustomer", "I5PARENT")
                 Type(f, "cCheckNbr", "I5CHK1")
                 Refresh(f)

@@ -8,12 +8,12 @@ Public Class ReleaseScreenTests
     End Function
 
     ''' <summary>A new batch for P1 applying amounts to C1's INV001 (grid row 0) and C2's INV002 (row 2), saved to release.</summary>
-    Private Shared Sub Release(ByVal tranType As String, ByVal amounts As String(), Optional ByVal before As Action = Nothing)
+    Private Shared Sub Release(ByVal tranType As String, ByVal amounts As String(), Optional ByVal before As Action(Of Form) = Nothing)
         Run(Sub()
                 Dim f = PaymentScreenTests.NewBatch()
                 If tranType = "NP" Then
                     Type(f, "cNARefNbr", "CHK1")
-                    Type(f, "cOrigDocAmt", "60")
+                    Type(f, "cOrigDocAmt", "65")
                 Else
                     Type(f, "cType_Renamed", tranType)
                     Type(f, "cCMRefNbr", "CM001 | C1")
@@ -21,19 +21,21 @@ Public Class ReleaseScreenTests
                 TypeCell(f, "Spread1", 0, "cCuryApplAmt", amounts(0))
                 TypeCell(f, "Spread1", 2, "cCuryApplAmt", amounts(1))
                 Type(f, "cBatchHandling", "R")
-                If before IsNot Nothing Then before()
+                If before IsNot Nothing Then before(f)
                 Press(f, "Save")
             End Sub)
     End Sub
 
+    ''' <summary>INV002 (21.60, discount balance 0.90) is paid in full, 20.70 with the 0.90 discount: closed at 0.</summary>
     <Fact> Public Sub AnNPBatchReleasesAPaymentPerChildAndTheUnappliedRest()
         PaymentScreenTests.StoreAccounts()
-        Release("NP", {"40", "15"})
+        Sql("UPDATE ARDoc SET OrigDocAmt = 21.6, CuryDocBal = 21.6, CuryDiscBal = 0.9 WHERE RefNbr = 'INV002'")
+        Release("NP", {"40", "20.70"}, Sub(f) TypeCell(f, "Spread1", 2, "cDiscAmt", "0.90"))
         Dim h = Rows("SELECT Status, ARBatNbr FROM XNAHeader WHERE NABatNbr = '000101'").Single()
         Assert.Equal("C", h(0))
-        Assert.Equal({"C1 PA NCHK1 40 0 1", "C2 PA NCHK1 15 0 1", "P1 PA CHK1 5 5 1"}, Lines("SELECT CustId, DocType, RefNbr, OrigDocAmt, CuryDocBal, Rlsed FROM ARDoc WHERE BatNbr = @0 ORDER BY CustId", h(1)))
-        Assert.Equal({"C1 NCHK1 INV001 40", "C2 NCHK1 INV002 15"}, Lines("SELECT CustId, RefNbr, SiteId, CuryTranAmt FROM ARTran WHERE BatNbr = @0 ORDER BY CustId", h(1)))
-        Assert.Equal({"INV001 0 0", "INV002 15 1"}, Lines("SELECT RefNbr, CuryDocBal, OpenDoc FROM ARDoc WHERE RefNbr IN ('INV001', 'INV002') ORDER BY RefNbr"))
+        Assert.Equal({"C1 PA NCHK1 40 0 1", "C2 PA NCHK1 20.7 0 1", "P1 PA CHK1 4.3 4.3 1"}, Lines("SELECT CustId, DocType, RefNbr, OrigDocAmt, CuryDocBal, Rlsed FROM ARDoc WHERE BatNbr = @0 ORDER BY CustId", h(1)))
+        Assert.Equal({"C1 NCHK1 INV001 40", "C2 NCHK1 INV002 20.7"}, Lines("SELECT CustId, RefNbr, SiteId, CuryTranAmt FROM ARTran WHERE BatNbr = @0 ORDER BY CustId", h(1)))
+        Assert.Equal({"INV001 0 0 0", "INV002 0 0 0"}, Lines("SELECT RefNbr, CuryDocBal, CuryDiscBal, OpenDoc FROM ARDoc WHERE RefNbr IN ('INV001', 'INV002') ORDER BY RefNbr"))
         Assert.Equal({"INV001 C NCHK1", "INV002 C NCHK1"}, Lines("SELECT RefNbr, Status, ARRefNbr FROM XNADetail WHERE NABatNbr = '000101' ORDER BY RefNbr"))
         Assert.Equal({"Start creating Payment Application ", "Begin creating Payment Document C1", "End creating Payment Document C1",
                       "Begin creating Payment Document C2", "End creating Payment Document C2", "Begin creating a new Unapplied Payment P1",
@@ -58,7 +60,7 @@ Public Class ReleaseScreenTests
 
     <Fact> Public Sub AnInvoiceThatCanNoLongerBePaidDeletesThePaymentBatch()
         PaymentScreenTests.StoreAccounts()
-        Release("NP", {"40", "20"}, Sub() Sql("UPDATE ARDoc SET OpenDoc = 0 WHERE RefNbr = 'INV002'"))
+        Release("NP", {"40", "20"}, Sub(f) Sql("UPDATE ARDoc SET OpenDoc = 0 WHERE RefNbr = 'INV002'"))
         Assert.Equal({"O "}, Lines("SELECT Status, ARBatNbr FROM XNAHeader WHERE NABatNbr = '000101'"))
         ' C1's payment was saved into the AR batch before C2's invoice was looked for, then deleted with the batch.
         Dim log = Lines("SELECT LogDescr, CustId FROM XNALog WHERE NABatNbr = '000101' ORDER BY LogId")

@@ -43,6 +43,18 @@ Public Class SetupScreenTests
         Assert.Equal({"000001", "00000001", "1010", "01-000"}, Rows("SELECT LastNABatNbr, LastNARefNbr, SSYH1, SSYH2 FROM XNASetup").Single())
     End Sub
 
+    <Fact> Public Sub SaveWithABlankRequiredFieldNamesItAndWritesNothing()
+        StoreSetup()
+        Run(Sub()
+                Dim f = OpenScreen("XA18200")
+                Type(f, "cLastNABatNbr", "000077")
+                Type(f, "cWashAcct", "")
+                Press(f, "Save")
+                Assert.StartsWith("Wash Account is required", Dialogs.Single())
+            End Sub)
+        Assert.Equal({"000010", "1010"}, Rows("SELECT LastNABatNbr, SSYH1 FROM XNASetup").Single())
+    End Sub
+
     <Fact> Public Sub CancelDiscardsTheEdits()
         StoreSetup()
         Run(Sub()

@@ -131,6 +131,32 @@ Public Module Ui
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Types a value into a grid's cell through its editing control, as a user does, then presses a key (Tab, Enter) there.</summary>
+    Public Sub TypeInCell(ByVal form As Form, ByVal grid As String, ByVal row As Integer, ByVal column As String, ByVal value As String, ByVal key As Keys)
+        Dim v As DataGridView = Find(Of DSLGrid)(form, grid).View
+        v.Focus()
+        v.CurrentCell = v.Rows(row).Cells(column)
+        Application.DoEvents()
+        v.BeginEdit(True)
+        v.EditingControl.Text = value
+        PressKey(v.EditingControl, key)
+    End Sub
+
+    ''' <summary>A key pressed in a control, as the keyboard sends it.</summary>
+    Public Sub PressKey(ByVal c As Control, ByVal key As Keys)
+        Dim m As Message = Message.Create(c.Handle, &H100, New IntPtr(key), IntPtr.Zero)
+        c.PreProcessMessage(m)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Clicks a grid's cell.</summary>
+    Public Sub ClickCell(ByVal form As Form, ByVal grid As String, ByVal row As Integer, ByVal column As String)
+        Dim v As DataGridView = Find(Of DSLGrid)(form, grid).View
+        v.Focus()
+        v.CurrentCell = v.Rows(row).Cells(column)
+        Application.DoEvents()
+    End Sub
+
     Private ReadOnly Property ConnectionString As String
         Get
             Dim s As String = Environment.GetEnvironmentVariable("SL_SESSION")

@@ -157,6 +157,7 @@ Namespace Microsoft.Dynamics.SL.Controls
             ' A name that the buffer lacks: the field at the FieldName's byte offset, as the host binds.
             Dim at As String() = FieldName.Split(";"c)
             If Ref IsNot Nothing AndAlso Ref.Entry.Buffer.Field(Ref.FieldName) Is Nothing AndAlso at.Length > 1 AndAlso IsNumeric(at(1)) AndAlso Ref.Entry.Buffer.FieldAt(CInt(Val(at(1)))) IsNot Nothing Then Ref.FieldName = Ref.Entry.Buffer.FieldAt(CInt(Val(at(1)))).Name
+            If TypeOf Me Is DSLMaskedText AndAlso MaxChars > 0 Then CType(Editor, TextBox).MaxLength = MaxChars ' no more than the buffer field holds
         End Sub
 
         Public ReadOnly Property Entry As BufferEntry
@@ -176,6 +177,29 @@ Namespace Microsoft.Dynamics.SL.Controls
             shown = BufferText()
             Value = shown
         End Sub
+
+        ''' <summary>Whether a value shows as blank in this control.</summary>
+        Friend Function IsBlank(ByVal v As Object) As Boolean
+            Return Trim(Format(v)) = ""
+        End Function
+
+        ''' <summary>The field's name as a user reads it: the label on its left, else its heading.</summary>
+        Friend ReadOnly Property Caption As String
+            Get
+                Dim middle As Integer = Top + Height \ 2
+                Dim l As Label = If(Parent Is Nothing, Nothing, Parent.Controls.OfType(Of Label)().Where(Function(x) x.Right <= Left + 8 AndAlso x.Top <= middle AndAlso x.Bottom >= middle).OrderByDescending(Function(x) x.Right).FirstOrDefault())
+                If l IsNot Nothing Then Return l.Text.Replace("&", "").Trim().TrimEnd(":"c)
+                Return If(Heading <> "", Heading, Name)
+            End Get
+        End Property
+
+        ''' <summary>The characters that its buffer field holds (0: no limit).</summary>
+        Friend ReadOnly Property MaxChars As Integer
+            Get
+                If Ref Is Nothing OrElse Ref.Entry.Buffer.Field(Ref.FieldName) Is Nothing Then Return 0
+                Return Ref.Entry.Buffer.Field(Ref.FieldName).StringSize
+            End Get
+        End Property
 
         ''' <summary>Stores a value in the buffer.</summary>
         Friend Sub Store(ByVal v As String)

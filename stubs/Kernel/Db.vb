@@ -9,7 +9,7 @@ Namespace Solomon.Kernel
         Public UserId As String = "SYSADMIN"
         Public CpnyID As String = "NA10"
         Public ScrnNbr As String = ""
-        Public DBName As String = "nationalaccounts"
+        Public DBName As String = ""
         Public BaseCuryID As String = "USD"
         Public CpnyName As String = ""
     End Class
@@ -20,16 +20,16 @@ Namespace Solomon.Kernel
         Private ReadOnly sqlWords As String() = {"SELECT", "INSERT", "UPDATE", "DELETE", "CALL", "SET", "WITH", "REPLACE", "CREATE", "DROP", "ALTER", "TRUNCATE", "SHOW", "BEGIN", "COMMIT", "ROLLBACK"}
 
         Friend Sub LoadSession()
-            Dim setting As String = Environment.GetEnvironmentVariable("SL_SESSION")
-            If String.IsNullOrEmpty(setting) Then Return
-            Dim parts As String() = setting.Split("|"c)
+            Dim parts As String() = If(Environment.GetEnvironmentVariable("SL_SESSION"), "").Split("|"c)
             If parts(0).Trim() <> "" Then ConnectionString = parts(0)
+            ' The database that the screen works in is the connection's: DBName has no key of its own.
+            bpes.DBName = New MySqlConnectionStringBuilder(ConnectionString).Database
             If parts.Length < 2 Then Return
             For Each pair As String In parts(1).Split(";"c)
                 Dim kv As String() = pair.Split(New Char() {"="c}, 2)
                 If kv.Length <> 2 Then Continue For
                 Dim f = GetType(SessionValues).GetField(kv(0).Trim(), Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
-                If f IsNot Nothing Then f.SetValue(bpes, kv(1).Trim())
+                If f IsNot Nothing AndAlso f.Name <> "DBName" Then f.SetValue(bpes, kv(1).Trim())
             Next
         End Sub
 

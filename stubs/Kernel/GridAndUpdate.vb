@@ -18,13 +18,16 @@ Namespace Microsoft.Dynamics.SL.Controls
         Public Memory As MemArray
         Private columnsOf As New List(Of SLField)
         Private showing As Boolean
+        ''' <summary>The line that the user is on, whether it changed since its check took it, and whether its check runs now.</summary>
+        Private lineRow As Integer = -1
         Private lineChanged As Boolean
+        Private checking As Boolean
 
         Public Sub New()
             Controls.Add(View)
             AddHandler View.RowEnter, AddressOf OnRowEnter
             AddHandler View.CellValueChanged, AddressOf OnCellValueChanged
-            AddHandler View.RowValidating, AddressOf OnRowValidating
+            AddHandler View.Leave, AddressOf OnViewLeave
         End Sub
 
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
@@ -42,11 +45,18 @@ Namespace Microsoft.Dynamics.SL.Controls
         Friend Sub Setup(ByVal m As MemArray)
             Memory = m
             columnsOf = BoundControls.Where(Function(c) c.FindForm() Is FindForm() AndAlso c.Ref IsNot Nothing AndAlso (c.LevelNumber = m.Level OrElse (c.Level = "" AndAlso c.Parent Is Parent))).OrderBy(Function(c) c.TabIndex).ToList()
-            If Parent IsNot Nothing AndAlso Not TypeOf Parent Is Form Then Dock = DockStyle.Fill : BringToFront()
+            If Parent IsNot Nothing AndAlso Not TypeOf Parent Is Form Then
+                Dock = DockStyle.Fill
+                BringToFront()
+                For Each b As Button In Parent.Controls.OfType(Of Button)().ToArray() ' the frame's buttons show above the grid
+                    b.BringToFront()
+                Next
+            End If
             View.Columns.Clear()
             For Each c As SLField In columnsOf
                 c.Visible = False
                 View.Columns.Add(c.Name, If(c.Heading <> "", c.Heading, c.Name))
+                If c.MaxChars > 0 Then CType(View.Columns(c.Name), DataGridViewTextBoxColumn).MaxInputLength = c.MaxChars
             Next
             ShowRows()
         End Sub
@@ -61,15 +71,25 @@ Namespace Microsoft.Dynamics.SL.Controls
         Friend Sub ShowRows()
             If Memory Is Nothing Then Return
             showing = True
-            Dim keep As Integer = Memory.Current
+            Dim keep As Integer = Memory.Current, column As Integer = If(View.CurrentCell Is Nothing, 0, View.CurrentCell.ColumnIndex)
             View.Rows.Clear()
             For i As Integer = 0 To Memory.Rows.Count - 1
                 Memory.Load(i)
                 View.Rows.Add(columnsOf.Select(Function(c) CObj(c.BufferText())).ToArray())
             Next
             View.Rows.Add()
-            If keep >= 0 AndAlso keep < Memory.Rows.Count Then Memory.Load(keep) Else Memory.Current = keep
+            If keep >= 0 Then Memory.Load(keep) Else Memory.Current = keep
+            If keep >= 0 AndAlso keep < View.Rows.Count AndAlso column < View.Columns.Count Then View.CurrentCell = View.Rows(keep).Cells(column) ' the user stays on the line
+            lineRow = -1
+            lineChanged = False
             showing = False
+        End Sub
+
+        ''' <summary>The blank new line's start: each column takes its default.</summary>
+        Friend Sub ApplyDefaults()
+            For Each c In columnsOf
+                c.ApplyDefault()
+            Next
         End Sub
 
         Friend Sub RefreshCurrentRow()
@@ -81,31 +101,49 @@ Namespace Microsoft.Dynamics.SL.Controls
             showing = False
         End Sub
 
+        ''' <summary>Entering another line first checks the line left; refused, the user is put back on it.</summary>
         Private Sub OnRowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
             If showing OrElse Memory Is Nothing Then Return
             ActiveLevel = Level
-            Dim flg As Short = NEWROW, ret As Short = 0
-            lineChanged = False
-            If e.RowIndex < Memory.Rows.Count Then
-                Memory.Load(e.RowIndex)
-                flg = Memory.Rows(e.RowIndex).Status
-            Else
-                Memory.Current = e.RowIndex
-                For Each b In Memory.Buffers
-                    Dim entry = Buffers.Values.FirstOrDefault(Function(x) x.Buffer Is b)
-                    If entry IsNot Nothing AndAlso entry.NullBuffer IsNot Nothing Then b.CopyClass(entry.NullBuffer)
-                Next
-                For Each c In columnsOf
-                    c.ApplyDefault()
-                Next
+            If e.RowIndex = lineRow Then Return ' a move within the line
+            If Not LineOk() Then
+                Dim back As Integer = lineRow, column As Integer = Math.Max(0, e.ColumnIndex)
+                BeginInvoke(New MethodInvoker(Sub() If back < View.Rows.Count Then View.CurrentCell = View.Rows(back).Cells(column)))
+                Return
             End If
+            lineRow = e.RowIndex
+            lineChanged = False
+            Dim flg As Short = NEWROW, ret As Short = 0
+            Memory.Load(e.RowIndex) ' past the last line: the new line
+            If e.RowIndex < Memory.Rows.Count Then flg = Memory.Rows(e.RowIndex).Status
             RaiseEvent LineGotFocusEvent(flg, ret)
+        End Sub
+
+        ''' <summary>Leaving the grid checks the line left, once the focus has gone: to the record toolbar, whose
+        ''' Save checks it, or elsewhere; refused, the focus comes back to it.</summary>
+        Private Sub OnViewLeave(ByVal sender As Object, ByVal e As EventArgs)
+            If checking OrElse Not IsHandleCreated Then Return
+            BeginInvoke(New MethodInvoker(Sub()
+                                              Dim f As Form = FindForm()
+                                              If f Is Nothing OrElse Not f.Visible OrElse ContainsFocus Then Return
+                                              Dim a As Control = f.ActiveControl
+                                              While a IsNot Nothing AndAlso a IsNot Me AndAlso Not TypeOf a Is DSLUpdate
+                                                  a = a.Parent
+                                              End While
+                                              If a Is Nothing AndAlso Not LineOk() Then View.Focus()
+                                          End Sub))
         End Sub
 
         ''' <summary>A cell's new value goes through its control's check; refused, the old value is back.</summary>
         Private Sub OnCellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
             If showing OrElse Memory Is Nothing OrElse e.RowIndex < 0 Then Return
-            If Memory.Current <> e.RowIndex Then OnRowEnter(sender, e)
+            If lineRow <> e.RowIndex Then OnRowEnter(sender, e)
+            If lineRow <> e.RowIndex Then ' the line left was refused: the value is not taken
+                showing = True
+                View.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Nothing
+                showing = False
+                Return
+            End If
             Dim c As SLField = columnsOf(e.ColumnIndex)
             Dim v As Object = View.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If c.Check(If(v Is Nothing, "", CStr(v))) Then
@@ -127,16 +165,18 @@ Namespace Microsoft.Dynamics.SL.Controls
             RefreshCurrentRow()
         End Sub
 
-        Private Sub OnRowValidating(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
-            If Not LineOk() Then e.Cancel = True
-        End Sub
-
         ''' <summary>Checks a changed line through LineChkEvent, on leaving it or at Save: false when refused (RetVal 32000), and it stays to be mended.</summary>
         Friend Function LineOk() As Boolean
-            If showing OrElse Not lineChanged OrElse Memory Is Nothing Then Return True
+            If showing OrElse checking OrElse Not lineChanged OrElse Memory Is Nothing Then Return True
+            If Memory.Current <> lineRow Then Memory.Load(lineRow)
             Dim action As Short = UPDATED, flg As Short = MGetLineStatus(Memory.Handle), ret As Short = 0
             If flg = INSERTED Then action = INSERTED
-            RaiseEvent LineChkEvent(action, flg, ret)
+            checking = True
+            Try
+                RaiseEvent LineChkEvent(action, flg, ret)
+            Finally
+                checking = False
+            End Try
             lineChanged = (ret = RETURN_CANCEL)
             Return Not lineChanged
         End Function
@@ -230,10 +270,14 @@ Namespace Microsoft.Dynamics.SL.Controls
         ''' <summary>Raises UpdateEvent level by level, writes each level, then UpdateEvent(32000) and FinishEvent.
         ''' changedOnly (Edit_Save) leaves out the levels that have no change since they were last written.</summary>
         Public Function Save(Optional ByVal changedOnly As Boolean = False) As Boolean
+            For Each m As MemArray In FormGrids()
+                m.Grid.View.EndEdit() ' a cell being typed in is taken first
+            Next
             If FormGrids().Any(Function(m) Not m.Grid.LineOk()) Then Return False
-            AutoNumber(FindForm())
             Dim n As Short = LevelCount
             Dim levels = Enumerable.Range(0, n).Select(Function(l) CShort(l)).Where(Function(l) Not changedOnly OrElse TestLevelChg(l) <> NOTCHANGED).ToList()
+            If Not RequiredFilled(levels) Then Return False
+            AutoNumber(FindForm())
             For Each level As Short In levels
                 Dim ret As Short = 0
                 RaiseEvent UpdateEvent(level, 0, level, n - level - 1S, ret)
@@ -248,6 +292,26 @@ Namespace Microsoft.Dynamics.SL.Controls
                 RaiseEvent FinishEvent(level, 1, ret)
             Next
             DispFields(FindForm(), Nothing, Nothing)
+            Return True
+        End Function
+
+        ''' <summary>A required field (Blankerr) of a level that Save writes may not be blank, nor a grid line's required column:
+        ''' the first blank one is named in a message.</summary>
+        Private Function RequiredFilled(ByVal levels As List(Of Short)) As Boolean
+            For Each level As Short In levels.Where(Function(l) TableOf(l) <> "")
+                Dim required = ControlsOf(FindForm()).Where(Function(c) c.Blankerr AndAlso c.Enabled AndAlso c.Ref IsNot Nothing AndAlso c.Entry.Level = level).ToList()
+                Dim grid As MemArray = FormGrids().FirstOrDefault(Function(m) m.Level = level)
+                Dim blank As SLField = Nothing
+                If grid Is Nothing Then
+                    blank = required.FirstOrDefault(Function(c) c.IsBlank(c.Ref.Value()))
+                Else
+                    blank = required.FirstOrDefault(Function(c) grid.Rows.Any(Function(r) c.IsBlank(r.Values(Array.IndexOf(grid.Buffers, c.Entry.Buffer)).GetField(c.Ref.FieldName))))
+                End If
+                If blank IsNot Nothing Then
+                    MessBox(If(grid IsNot Nothing AndAlso blank.Heading <> "", blank.Heading, blank.Caption) & " is required: enter a value before saving.", MsgBoxStyle.Exclamation, "System Message")
+                    Return False
+                End If
+            Next
             Return True
         End Function
 

@@ -18,10 +18,18 @@ Namespace Solomon.Kernel
         Public LineNbrOffset As Integer = -1
         Public SortKeys As New List(Of KeyValuePair(Of FieldLayout, Boolean))
 
-        ''' <summary>Copies the current row into the live buffers.</summary>
+        ''' <summary>Copies the current row into the live buffers; past the last row, the new line: the null buffers and the columns' defaults.</summary>
         Public Sub Load(ByVal index As Integer)
             Current = index
-            If index < 0 OrElse index >= Rows.Count Then Return
+            If index < 0 Then Return
+            If index >= Rows.Count Then
+                For Each b In Buffers
+                    Dim entry = VBTools.Buffers.Values.FirstOrDefault(Function(x) x.Buffer Is b)
+                    If b IsNot Nothing AndAlso entry IsNot Nothing AndAlso entry.NullBuffer IsNot Nothing Then b.CopyClass(entry.NullBuffer)
+                Next
+                If Grid IsNot Nothing Then Grid.ApplyDefaults()
+                Return
+            End If
             For i As Integer = 0 To Buffers.Length - 1
                 If Buffers(i) IsNot Nothing Then Buffers(i).CopyClass(Rows(index).Values(i))
             Next

@@ -136,14 +136,20 @@ Namespace Solomon.Kernel
         Public Sub SendMessage_to_SWim(ByVal hWnd As Integer, ByVal msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
         End Sub
 
-        ''' <summary>Binds each created control to its buffer by its FieldName.</summary>
+        ''' <summary>Binds each created control to its buffer by its FieldName; the fields then hold their
+        ''' defaults, as for a new record.</summary>
         Public Sub ScreenInit()
             For Each f As SLField In BoundControls.ToArray()
                 f.Bind()
-                f.Display() ' the screen starts showing its buffers, so only a user's change is checked
             Next
             For Each b As BufferEntry In Buffers.Values
                 If b.NullBuffer IsNot Nothing AndAlso b.Buffer IsNot Nothing Then b.NullBuffer.CopyClass(b.Buffer)
+            Next
+            For Each f As SLField In BoundControls.ToArray()
+                f.ApplyDefault()
+            Next
+            For Each f As SLField In BoundControls.ToArray()
+                f.Display() ' the screen starts showing its buffers, so only a user's change is checked
             Next
         End Sub
 
