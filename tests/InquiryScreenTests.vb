@@ -71,6 +71,7 @@ Public Class InquiryScreenTests
         Run(Sub()
                 Dim f = OpenScreen("XA18800")
                 Assert.True(CType(Find(Of DSLOption)(f, "_optSearchType_0").Controls(0), RadioButton).Checked)
+                Assert.False(Find(Of Control)(f, "cInvcNbr").Enabled OrElse Find(Of Control)(f, "cCheckNbr2").Enabled)
                 Refresh(f)
                 Assert.Contains(Dialogs, Function(d) d.Contains("Customer ID and Check Number fields must be filled in."))
                 Type(f, "cCustomer", "I5PARENT")

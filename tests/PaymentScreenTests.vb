@@ -9,7 +9,7 @@ Public Class PaymentScreenTests
             Sql("DELETE FROM " & t)
         Next
         For Each t In {"Customer", "ARDoc", "ARTran", "XNAHeader"}
-            Sql("DELETE FROM " & t & " WHERE CustId IN ('P1', 'C1', 'C2')")
+            Sql("DELETE FROM " & t & " WHERE CustId IN ('P1', 'C1', 'C2', 'C2NORTH')")
         Next
         Sql("DELETE FROM XNACustP WHERE PrimaryCustId = 'P1'")
         Sql("DELETE FROM XNACustS WHERE PrimaryCustId = 'P1'")
@@ -176,19 +176,22 @@ Public Class PaymentScreenTests
 
     <Fact> Public Sub ASourceDocumentSetsTheAmountFromItsOpenBalance()
         StoreAccounts()
-        Sql("INSERT INTO ARDoc (CpnyID, CustId, DocType, RefNbr, CuryDocBal, Rlsed, OpenDoc) VALUES ('NA10', 'C2', 'PA', 'PAY1', 12, 1, 1)")
+        Sql("INSERT INTO ARDoc (CpnyID, CustId, DocType, RefNbr, CuryDocBal, Rlsed, OpenDoc) VALUES ('NA10', 'C2', 'PA', 'PAY1', 12, 1, 1), ('NA10', 'C2NORTH', 'CM', 'CM002', 8, 1, 1)")
         Run(Sub()
                 Dim f = NewBatch()
-                Type(f, "cType_Renamed", "CM")
-                Type(f, "cCMRefNbr", "CM001 | C1")
-                Assert.Equal({"CM001", "35.00", "35.00"}, {Shown(f, "cCMRefNbr"), Shown(f, "cOrigDocAmt"), Shown(f, "cUnappliedAmt")})
-                Assert.Equal("From Customer: C1", Find(Of Label)(f, "lFromCust").Text)
-                Assert.False(Find(Of Control)(f, "cCashAcct").Visible)
                 Type(f, "cType_Renamed", "PA")
                 Type(f, "cCMRefNbr", "PAY1 | C2")
                 Assert.Equal({"PAY1", "12.00"}, {Shown(f, "cCMRefNbr"), Shown(f, "cOrigDocAmt")})
                 Assert.Equal("From Customer: C2", Find(Of Label)(f, "lFromCust").Text)
+                Type(f, "cType_Renamed", "CM")
+                Type(f, "cCMRefNbr", "CM002 | C2NORTH")
+                Assert.Equal({"CM002", "8.00", "8.00"}, {Shown(f, "cCMRefNbr"), Shown(f, "cOrigDocAmt"), Shown(f, "cUnappliedAmt")})
+                Assert.Equal("From Customer: C2NORTH", Find(Of Label)(f, "lFromCust").Text)
+                Assert.False(Find(Of Control)(f, "cCashAcct").Visible)
+                TypeCell(f, "Spread1", 0, "cCuryApplAmt", "3.40")
+                Press(f, "Save")
             End Sub)
+        Assert.Equal({"CM002", "C2NORTH"}, Rows("SELECT RefNbrToApply, SrcDocCustID FROM XNAHeader WHERE NABatNbr = '000101'").Single())
     End Sub
 
     <Fact> Public Sub AppliedAmountsAreCheckedAndTheTotalsFollow()

@@ -105,10 +105,12 @@ Public Module Ui
         Return CType(form.Controls.Find(name, True).Single(), T)
     End Function
 
-    ''' <summary>Types a value into a field and leaves it.</summary>
+    ''' <summary>Types a value into a field and leaves it: an enabled field only, and no more characters than its box takes.</summary>
     Public Sub Type(ByVal form As Form, ByVal name As String, ByVal value As String)
         Dim f As SLField = Find(Of SLField)(form, name)
-        f.Value = value
+        Xunit.Assert.True(f.Enabled, name & " is disabled")
+        Dim box = TryCast(f.Controls(0), TextBox)
+        f.Value = If(box IsNot Nothing AndAlso value.Length > box.MaxLength, value.Substring(0, box.MaxLength), value)
         form.ValidateChildren()
         Application.DoEvents()
     End Sub

@@ -157,7 +157,7 @@ Namespace Microsoft.Dynamics.SL.Controls
             ' A name that the buffer lacks: the field at the FieldName's byte offset, as the host binds.
             Dim at As String() = FieldName.Split(";"c)
             If Ref IsNot Nothing AndAlso Ref.Entry.Buffer.Field(Ref.FieldName) Is Nothing AndAlso at.Length > 1 AndAlso IsNumeric(at(1)) AndAlso Ref.Entry.Buffer.FieldAt(CInt(Val(at(1)))) IsNot Nothing Then Ref.FieldName = Ref.Entry.Buffer.FieldAt(CInt(Val(at(1)))).Name
-            If TypeOf Me Is DSLMaskedText AndAlso MaxChars > 0 Then CType(Editor, TextBox).MaxLength = MaxChars ' no more than the buffer field holds
+            If TypeOf Me Is DSLMaskedText AndAlso MaxChars > 0 Then CType(Editor, TextBox).MaxLength = MaxChars ' no more than its mask holds
         End Sub
 
         Public ReadOnly Property Entry As BufferEntry
@@ -193,11 +193,10 @@ Namespace Microsoft.Dynamics.SL.Controls
             End Get
         End Property
 
-        ''' <summary>The characters that its buffer field holds (0: no limit).</summary>
+        ''' <summary>The characters that its mask holds, its TextLength where set (0: no limit).</summary>
         Friend ReadOnly Property MaxChars As Integer
             Get
-                If Ref Is Nothing OrElse Ref.Entry.Buffer.Field(Ref.FieldName) Is Nothing Then Return 0
-                Return Ref.Entry.Buffer.Field(Ref.FieldName).StringSize
+                Return If(TextLength > 0, TextLength, Len(Mask))
             End Get
         End Property
 

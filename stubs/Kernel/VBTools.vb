@@ -151,6 +151,9 @@ Namespace Solomon.Kernel
             For Each f As SLField In BoundControls.ToArray()
                 f.Display() ' the screen starts showing its buffers, so only a user's change is checked
             Next
+            For Each o As DSLOption In BoundControls.OfType(Of DSLOption)().Where(Function(x) x.Ref IsNot Nothing AndAlso x.[Default] <> "").ToArray()
+                If o.Check(o.BufferText()) Then DispFields(o.FindForm(), Nothing, Nothing) ' the option its Default chooses is checked as a user's choice of it
+            Next
         End Sub
 
         Public Sub ScreenExit(ByVal a As String, ByVal b As String)
