@@ -103,7 +103,7 @@ Public Class CustomersScreenTests
         Assert.Equal({"T2C4", "T2C5"}, Children("T2P5"))
     End Sub
 
-    <Fact> Public Sub SaveWithNoChildLineIsTold()
+    <Fact> Public Sub SaveWithNoChildLineIsToldAndRefused()
         Seed()
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
@@ -112,6 +112,7 @@ Public Class CustomersScreenTests
                 Assert.Contains("You must have a child Customer ID selected in order to Save!", Dialogs)
             End Sub)
         Assert.Empty(Children("T2P5"))
+        Assert.Empty(Rows("SELECT * FROM XNACustP WHERE PrimaryCustId = 'T2P5'"))
     End Sub
 
     ''' <summary>The screen has no control for the finance-charge flag (a customised screen would add

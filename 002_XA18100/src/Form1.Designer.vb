@@ -175,7 +175,7 @@ Partial Class Form1
         '
         Me.cPhone.Default = ""
         Me.cPhone.Enabled = False
-        Me.cPhone.FieldClass = Microsoft.Dynamics.SL.Controls.TextFieldClassConstants.fcSTATE
+        Me.cPhone.FieldClass = Microsoft.Dynamics.SL.Controls.TextFieldClassConstants.fcPHONE
         Me.cPhone.FieldName = """bcustomer.phone""; 0; 0; 0"
         Me.cPhone.Heading = "Phone"
         Me.cPhone.Level = "1"

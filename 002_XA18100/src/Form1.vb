@@ -165,6 +165,7 @@ Partial Friend Class Form1
                 Loop
             Else
                 Call VBTools.MessBox("You must have a child Customer ID selected in order to Save!", vbOKOnly, "Relationship Error")
+                RetVal = 32000 ' Cancel: the parent is not saved without a child.
             End If
             Call VBTools.MSetRow(iMemOrdDet, iCurrRowNum)
             Call VBTools.MDisplay(iMemOrdDet)

@@ -15,6 +15,7 @@ Namespace Microsoft.Dynamics.SL.Controls
         Subacct
         Period_Id
         Account_Id
+        fcPHONE
     End Enum
 
     ''' <summary>A FieldName, PV, Default or SLDBNav string: a procedure or value and the buffer fields that it names.</summary>

@@ -278,15 +278,25 @@ Namespace Microsoft.Dynamics.SL.Controls
             Dim levels = Enumerable.Range(0, n).Select(Function(l) CShort(l)).Where(Function(l) Not changedOnly OrElse TestLevelChg(l) <> NOTCHANGED).ToList()
             If Not RequiredFilled(levels) Then Return False
             AutoNumber(FindForm())
+            ' The update is one transaction: a level that refuses (or fails) undoes what the levels before it wrote.
+            Dim done As Boolean = False
+            Db.Command("BEGIN").ExecuteNonQuery()
+            Try
+                For Each level As Short In levels
+                    Dim ret As Short = 0
+                    RaiseEvent UpdateEvent(level, 0, level, n - level - 1S, ret)
+                    If ret <> 0 Then Return False
+                    WriteLevel(level)
+                Next
+                Dim last As Short = 0
+                RaiseEvent UpdateEvent(RETURN_CANCEL, 0, n, 0, last)
+                done = True
+            Finally
+                Db.Command(If(done, "COMMIT", "ROLLBACK")).ExecuteNonQuery()
+            End Try
             For Each level As Short In levels
-                Dim ret As Short = 0
-                RaiseEvent UpdateEvent(level, 0, level, n - level - 1S, ret)
-                If ret <> 0 Then Return False
-                WriteLevel(level)
                 LevelChanged(level) = NOTCHANGED
             Next
-            Dim last As Short = 0
-            RaiseEvent UpdateEvent(RETURN_CANCEL, 0, n, 0, last)
             For Each level As Short In levels
                 Dim ret As Short = 0
                 RaiseEvent FinishEvent(level, 1, ret)
