@@ -181,7 +181,7 @@ Public Class PaymentScreenTests
                 Dim f = NewBatch()
                 Type(f, "cType_Renamed", "PA")
                 Type(f, "cCMRefNbr", "PAY1 | C2")
-                Assert.Equal({"PAY1", "12.00"}, {Shown(f, "cCMRefNbr"), Shown(f, "cOrigDocAmt")})
+                Assert.Equal({"PAY1", "12.00", "PAPAY1"}, {Shown(f, "cCMRefNbr"), Shown(f, "cOrigDocAmt"), Shown(f, "cNARefNbr")})
                 Assert.Equal("From Customer: C2", Find(Of Label)(f, "lFromCust").Text)
                 Type(f, "cType_Renamed", "CM")
                 Type(f, "cCMRefNbr", "CM002 | C2NORTH")
@@ -191,7 +191,7 @@ Public Class PaymentScreenTests
                 TypeCell(f, "Spread1", 0, "cCuryApplAmt", "3.40")
                 Press(f, "Save")
             End Sub)
-        Assert.Equal({"CM002", "C2NORTH"}, Rows("SELECT RefNbrToApply, SrcDocCustID FROM XNAHeader WHERE NABatNbr = '000101'").Single())
+        Assert.Equal({"CM002", "C2NORTH", "CMCM002"}, Rows("SELECT RefNbrToApply, SrcDocCustID, RefNbr FROM XNAHeader WHERE NABatNbr = '000101'").Single())
     End Sub
 
     <Fact> Public Sub AppliedAmountsAreCheckedAndTheTotalsFollow()
@@ -233,6 +233,11 @@ Public Class PaymentScreenTests
                 Click(f, "cbMstrApply")
                 Assert.Equal({"40.00", "10.00", "0.00"}, Column(f, "cCuryApplAmt"))
                 Assert.Equal({"50.00", "10.00"}, {Shown(f, "CApplyTotal"), Shown(f, "cUnappliedAmt")})
+                ' A filter amount used up by the first line leaves the next ones as they were.
+                Click(f, "Button2")
+                Type(f, "cApplyAmtFilter", "40")
+                Click(f, "cbMstrApply")
+                Assert.Equal({"40.00", "0.00", "0.00"}, Column(f, "cCuryApplAmt"))
             End Sub)
     End Sub
 

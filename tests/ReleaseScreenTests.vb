@@ -8,7 +8,7 @@ Public Class ReleaseScreenTests
     End Function
 
     ''' <summary>A new batch for P1 applying amounts to C1's INV001 (grid row 0) and C2's INV002 (row 2), saved to release.</summary>
-    Private Shared Sub Release(ByVal tranType As String, ByVal amounts As String(), Optional ByVal before As Action(Of Form) = Nothing)
+    Private Shared Sub Release(ByVal tranType As String, ByVal amounts As String(), Optional ByVal before As Action(Of Form) = Nothing, Optional ByVal after As Action(Of Form) = Nothing)
         Run(Sub()
                 Dim f = PaymentScreenTests.NewBatch()
                 If tranType = "NP" Then
@@ -23,6 +23,7 @@ Public Class ReleaseScreenTests
                 Type(f, "cBatchHandling", "R")
                 If before IsNot Nothing Then before(f)
                 Press(f, "Save")
+                If after IsNot Nothing Then after(f)
             End Sub)
     End Sub
 
@@ -60,7 +61,12 @@ Public Class ReleaseScreenTests
 
     <Fact> Public Sub AnInvoiceThatCanNoLongerBePaidDeletesThePaymentBatch()
         PaymentScreenTests.StoreAccounts()
-        Release("NP", {"40", "20"}, Sub(f) Sql("UPDATE ARDoc SET OpenDoc = 0 WHERE RefNbr = 'INV002'"))
+        Release("NP", {"40", "20"}, Sub(f) Sql("UPDATE ARDoc SET OpenDoc = 0 WHERE RefNbr = 'INV002'"),
+                Sub(f)
+                    ' The unpaid line is not marked closed with a payment reference.
+                    Dim line = Find(Of Microsoft.Dynamics.SL.Controls.DSLGrid)(f, "Spread1").Memory.Rows.Select(Function(r) r.Values(0)).Single(Function(b) CStr(b.GetField("RefNbr")).Trim() = "INV002")
+                    Assert.Equal({"", ""}, {CStr(line.GetField("Status")).Trim(), CStr(line.GetField("ARRefNbr")).Trim()})
+                End Sub)
         Assert.Equal({"O "}, Lines("SELECT Status, ARBatNbr FROM XNAHeader WHERE NABatNbr = '000101'"))
         ' C1's payment was saved into the AR batch before C2's invoice was looked for, then deleted with the batch.
         Dim log = Lines("SELECT LogDescr, CustId FROM XNALog WHERE NABatNbr = '000101' ORDER BY LogId")

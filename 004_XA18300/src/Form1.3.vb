@@ -139,7 +139,7 @@ ErrorHandler:
         If InStr(Err.Description, "Solomon") <> 0 Then
             codestate = Err.Number - vbObjectError
         Else
-            If (Err.Number - vbObjectError > 0) Then
+            If (Err.Number < 0 And Err.Number - vbObjectError > 0) Then
                 codestate = Err.Number - vbObjectError
             Else
                 codestate = Err.Number
@@ -359,7 +359,7 @@ ErrorHandler:
         If InStr(Err.Description, "Solomon") <> 0 Then
             codestate = Err.Number - vbObjectError
         Else
-            If (Err.Number - vbObjectError > 0) Then
+            If (Err.Number < 0 And Err.Number - vbObjectError > 0) Then
                 codestate = Err.Number - vbObjectError
             Else
                 codestate = Err.Number

@@ -253,9 +253,10 @@ Partial Friend Class Form1
             ' part.
             ChkStrg = RefNbr
 
+            ' The batch reference is the type and the (cut) number, e.g. "CM" and "CM002" give "CMCM002".
             ' cNARefNbr is enabled only for the write and is left disabled afterwards.
             Call SetProps(Me, cNARefNbr, cNARefNbr, "Enabled", True)
-            serr1 = SetObjectValue(cNARefNbr, RTrim(ChkStrg))
+            serr1 = SetObjectValue(cNARefNbr, RTrim(CustLine))
             Call SetProps(Me, cNARefNbr, cNARefNbr, "Enabled", False)
         End If
     End Sub
@@ -366,8 +367,8 @@ Partial Friend Class Form1
         bXDetail.NewDocBal = FPSub(bXDetail.CuryDocBal, bXDetail.TotApply, -32768)
         DispFields(Me, PNULL, PNULL)
 
-        ' The value is kept; this only warns when the header date is later than the invoice date.
-        If Val(ChkStrg) > 0 And DateCmp(bXNAHeader.DocDate, bXDetail.DocDate) > 0 Then
+        ' The value is kept; this only warns when the header date is later than the discount date.
+        If Val(ChkStrg) > 0 And DateCmp(bXNAHeader.DocDate, bXDetail.DiscDate) > 0 Then
             Mess(12338)
         End If
     End Sub

@@ -69,6 +69,8 @@ Partial Friend Class Form1
                             End If
                             ARMemo.Quit()
                             ARMemo.Dispose()
+                            ' The memo is gone: later errors are the payment stage's.
+                            On Error GoTo Update1_Finish_Err
 
                             'Part 2 - Create Payment Application
                             sql(c1, "UPDATE XNAHeader SET Status = 'P' WHERE NABatNbr = " & SParm(bXNAHeader.NABatNbr))
@@ -127,6 +129,8 @@ Partial Friend Class Form1
                                     InsertXNALog("Invoice could not be paid: " & Trim(bXDetail.RefNbr), ARPayment.Controls.Item("cCustID").Value, ARPayment.Controls.Item("cBatNbr").Value, ARPayment.Controls.Item("cRefNbr").Value, "0803000")
 
                                     bError = True
+                                    ' The unpaid row is left as it was, not marked closed.
+                                    Exit Do
                                 End If
                                 bNewCust = False
 
@@ -258,11 +262,11 @@ Update1_Finish_Err:
         Dim iError As Integer
         ' Object-model errors carry vbObjectError in their number, so it is subtracted to get the
         ' small code. For example, -2147219456 minus vbObjectError (-2147221504) gives 2048. Other
-        ' errors keep their raw number unless the subtraction comes out positive.
+        ' errors keep their raw number.
         If InStr(Err.Description, "Solomon") <> 0 Then
             iError = Err.Number - vbObjectError
         Else
-            If Err.Number - vbObjectError > 0 Then
+            If Err.Number < 0 And Err.Number - vbObjectError > 0 Then
                 iError = Err.Number - vbObjectError
             Else
                 iError = Err.Number
@@ -350,7 +354,7 @@ Update1_Finish_Err3:
         If InStr(Err.Description, "Solomon") <> 0 Then
             iError = Err.Number - vbObjectError
         Else
-            If Err.Number - vbObjectError > 0 Then
+            If Err.Number < 0 And Err.Number - vbObjectError > 0 Then
                 iError = Err.Number - vbObjectError
             Else
                 iError = Err.Number
@@ -414,7 +418,7 @@ Update1_Finish_Err3:
                 CleanUpMemo("STARTUP")
             Case Else
                 Status(-4, 0, "Finish Event4 Unexpected error #" & iError & ": " & Err.Description & ". ", 3)
-                CleanUpMemo("STARTUP")
+                CleanUpMemo("NOTFATAL")
         End Select
 
     End Sub

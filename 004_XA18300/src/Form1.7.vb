@@ -69,9 +69,11 @@ Partial Friend Class Form1
         End If
         Exit Sub
 
-' Every error raised in this update, whatever its cause, shows this same setup message.
+' Every error raised in this update, whatever its cause, shows this same setup message and
+' cancels the update, so what it wrote is rolled back.
 ErrTrap:
         MessBox("Please setup first Batch and Reference numbers in the Setup module.", 0, "Error")
+        RetVal = 32000
 
 
 
@@ -182,7 +184,7 @@ InsertMemoErr:
         ' errors keep their own number.
         If InStr(Err.Description, "Solomon", 0) Then
             lErrorNumber = Err.Number - vbObjectError
-        ElseIf Err.Number - vbObjectError > 0 Then
+        ElseIf Err.Number < 0 And Err.Number - vbObjectError > 0 Then
             lErrorNumber = Err.Number - vbObjectError
         Else
             lErrorNumber = Err.Number
@@ -468,6 +470,8 @@ Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As
     Dim i As Short
     Dim iResetApply As Boolean
 
+    ' A filter amount, once used up, ends the apply: at 0 it would read as no filter.
+    Dim bFilter As Boolean = bxUnbound.ApplyAmt > 0
     iorigrow = MGetRowNum(iMemOrdDet)
     i = MFirst(iMemOrdDet, irow)
     ' With no grid rows there is nothing to apply.
@@ -494,6 +498,7 @@ Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As
 
         ' stop when complete; otherwise reset applications under the conditions for exit above
         If bXHeader.UnAppliedAmt <= 0 Then Exit Do
+        If bFilter And bxUnbound.ApplyAmt <= 0 Then Exit Do
         If Not iResetApply Then AutoApplyLine()
     Loop While MNext(iMemOrdDet, irow) <> 9
 

@@ -99,9 +99,10 @@ Partial Friend Class Form1
             ' The header is marked 'P' once every line has been handled, even when some lines
             ' ended in 'E'.
             Sql(Csr_XNAIMPORTHDR, "update xnaimporthdr set status = 'P' where CheckNbr = " & SParm(CheckNo) & " and NACustID = " & SParm(CustID))
-
-            TranEnd()
         End If
+
+        ' Ended whether or not any open lines were found.
+        TranEnd()
 
         ' The second grid is cleared whether or not any open lines were found.
         MClear(imemspread2)
