@@ -73,7 +73,7 @@ Namespace Solomon.Kernel
             s = (CLng(Val(s)) + incr).ToString().PadLeft(len, "0"c)
         End Sub
 
-        ''' <summary>The host's transactions: each statement here is committed as it runs.</summary>
+        ''' <summary>The host's transactions: each statement here is committed as it runs, or with the Save whose update it runs in.</summary>
         Public Sub TranBeg(ByVal abortable As Object)
         End Sub
 
