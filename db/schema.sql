@@ -210,7 +210,7 @@ CREATE TABLE IF NOT EXISTS XSSREG (
 );
 
 
--- 006_XA18900: the imported check's header, and the lines of one check for its grid (Spread1.SLDBNav).
+-- XA18900: the imported check's header, and the lines of one check for its grid (Spread1.SLDBNav).
 CREATE TABLE IF NOT EXISTS XNAImportHdr (
   `CheckAmt` DOUBLE NOT NULL DEFAULT 0,
   `CheckNbr` CHAR(10) NOT NULL DEFAULT '',
@@ -226,7 +226,7 @@ BEGIN
 END //
 DELIMITER ;
 
--- 005_XA18800 (inquiry): the lookups that its fields' PV name.
+-- XA18800 (inquiry): the lookups that its fields' PV name.
 DELIMITER //
 -- An NA customer's checks: the batches' check numbers (cCheckNbr).
 CREATE OR REPLACE PROCEDURE xnachknbr_all(IN parm1 VARCHAR(15), IN parm2 VARCHAR(10))
@@ -245,7 +245,7 @@ BEGIN
 END //
 DELIMITER ;
 
--- 002_XA18100: every customer of a national account, the parent itself included, with its parent.
+-- XA18100: every customer of a national account, the parent itself included, with its parent.
 CREATE OR REPLACE VIEW XVNACustomers_ALL AS
   SELECT PrimaryCustId, SecondaryCustId FROM XNACustS
   UNION SELECT PrimaryCustId, PrimaryCustId FROM XNACustP;
@@ -276,7 +276,7 @@ BEGIN
 END //
 DELIMITER ;
 
--- 004_XA18300 (payment application): its log, and the procedures that it calls.
+-- XA18300 (payment application): its log, and the procedures that it calls.
 CREATE TABLE IF NOT EXISTS XNALog (
   `LogId` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   `Crtd_DateTime` INT NOT NULL DEFAULT 0,
@@ -352,7 +352,7 @@ END //
 DELIMITER ;
 
 DELIMITER //
--- 004_XA18300: the source documents (cCMRefNbr's list) of a type for a national account, each as "RefNbr | CustID".
+-- XA18300: the source documents (cCMRefNbr's list) of a type for a national account, each as "RefNbr | CustID".
 CREATE OR REPLACE PROCEDURE XNAShowAllClosedDocsCustIDRef(IN parm1 VARCHAR(15), IN parm2 VARCHAR(15), IN parm3 VARCHAR(2), IN parm4 VARCHAR(30))
 BEGIN
   SELECT CONCAT(RTRIM(d.RefNbr), ' | ', d.CustId) AS RefNbrCust, d.* FROM ARDoc d
@@ -363,7 +363,7 @@ END //
 DELIMITER ;
 
 DELIMITER //
--- 004_XA18300's release, after a fatal error: the AR batch's unreleased documents (DeleteRefNbr) and its
+-- XA18300's release, after a fatal error: the AR batch's unreleased documents (DeleteRefNbr) and its
 -- applied lines (XNAApp_DeleteBatch) are removed.
 CREATE OR REPLACE PROCEDURE DeleteRefNbr(IN parm1 VARCHAR(10))
 BEGIN

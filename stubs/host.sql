@@ -40,7 +40,7 @@ CREATE TABLE IF NOT EXISTS Registration (
 -- The host's one registration row; its customer id is kept encoded, as the host keeps it.
 INSERT INTO Registration (CustomerId) SELECT 'dXkGDFHEJB' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Registration);
 
--- 002_XA18100 (and 004, 005, 006): the host's customers, with the columns that the screens read or set.
+-- XA18100 (and XA18300, XA18800, XA18900): the host's customers, with the columns that the screens read or set.
 CREATE TABLE IF NOT EXISTS Customer (
   `ApplFinChrg` SMALLINT NOT NULL DEFAULT 0,
   `BillPhone` CHAR(30) NOT NULL DEFAULT '',
@@ -60,7 +60,7 @@ BEGIN
 END //
 DELIMITER ;
 
--- 004_XA18300 (payment application): the host's AR documents, payment lines, setups and accounts that it reads.
+-- XA18300 (payment application): the host's AR documents, payment lines, setups and accounts that it reads.
 CREATE TABLE IF NOT EXISTS ARDoc (
   `BatNbr` CHAR(10) NOT NULL DEFAULT '',
   `CpnyID` CHAR(10) NOT NULL DEFAULT '',

@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>006_XA18900, national account check import: a check's header (XNAImportHdr) and its lines (XNAImport).</summary>
+''' <summary>XA18900, national account check import: a check's header (XNAImportHdr) and its lines (XNAImport).</summary>
 Public Class CheckImportScreenTests
     Private Const Lines As String = "SELECT ApplyLineNbr, ApplyToDoc, ApplyToDocCustID, ApplyAmt, DiscAmt, ApplyToDocDesc, CheckAmt, Status FROM XNAImport WHERE NACustID = 'NAT1' ORDER BY CheckNbr, ApplyLineNbr"
 

@@ -1,7 +1,7 @@
 Imports Xunit
 Imports Microsoft.Dynamics.SL.Controls
 
-''' <summary>002_XA18100, national account customers: a parent customer and its child customers.
+''' <summary>XA18100, national account customers: a parent customer and its child customers.
 ''' The module is unregistered here, so the reminder shows when the screen opens and at each parent.</summary>
 Public Class CustomersScreenTests
     Private Const Nag As String = "This unlicensed, demonstration version of National Accounts has not been registered."

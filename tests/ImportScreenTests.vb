@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>A check entered on 006_XA18900 imported into a batch of 004_XA18300 through its Import button.</summary>
+''' <summary>A check entered on XA18900 imported into a batch of XA18300 through its Import button.</summary>
 Public Class ImportScreenTests
     <Fact> Public Sub ImportingACheckAppliesItsLinesToTheBatchAndMarksThem()
         PaymentScreenTests.StoreAccounts()

@@ -1,7 +1,7 @@
 Imports Xunit
 Imports Microsoft.Dynamics.SL.Controls
 
-''' <summary>005_XA18800, national account inquiry: applied batches found by invoice, by NA customer and
+''' <summary>XA18800, national account inquiry: applied batches found by invoice, by NA customer and
 ''' check, or by AR customer and check. The module is unregistered, so only three lines stay.</summary>
 Public Class InquiryScreenTests
     Implements IDisposable

@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>004_XA18300, national account payment application: batches that apply one check or credit
+''' <summary>XA18300, national account payment application: batches that apply one check or credit
 ''' across the open documents of a national account's customers.</summary>
 Public Class PaymentScreenTests
     ''' <summary>A parent P1 with children C1 and C2, their open invoices, and the setups.</summary>

@@ -1,7 +1,7 @@
 Imports Xunit
 Imports Microsoft.Dynamics.SL.Controls
 
-''' <summary>001_SS19100, module registration: a module and its key on the grid; a wrong key is
+''' <summary>SS19100, module registration: a module and its key on the grid; a wrong key is
 ''' refused. And the check that the other screens run at load. No valid key is made or tried.</summary>
 Public Class RegistrationScreenTests
     ''' <summary>The line is checked when it is left, by Tab, Enter or a click, and at Save; refused, it stays to be mended.</summary>

@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>004_XA18300's release: a batch saved with batch handling "R" goes into AR through the host's
+''' <summary>XA18300's release: a batch saved with batch handling "R" goes into AR through the host's
 ''' payment application screen (and, for a credit, its document screen), driven from code.</summary>
 Public Class ReleaseScreenTests
     Private Shared Function Lines(ByVal text As String, ParamArray values As Object()) As List(Of String)

@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>003_XA18200, national accounts setup: the one XNASetup row.</summary>
+''' <summary>XA18200, national accounts setup: the one XNASetup row.</summary>
 Public Class SetupScreenTests
     Private Shared Sub StoreSetup()
         Sql("DELETE FROM XNASetup")

@@ -1,4 +1,4 @@
-' Stand-in for the host's integer field control (DSLInteger), which 001_SS19100's designer uses.
+' Stand-in for the host's integer field control (DSLInteger), which SS19100's designer uses.
 Namespace Microsoft.Dynamics.SL.Controls
 
     Public Class DSLInteger
@@ -10,7 +10,7 @@ Namespace Microsoft.Dynamics.SL.Controls
 
 End Namespace
 
-' The namespace of the host's ActiveX control wrappers, which 001_SS19100's form imports; its
+' The namespace of the host's ActiveX control wrappers, which SS19100's form imports; its
 ' controls are the DSL ones above.
 Namespace Interop.SAF
     Public Module SAF

@@ -1,4 +1,4 @@
-' Stand-in for the host kernel's fetches through a control's DBNav or PV procedure (002_XA18100).
+' Stand-in for the host kernel's fetches through a control's DBNav or PV procedure (XA18100).
 Imports Microsoft.Dynamics.SL.Controls
 
 Namespace Solomon.Kernel

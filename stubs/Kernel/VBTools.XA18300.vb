@@ -1,4 +1,4 @@
-' Stand-in for the host kernel's calls that 004_XA18300 (payment application) uses: money arithmetic,
+' Stand-in for the host kernel's calls that XA18300 (payment application) uses: money arithmetic,
 ' sorted memory arrays, setting grid columns, record writes, numbered messages and their answers,
 ' the screen's other forms, auto-numbering of a new record's key, and totals that follow a detail
 ' column (a total field's Trigger).

@@ -1,4 +1,4 @@
-' Stand-in for the host kernel's calls that 005_XA18800 (inquiry) uses: control properties, the record
+' Stand-in for the host kernel's calls that XA18800 (inquiry) uses: control properties, the record
 ' toolbar's buttons, loading a memory array from a cursor, and calling another screen.
 Namespace Solomon.Kernel
 
