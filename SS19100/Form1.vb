@@ -145,7 +145,7 @@ Get_Out:
 
     End Sub
 
-    Private Sub Form1_Shown2(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim wParam As Integer
         If VBTools.IS_AppServer() Then
             wParam = 37396

@@ -52,7 +52,7 @@ Partial Friend Class Form1
 		
 	End Sub
 	
-	Private Sub Form1_Shown2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+	Private Sub Form1_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 		
 		' Only sent when the screen runs under the application server.
 		If VBTools.IS_AppServer() Then

@@ -113,7 +113,7 @@ Partial Friend Class Form1
     Private Sub frmNAHeader_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles frmNAHeader.Enter
     End Sub
 
-    Private Sub Form1_Shown2(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         If IS_AppServer() Then
             SendMessage_to_SWim(Me.Handle.ToInt32, 37396, 0, 0)

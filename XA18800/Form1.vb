@@ -234,7 +234,7 @@ Friend Class Form1
         End Select
     End Sub
 
-    Private Sub Form1_Shown2(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         If VBTools.IS_AppServer() <> 0 Then
             VBTools.SendMessage_to_SWim(Me.Handle.ToInt32, 37396, 0, 0)

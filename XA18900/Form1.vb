@@ -169,7 +169,7 @@ Friend Class Form1
 
     End Sub
 
-    Private Sub Form1_Shown2(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If IS_AppServer() <> 0 Then
             SendMessage_to_SWim(CInt(Me.Handle), 37396, 0, 0)
         End If
