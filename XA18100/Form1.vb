@@ -48,16 +48,16 @@ Partial Friend Class Form1
         If bRegistered = False Then
             RegObj.DisplayNagMsg("National Accounts")
         End If
-        ' The '%' parent pattern finds any parent that already lists this customer as a child. A
-        ' result of 9 means none was found, so the customer may become a parent.
-        serr1 = VBTools.SqlFetch1(Globals_Renamed.CSR_XNACUSTS, "XNACustS_Primary '%', " & SParm((ChkStrg)), bXNACustS)
-        If serr1 = 9 Then
+        ' The '%' parent pattern finds any parent that already lists this customer as a child.
+        ' NOTFOUND means none was found, so the customer may become a parent.
+        serr1 = VBTools.SqlFetch1(Globals_Renamed.CSR_XNACUSTS, "XNACustS_Primary '%', " & SParm(ChkStrg), bXNACustS)
+        If serr1 = NOTFOUND Then
             serr1 = VBTools.DBNavFetch1(cPrimaryCustId, Globals_Renamed.CSR_XNACUSTP, ChkStrg, bXNACustP)
             VBTools.DetailLoad(Spread1)
             Call VBTools.DispFields(Me, PNULL, PNULL)
         Else
             MessBox("This customer is already a child customer of National Account : " & Trim(bXNACustS.PrimaryCustId), vbOKOnly + vbExclamation, "Warning")
-            RetVal = 32000 'Cancel.
+            RetVal = RETURN_CANCEL
         End If
 
         ' This value is the baseline for the finance-charge comparison at save. It runs even when
@@ -68,24 +68,22 @@ Partial Friend Class Form1
     Private Sub cSecondaryCustId_Chk(ByRef ChkStrg As String, ByRef RetVal As Short) Handles cSecondaryCustId.ChkEvent
         If Trim(ChkStrg) = Trim(bXNACustP.PrimaryCustId) Then
             MessBox("The child customer cannot be the same as the parent Customer.", vbOKOnly + vbExclamation, "Warning")
-            RetVal = 32000 ' Cancel.
+            RetVal = RETURN_CANCEL
         Else
             ' The current parent's own rows are excluded, so re-entering one of its existing
             ' children is not rejected.
             serr1 = VBTools.SqlFetch1(Globals_Renamed.CSR_Work, "Select * from XVNACustomers_ALL Where PrimaryCustId <> " & SParm(bXNACustP.PrimaryCustId) & " and SecondaryCustId Like " & SParm(ChkStrg), bXNAAcct)
-            If serr1 = 9 Then
+            If serr1 = NOTFOUND Then
                 serr1 = VBTools.PVChkFetch1(PNULL, Globals_Renamed.CSR_CUSTOMER, ChkStrg, bCustomer)
                 Call VBTools.DispFields(Me, cName, cPhone)
             Else
                 MessBox("This customer is already part of National Account : " & Trim(bXNAAcct.PrimaryCustId), vbOKOnly + vbExclamation, "Warning")
-                RetVal = 32000 ' Cancel.
+                RetVal = RETURN_CANCEL
             End If
         End If
     End Sub
 
     Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
-        Dim iDisplayDetail As Short
-
         RegObj = New clsMelneNia()
 
         Call VBTools.ApplInit()
@@ -94,7 +92,7 @@ Partial Friend Class Form1
 
         Call VBTools.SetAddr(1, "bXNACustS", bXNACustS, nXNACustS)
 
-        Call VBTools.SetAddr(15, "bCustomer", bCustomer, nCustomer)
+        Call VBTools.SetAddr(NOLEVEL, "bCustomer", bCustomer, nCustomer)
 
         Call VBTools.SqlCursorEx(CSR_XNACUSTP, 0, "CSR_XNACUSTP", "XNACustP", "XNACustP")
 
@@ -104,7 +102,7 @@ Partial Friend Class Form1
 
         Call VBTools.SqlCursorEx(CSR_CUSTOMERWORK, 271, "CSR_CUSTOMERWORK", "CUSTOMER", "CUSTOMER")
 
-        Call VBTools.SqlCursorEx(CSR_Work, 15, "CSR_WORK", "XNACustS", "XNACustS")
+        Call VBTools.SqlCursorEx(CSR_Work, NOLEVEL, "CSR_WORK", "XNACustS", "XNACustS")
 
         Call VBTools.ScreenInit()
         bRegistered = RegObj.IsModuleRegistered(RegObj.GetNationalAcctName())
@@ -113,12 +111,10 @@ Partial Friend Class Form1
         End If
 
         ' iMemOrdDet is the detail handle walked by the update handler.
-        iDisplayDetail = VBTools.DetailSetup(CSR_XNACUSTS, Spread1, PNULL, bXNACustS, bCustomer, PNULL, PNULL)
+        iMemOrdDet = VBTools.DetailSetup(CSR_XNACUSTS, Spread1, PNULL, bXNACustS, bCustomer, PNULL, PNULL)
 
-        iMemOrdDet = iDisplayDetail
-
-        SetLevelChg(0, 4)
-        SetLevelChg(1, 4)
+        SetLevelChg(0, NOTCHANGED)
+        SetLevelChg(1, NOTCHANGED)
 
         ' The condition is never true, so this fetch finds no row.
         serr1 = VBTools.SqlFetch1(CSR_XNACUSTP, "Select * from XNACustP where 1 = 2", bXNACustP)
@@ -132,7 +128,7 @@ Partial Friend Class Form1
 
     Private Sub Spread1_LineGotFocus(ByRef MaintFlg As Short, ByRef RetVal As Short) Handles Spread1.LineGotFocusEvent
         'RetVal = 0 for both. 0 = Good.
-        If MaintFlg = 0 Then
+        If MaintFlg = NEWROW Then
             bXNACustS.PrimaryCustId = bXNACustP.PrimaryCustId
         End If
     End Sub
@@ -141,7 +137,7 @@ Partial Friend Class Form1
     ByVal LevelsDone As Short, ByVal LevelsLeft As Short, ByRef RetVal As Short) Handles Update1.UpdateEvent
 
         Dim MLastRetVal As Short
-        Dim ErrParm As Short
+        Dim MaintFlg As Short
 
         If Level = 0 Then
             SetTDSFields(bXNACustP.CRTD_DateTime, bXNACustP.CRTD_Prog, bXNACustP.CRTD_User, bXNACustP.LUPD_DateTime, bXNACustP.LUPD_Prog, bXNACustP.LUPD_User)
@@ -151,21 +147,21 @@ Partial Friend Class Form1
             ' The current row is remembered before walking every detail row, and restored
             ' afterwards so the grid keeps its position.
             Dim iCurrRowNum As Short = MGetRowNum(iMemOrdDet)
-            MLastRetVal = MFirst(iMemOrdDet, ErrParm)
-            If MLastRetVal <> 9 Then
-                Do While MLastRetVal <> 9
-                    If ErrParm <> 4 Then
+            MLastRetVal = MFirst(iMemOrdDet, MaintFlg)
+            If MLastRetVal <> NOTFOUND Then
+                Do While MLastRetVal <> NOTFOUND
+                    If MaintFlg <> NOTCHANGED Then
                         SetTDSFields(bXNACustS.CRTD_DateTime, bXNACustS.CRTD_Prog, bXNACustS.CRTD_User, bXNACustS.LUPD_DateTime, bXNACustS.LUPD_Prog, bXNACustS.LUPD_User)
                     End If
                     ' Every child row is stamped with the parent id before MUpdate, including rows
                     ' that skip the audit stamping.
                     bXNACustS.PrimaryCustId = bXNACustP.PrimaryCustId
                     Call VBTools.MUpdate(iMemOrdDet)
-                    MLastRetVal = MNext(iMemOrdDet, ErrParm)
+                    MLastRetVal = MNext(iMemOrdDet, MaintFlg)
                 Loop
             Else
                 Call VBTools.MessBox("You must have a child Customer ID selected in order to Save!", vbOKOnly, "Relationship Error")
-                RetVal = 32000 ' Cancel: the parent is not saved without a child.
+                RetVal = RETURN_CANCEL ' The parent is not saved without a child.
             End If
             Call VBTools.MSetRow(iMemOrdDet, iCurrRowNum)
             Call VBTools.MDisplay(iMemOrdDet)
@@ -184,24 +180,24 @@ Partial Friend Class Form1
             Dim iCont As Boolean = True
 
             ' The parent customer is read into bCustomerWork so the detail rows' bCustomer buffer
-            ' is not overwritten. When no parent customer row is found (9), the cycle check is
+            ' is not overwritten. When no parent customer row is found (NOTFOUND), the cycle check is
             ' skipped.
             serr1 = VBTools.SqlFetch1(CSR_CUSTOMERWORK, "customer_all " & SParm(bXNACustP.PrimaryCustId), bCustomerWork)
 
-            If serr1 <> 9 Then
+            If serr1 <> NOTFOUND Then
                 iCurrRec = VBTools.MGetRowNum(iMemOrdDet)
 
-                iNext = MFirst(iMemOrdDet, ErrParm)
+                iNext = MFirst(iMemOrdDet, MaintFlg)
                 ' The loop stops at the first child whose cycle differs from the parent's.
                 ' bCustomer holds each detail row's customer fields as MFirst and MNext move
                 ' through the rows.
-                Do While iNext <> 9 And iCont = True
+                Do While iNext <> NOTFOUND And iCont = True
                     If Trim(bCustomer.StmtCycleId) = Trim(bCustomerWork.StmtCycleId) Then
                         'Same Statement.  Do Nothing.
                     Else
                         iCont = False
                     End If
-                    iNext = MNext(iMemOrdDet, ErrParm)
+                    iNext = MNext(iMemOrdDet, MaintFlg)
                 Loop
 
                 Call VBTools.MSetRow(iMemOrdDet, iCurrRec)
@@ -227,12 +223,10 @@ Partial Friend Class Form1
 
     End Sub
 
-    Private Sub Form1_Shown2(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
 
         If (VBTools.IS_AppServer() <> 0) Then
-            ' Example: 588 + 36808 = 37396.
-            Dim WM_MSOLOMON_XA18100 As Integer = 588 + 36808
-            Call SendMessage_to_SWim(Handle, WM_MSOLOMON_XA18100, 0, 0)
+            Call SendMessage_to_SWim(Handle, 37396, 0, 0)
         End If
 
 
