@@ -10,7 +10,6 @@ Friend Class Form1
     '****** Add Form Events here ******
 
     Protected m_IsInitializing As Boolean
-    Private iSaveFinCharge As Short
 
     Dim RegObj As clsMelneNia
     Dim bRegistered As Boolean
@@ -54,10 +53,10 @@ Friend Class Form1
         ' The header key is NACustID plus CheckNbr. Each key field's check stores its own half and
         ' then refetches with whatever the other half holds, so the header loads only once both
         ' fields are filled, in either order.
-        serr1 = SqlFetch1(CSR_XNAIMPORTHDR, "select * from xnaimporthdr where nacustid = " & SParm((bxnaimporthdr.NACustID)) & " and checknbr = " & SParm((bxnaimporthdr.CheckNbr)), bxnaimporthdr)
+        serr1 = SqlFetch1(CSR_XNAIMPORTHDR, "select * from xnaimporthdr where nacustid = " & SParm(bxnaimporthdr.NACustID) & " and checknbr = " & SParm(bxnaimporthdr.CheckNbr), bxnaimporthdr)
     End Sub
 
-    Private Sub cSecondaryCustId_Chk(ByRef ChkStrg As String, ByRef RetVal As Short) Handles cApplyToDoc.ChkEvent
+    Private Sub cApplyToDoc_Chk(ByRef ChkStrg As String, ByRef RetVal As Short) Handles cApplyToDoc.ChkEvent
 
     End Sub
 
@@ -93,8 +92,8 @@ Friend Class Form1
 
         ' The grid is bound to the detail cursor, with ApplyLineNbr as the line number field.
         iMemOrdDet = DetailSetup(CSR_XNAIMPORT, Spread1, bxnaimport.AddressOf("ApplyLineNbr"), bxnaimport, PNULL, PNULL, PNULL)
-        SetLevelChg(0, 4)
-        SetLevelChg(1, 4)
+        SetLevelChg(0, NOTCHANGED)
+        SetLevelChg(1, NOTCHANGED)
         
         
     End Sub
@@ -111,9 +110,9 @@ Friend Class Form1
 
     Private Sub Spread1_LineGotFocus(ByRef MaintFlg As Short, ByRef RetVal As Short) Handles Spread1.LineGotFocusEvent
 
-        ' When MaintFlg is 0, the grid line copies the header's key and check amount so detail
+        ' When MaintFlg is NEWROW, the grid line copies the header's key and check amount so detail
         ' rows stay tied to the current header. Status starts as "O".
-        If MaintFlg = 0 Then
+        If MaintFlg = NEWROW Then
             bxnaimport.NACustID = bxnaimporthdr.NACustID
             bxnaimport.CheckNbr = bxnaimporthdr.CheckNbr
             bxnaimport.CheckAmt = bxnaimporthdr.CheckAmt
@@ -153,7 +152,7 @@ Friend Class Form1
         bxnaimporthdr.CheckNbr = ChkStrg
         ' Same fetch as in the customer check, so the header loads whichever key field is entered
         ' last.
-        serr1 = SqlFetch1(CSR_XNAIMPORTHDR, "select * from xnaimporthdr where nacustid = " & SParm((bxnaimporthdr.NACustID)) & " and checknbr = " & SParm((bxnaimporthdr.CheckNbr)), bxnaimporthdr)
+        serr1 = SqlFetch1(CSR_XNAIMPORTHDR, "select * from xnaimporthdr where nacustid = " & SParm(bxnaimporthdr.NACustID) & " and checknbr = " & SParm(bxnaimporthdr.CheckNbr), bxnaimporthdr)
 
     End Sub
 
