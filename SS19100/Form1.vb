@@ -109,9 +109,7 @@ Get_Out:
         VBTools.SetAddr(0, "bxssreg", MelneNiaTypes.bXSSREG, MelneNiaTypes.nXSSREG)
         VBTools.SqlCursorEx(Globals_Renamed.CSR_XSSREG, 16384, "CSR_XSSREG", "XSSREG", "XSSREG")
         VBTools.ScreenInit()
-        Dim Memhandle As Short
-        Memhandle = VBTools.DetailSetup(Globals_Renamed.CSR_XSSREG, spread1, VBTools.PNULL, MelneNiaTypes.bXSSREG, VBTools.PNULL, VBTools.PNULL, VBTools.PNULL)
-        Globals_Renamed.MEMHANDLE_Spread1 = Memhandle
+        Globals_Renamed.MEMHANDLE_Spread1 = VBTools.DetailSetup(Globals_Renamed.CSR_XSSREG, spread1, VBTools.PNULL, MelneNiaTypes.bXSSREG, VBTools.PNULL, VBTools.PNULL, VBTools.PNULL)
 
 
     End Sub
@@ -146,11 +144,9 @@ Get_Out:
     End Sub
 
     Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim wParam As Integer
         If VBTools.IS_AppServer() Then
-            wParam = 37396
             'Begin SWIM block
-            VBTools.SendMessage_to_SWim(Me.Handle.ToInt32, wParam, 0, 0)
+            VBTools.SendMessage_to_SWim(Me.Handle.ToInt32, 37396, 0, 0)
             'End SWIM block
         End If
     End Sub

@@ -46,7 +46,7 @@ Friend Class Form1
 
                 If Microsoft.VisualBasic.Trim(bxheader.InvoiceNbr) = "" Then
                     baderr = True
-                    VBTools.MessBox("Invoice Number field must be filled in.", 48, "System Message")
+                    VBTools.MessBox("Invoice Number field must be filled in.", MsgBoxStyle.Exclamation, "System Message")
                 Else
                     ' All three searches join each detail row to its batch header on nabatnbr, so
                     ' one result line is one detail row.
@@ -61,7 +61,7 @@ Friend Class Form1
 
                 If Microsoft.VisualBasic.Trim(bxheader.CheckNbr) = "" Or Microsoft.VisualBasic.Trim(bxheader.CustId) = "" Then
                     baderr = True
-                    VBTools.MessBox("Customer ID and Check Number fields must be filled in.", 48, "System Message")
+                    VBTools.MessBox("Customer ID and Check Number fields must be filled in.", MsgBoxStyle.Exclamation, "System Message")
                 Else
                     cSQL = "select * " & _
                             "from xnaheader, xnadetail " & _
@@ -74,7 +74,7 @@ Friend Class Form1
 
                 If Microsoft.VisualBasic.Trim(bxheader.CheckNbr2) = "" Or Microsoft.VisualBasic.Trim(bxheader.CustId2) = "" Then
                     baderr = True
-                    VBTools.MessBox("Customer ID and Check Number fields must be filled in.", 48, "System Message")
+                    VBTools.MessBox("Customer ID and Check Number fields must be filled in.", MsgBoxStyle.Exclamation, "System Message")
                 Else
 
                     cSQL = "select * " & _
@@ -87,7 +87,7 @@ Friend Class Form1
             ' Leaves before the registration check, so no lines are trimmed and no reminder is
             ' shown.
             Case Else
-                VBTools.MessBox("Invalid selection criteria specified.", 48, "System Message")
+                VBTools.MessBox("Invalid selection criteria specified.", MsgBoxStyle.Exclamation, "System Message")
                 Exit Sub
 
         End Select
@@ -157,7 +157,7 @@ Friend Class Form1
 
         VBTools.SetAddr(0, "bxheader", bxheader, nxheader)
 
-        VBTools.SetAddr(15, "bxnadetail", bXNADetail, nXNADetail)
+        VBTools.SetAddr(VBTools.NOLEVEL, "bxnadetail", bXNADetail, nXNADetail)
 
         '--------------------------------------------------------------------
 
@@ -174,7 +174,6 @@ Friend Class Form1
             RegObj.DisplayNagMsg("National Accounts")
         End If
 
-        Dim RetVal As Object
         ' Binds spread1 to CSR_XNAINQUIRY and the header and detail buffers, so it must come after
         ' the SetAddr and SqlCursorEx calls above.
         memHandle = VBTools.DetailSetup(CSR_XNAINQUIRY, spread1, VBTools.PNULL, bXNAHeader, bXNADetail, VBTools.PNULL, VBTools.PNULL)

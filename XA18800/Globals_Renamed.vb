@@ -11,16 +11,16 @@ Module Globals_Renamed
     Public CSR_XNAINQUIRY As Short 
 
     ''' <summary>
-    ''' Left-pads b with zeros to width a. For example, ZPad(6, "123") gives "000123" and ZPad(3,
-    ''' "123") gives "123". b must be no longer than a, because a negative count makes New String
-    ''' throw ArgumentOutOfRangeException. A Nothing b counts as length 0, so ZPad(4, Nothing) gives
-    ''' "0000".
+    ''' Left-pads sValue with zeros to width iWidth. For example, ZPad(6, "123") gives "000123" and
+    ''' ZPad(3, "123") gives "123". sValue must be no longer than iWidth, because a negative count makes
+    ''' New String throw ArgumentOutOfRangeException. A Nothing sValue counts as length 0, so ZPad(4,
+    ''' Nothing) gives "0000".
     ''' </summary>
-    Public Function ZPad(ByVal a As Short, ByVal b As String) As String
+    Public Function ZPad(ByVal iWidth As Short, ByVal sValue As String) As String
         Dim result As String = Nothing
 
-        If Not IsDBNull(b) Then
-            result = New String("0"c, a - Len(b)) & b
+        If Not IsDBNull(sValue) Then
+            result = New String("0"c, iWidth - Len(sValue)) & sValue
         End If
         ZPad = result
     End Function
