@@ -38,11 +38,11 @@ Partial Friend Class Form1
 
                 iRow = MGetRowNum(iMemOrdDet)
 
-                Dim Row As Integer
+                Dim MaintFlg As Integer
 
                 ' The scan starts at the first grid row each time, so every import line searches
                 ' the whole grid.
-                iret = MFirst(iMemOrdDet, Row)
+                iret = MFirst(iMemOrdDet, MaintFlg)
 
                 If iret <> NOTFOUND Then
                     Do
@@ -74,7 +74,7 @@ Partial Friend Class Form1
                             bAppliedAny = True
                         End If
 
-                        iret = MNext(iMemOrdDet, Row)
+                        iret = MNext(iMemOrdDet, MaintFlg)
                     Loop Until iret = NOTFOUND Or bAppliedAny
 
                     ' Put the grid back on the row that was current before the scan.

@@ -9,14 +9,14 @@ Partial Friend Class Form1
 			If Trim(bXNAHeader.TranType) = "NP" Then
 				If Trim(bXNAHeader.RefNbr) <> Trim(ChkStrg) Then
 					serr1 = SqlFetch1(CSR_ARDOC, "ARDoc_CpnyID_Type_Ref2 '%'" & SParm(bXNAHeader.CustId) & "'PA'" & SParm(ChkStrg), bARDoc)
-					If serr1 <> 9 Then
+					If serr1 <> NOTFOUND Then
 						Mess(3007)
-						RetVal = 32000
+						RetVal = RETURN_CANCEL
 					Else
 						serr1 = SqlFetch1(CSR_XNAHEADERWork, "XNAHeader_RefNbr '%'" & SParm(ChkStrg) & SParm(bXNAHeader.CustId), bXNAHeaderWork)
-						If serr1 <> 9 Then
+						If serr1 <> NOTFOUND Then
 							Mess(3007)
-							RetVal = 32000
+							RetVal = RETURN_CANCEL
 						End If
 					End If
 				End If
@@ -27,7 +27,7 @@ Partial Friend Class Form1
 	Private Sub cOrigDocAmt_Chk(ByRef ChkStrg As String, ByRef RetVal As Short) Handles cOrigDocAmt.ChkEvent
         If bXNAHeader.Status = "P" Then
             MessBox("Cannot modify application for a Partially Released batch.", MsgBoxStyle.Exclamation, "System Message")
-            RetVal = 32000
+            RetVal = RETURN_CANCEL
             Exit Sub
         End If
         If Not bRegistered Then
@@ -46,7 +46,7 @@ Partial Friend Class Form1
 				DispField(CApplyTotal)
 				DoTotals(Val(ChkStrg))
 			Else
-				RetVal = 32000
+				RetVal = RETURN_CANCEL
 			End If
 		Else
             DoTotals(Val(ChkStrg))
@@ -105,34 +105,34 @@ Partial Friend Class Form1
 
         SetAddr(0, "bXNAHeader", bXNAHeader, nXNAHeader)
         SetAddr(1, "bXDetail", bXDetail, nXDetail)
-        SetAddr(15, "bARSetup", bARSetup, nARSetup)
-        SetAddr(15, "bXHeader", bXHeader, nXHeader)
-        SetAddr(15, "bARDoc", bARDoc, nARDoc)
-        SetAddr(15, "bPCSetup", bPCSetup, nPCSetup)
-        SetAddr(15, "bPJContrl", bpjCONTRL, npjCONTRL)
-        SetAddr(15, "bXUnbound", bxUnbound, nxUnbound)
+        SetAddr(NOLEVEL, "bARSetup", bARSetup, nARSetup)
+        SetAddr(NOLEVEL, "bXHeader", bXHeader, nXHeader)
+        SetAddr(NOLEVEL, "bARDoc", bARDoc, nARDoc)
+        SetAddr(NOLEVEL, "bPCSetup", bPCSetup, nPCSetup)
+        SetAddr(NOLEVEL, "bPJContrl", bpjCONTRL, npjCONTRL)
+        SetAddr(NOLEVEL, "bXUnbound", bxUnbound, nxUnbound)
         SetAddr(2, "bXImportLookup", bxImportLookup, nxImportLookup)
 
         SqlCursorEx(CSR_XNAHEADER, 0, "CSR_XNAHEADER", "XNAHeader", "XNAHeader")
         SqlCursorEx(CSR_XDETAIL, 1, "CSR_XDETAIL", "XDetail", "XDetail")
         SqlCursorEx(csr_XIMPORTLOOKUP, 2, "CSR_XIMPORTLOOKUP", "XImportLookup", "XImportLookup")
-        SqlCursorEx(CSR_XNASETUP, 15, "CSR_XNASETUP", "XNASETUP", "XNASETUP")
+        SqlCursorEx(CSR_XNASETUP, NOLEVEL, "CSR_XNASETUP", "XNASETUP", "XNASETUP")
         SqlCursorEx(CSR_CUSTOMER, 271, "csr_customer", "customer", "customer")
-        SqlCursorEx(CSR_ARDOC, 15, "CSR_ARDOC", "ardoc", "ardoc")
-        SqlCursorEx(CSR_XNADETAIL, 15, "CSR_XNADETAIL", "XNADetail", "XNADetail")
+        SqlCursorEx(CSR_ARDOC, NOLEVEL, "CSR_ARDOC", "ardoc", "ardoc")
+        SqlCursorEx(CSR_XNADETAIL, NOLEVEL, "CSR_XNADETAIL", "XNADetail", "XNADetail")
         SqlCursorEx(CSR_XNADETAIL_L, 271, "CSR_XNADETAIL_L", "XNADetail", "XNADetail")
-        SqlCursorEx(CSR_XNADETAIL_D, 15, "CSR_XNADETAIL_D", "XNADetail", "XNADetail")
+        SqlCursorEx(CSR_XNADETAIL_D, NOLEVEL, "CSR_XNADETAIL_D", "XNADetail", "XNADetail")
         SqlCursorEx(CSR_ARSETUP, 271, "CSR_ARSETUP", "ARSetup", "ARSetup")
-        SqlCursorEx(CSR_WORK, 15, "CSR_work", "ARTRAN", "ARTRAN")
+        SqlCursorEx(CSR_WORK, NOLEVEL, "CSR_work", "ARTRAN", "ARTRAN")
         SqlCursorEx(CSR_ARDocWork, 271, "CSR_ARDocWork", "ARDoc", "ARDoc")
         SqlCursorEx(CSR_XNAHEADERWork, 271, "CSR_XNAHEADERWork", "XNAHeader", "XNAHeader")
         SqlCursorEx(CSR_GLSETUP, 271, "CSR_GLSETUP", "GLSetup", "GLSetup")
-        SqlCursorEx(CSR_PCSetup, 15, "CSR_PCSetup", "pcsetup", "pcsetup")
-        SqlCursorEx(CSR_PJContrl, 15, "CSR_PJContrl", "pjcontrl", "pjcontrl")
-        SqlCursorEx(CSR_XNALOG, 15, "CSR_XNALOG", "XNALOG", "XNALOG")
-        SqlCursorEx(csr_acctsub, 15, "CSR_ACCTSUB", "ACCTSUB", "ACCTSUB")
-        SqlCursorEx(csr_XNAIMPORT2, 15, "CSR_XNAIMPORT2", "XNAIMPORT", "XNAIMPORT")
-        SqlCursorEx(csr_XNAIMPORTHDR, 15, "CSR_XNAIMPORTHDR", "XNAIMPORTHDR", "XNAIMPORTHDR")
+        SqlCursorEx(CSR_PCSetup, NOLEVEL, "CSR_PCSetup", "pcsetup", "pcsetup")
+        SqlCursorEx(CSR_PJContrl, NOLEVEL, "CSR_PJContrl", "pjcontrl", "pjcontrl")
+        SqlCursorEx(CSR_XNALOG, NOLEVEL, "CSR_XNALOG", "XNALOG", "XNALOG")
+        SqlCursorEx(csr_acctsub, NOLEVEL, "CSR_ACCTSUB", "ACCTSUB", "ACCTSUB")
+        SqlCursorEx(csr_XNAIMPORT2, NOLEVEL, "CSR_XNAIMPORT2", "XNAIMPORT", "XNAIMPORT")
+        SqlCursorEx(csr_XNAIMPORTHDR, NOLEVEL, "CSR_XNAIMPORTHDR", "XNAIMPORTHDR", "XNAIMPORTHDR")
 
         ScreenInit()
         bRegistered = RegObj.IsModuleRegistered(RegObj.GetNationalAcctName)
@@ -141,16 +141,16 @@ Partial Friend Class Form1
         End If
         serr1 = AutoNbrDefault(cNABatNbr, "XNAPaymentAutoNbr", cNABatNbrD, CNULL)
         serr1 = SqlFetch1(CSR_PCSetup, "PCSetup_All", bPCSetup)
-        If serr1 = 0 And bPCSetup.S4Future3 = "S" Then 'Project Controller is installed and set up
+        If serr1 = DBSUCCESS And bPCSetup.S4Future3 = "S" Then 'Project Controller is installed and set up
             bolPCInstalledAndSetup = True
             serr1 = SqlFetch1(CSR_PJContrl, "PJCONTRL_SPK0" & SParm("PA") & SParm("NO-POST-PROJECT"), bpjCONTRL)
-            If serr1 = 0 Then
+            If serr1 = DBSUCCESS Then
                 g_NoPostProj = Strings.Left(bpjCONTRL.CONTROL_DATA, 32)
             Else
                 g_NoPostProj = ""
             End If
             serr1 = SqlFetch1(CSR_PJContrl, "PJCONTRL_SPK0" & SParm("PA") & SParm("DEFAULT-TASK"), bpjCONTRL)
-            If serr1 = 0 Then
+            If serr1 = DBSUCCESS Then
                 g_Default_Task = Strings.Left(bpjCONTRL.CONTROL_DATA, 32)
                 g_Default_Flag = Mid(bpjCONTRL.CONTROL_DATA, 33, 1)
             Else
@@ -187,7 +187,7 @@ Partial Friend Class Form1
     End Sub
 
     Private Sub Spread1_LineGotFocus(ByRef MaintFlg As Short, ByRef RetVal As Short) Handles Spread1.LineGotFocusEvent
-        If MaintFlg = 0 Then
+        If MaintFlg = NEWROW Then
             bXNADetail.NABatNbr = bXNAHeader.NABatNbr
             bXNADetail.CpnyId = bpes.CpnyID
         End If

@@ -19,7 +19,7 @@ Partial Friend Class Form1
             '   applied to INPROC batch numbers.
             serr1 = SqlFetch1(CSR_XNADETAIL_L, "XNADetail_BatNbr " & SParm(bXNAHeader.NABatNbr), bXNADetail)  'Initial Detail Fetch
 
-            Do While serr1 <> 9
+            Do While serr1 <> NOTFOUND
                 bXDetail.CopyClass(nXDetail)            'Init bXDetail
 
                 bXDetail.ARRefNbr = bXNADetail.ARRefNbr
@@ -43,7 +43,7 @@ Partial Friend Class Form1
                 bXDetail.TotApply = FPAdd(bXDetail.CuryApplAmt, bXDetail.DiscAmt, -32768)
 
                 serr1 = SqlFetch1(CSR_ARDOC, "XNAARDoc_Closed " & SParm(bXDetail.RefNbr) & SParm(bXDetail.CustId), bARDoc)
-                If serr1 <> 9 Then
+                If serr1 <> NOTFOUND Then
                     bXDetail.DocDesc = bARDoc.DocDesc
                     bXDetail.CuryDocBal = bARDoc.CuryDocBal
                     bXDetail.DueDate = bARDoc.DueDate
@@ -59,13 +59,13 @@ Partial Friend Class Form1
                 bXHeader.ApplyTotal = bXHeader.ApplyTotal + bXDetail.CuryApplAmt
                 bXHeader.DiscTotal = FPAdd(bXHeader.DiscTotal, bXDetail.DiscAmt, -32768)
                 ' serr1 was overwritten by the ARDoc lookup above, so this fetch must stay last in
-                ' the loop to restore the loop condition; 9 ends the loop.
+                ' the loop to restore the loop condition; NOTFOUND ends the loop.
                 serr1 = SFetch1(CSR_XNADETAIL_L, bXNADetail)
             Loop
         Else
             serr1 = SqlFetch1(CSR_ARDOC, "XNAARDoc_OpenDetails " & SParm(bXNAHeader.CustId), bARDoc)
 
-            Do While serr1 <> 9
+            Do While serr1 <> NOTFOUND
 
                 If ValidARDoc(bARDoc.RefNbr_Renamed, bARDoc.DocType, bARDoc.CustId) Then
                     bXDetail.CopyClass(nXDetail)            'Fill the rbXdetail structure with values
@@ -84,7 +84,7 @@ Partial Friend Class Form1
                     ' serr2 is used here so that serr1 still holds the ARDoc cursor status that
                     ' drives the outer loop.
                     serr2 = SqlFetch1(CSR_XNADETAIL_L, "XNADetail_RefNbr " & SParm(Trim(bARDoc.CustId)) & SParm(Trim(bARDoc.RefNbr_Renamed)) & SParm(Trim(bARDoc.DocType)), bXNADetail)
-                    If serr2 <> 9 Then
+                    If serr2 <> NOTFOUND Then
                         ' A document already saved in a different batch is left out of the grid.
                         If Trim(bXNADetail.NABatNbr) = Trim(bXNAHeader.NABatNbr) Then
                             bXDetail.ARRefNbr = bXNADetail.ARRefNbr
@@ -133,7 +133,7 @@ Partial Friend Class Form1
         MClear(imemspread2)         'Clear the mem file for the screen
 
         serr1 = SqlFetch1(csr_XIMPORTLOOKUP, "XNAIMPORTLOOKUP " & SParm(bXNAHeader.CustId), bxImportLookup) 'Initial Detail Fetch
-        Do While serr1 <> 9
+        Do While serr1 <> NOTFOUND
 
             MInsert(imemspread2)
 
@@ -184,8 +184,8 @@ Partial Friend Class Form1
         ' Only release is checked, and a batch with a zero amount cannot be released.
         If Trim(ChkStrg) = "R" Then
             If bXNAHeader.OrigDocAmt = 0 Then
-                MessBox("Cannot release a document with no value.", 48, "Warning")
-                RetVal = 32000
+                MessBox("Cannot release a document with no value.", MsgBoxStyle.Exclamation, "Warning")
+                RetVal = RETURN_CANCEL
                 Exit Sub
             End If
         End If
@@ -198,7 +198,6 @@ Partial Friend Class Form1
     Private Sub cCMRefNbr_Chk(ByRef ChkStrg As String, ByRef RetVal As Short) Handles cCMRefNbr.ChkEvent
 
         Dim Marker As Short
-        Dim Marker2 As Short
         Dim CustLine As String
         Dim RefNbr As String
         Dim TmpRef As String
@@ -206,7 +205,6 @@ Partial Friend Class Form1
         ' ChkStrg arrives as "RefNbr | CustID". For "INV001 | C100", Marker is 7, RefNbr is
         ' "INV001" and CustLine starts at position 10, giving "C100".
         Marker = InStr(1, ChkStrg, " | ")
-        Marker2 = InStr(Marker + 1, ChkStrg, " | ")
 
         RefNbr = Trim(Strings.Left(ChkStrg, Marker))
         CustLine = RTrim(Mid(ChkStrg, Marker + 3, Len(ChkStrg)))
@@ -265,12 +263,12 @@ Partial Friend Class Form1
         'Validate the AppliedAmt() so that the Detail Apply does not exceed Header ApplyTotal
 
         Dim dAppliedAmtPur As Double
-        Dim dTmp As Double
+        Dim dRoomLeft As Double
 
         ' Applications in a partially released batch cannot be changed.
         If bXNAHeader.Status = "P" Then
-            MessBox("Cannot modify application for a Partially Released batch.", 48, "System Message")
-            RetVal = 32000
+            MessBox("Cannot modify application for a Partially Released batch.", MsgBoxStyle.Exclamation, "System Message")
+            RetVal = RETURN_CANCEL
             Exit Sub
         End If
 
@@ -278,11 +276,11 @@ Partial Friend Class Form1
         ' current amount added back so a replaced value is not counted twice. For example,
         ' OrigDocAmt 1000 and ApplyTotal 600, of which this line holds 200, gives 1000 - 600 + 200
         ' = 600.
-        dTmp = FPSub(bXNAHeader.OrigDocAmt, bXHeader.ApplyTotal, -32768)
-        dTmp = FPAdd(dTmp, bXDetail.CuryApplAmt, -32768)
-        If dTmp < Val(ChkStrg) Then
-            MessBox("Sum of applied amounts must not exceed the document balance.", 48, "Warning")
-            RetVal = 32000
+        dRoomLeft = FPSub(bXNAHeader.OrigDocAmt, bXHeader.ApplyTotal, -32768)
+        dRoomLeft = FPAdd(dRoomLeft, bXDetail.CuryApplAmt, -32768)
+        If dRoomLeft < Val(ChkStrg) Then
+            MessBox("Sum of applied amounts must not exceed the document balance.", MsgBoxStyle.Exclamation, "Warning")
+            RetVal = RETURN_CANCEL
             Exit Sub
         End If
 
@@ -293,16 +291,16 @@ Partial Friend Class Form1
 
         If FPRnd(dAppliedAmtPur, -32768) > FPRnd(bXDetail.CuryDocBal, -32768) Then
             Mess(217)
-            RetVal = 32000
+            RetVal = RETURN_CANCEL
             Exit Sub
         End If
 
         If FPRnd(Val(ChkStrg), -32768) > FPRnd(bXDetail.CuryDocBal, -32768) Then
-            MessBox("Amount applied is greater than the document balance.", 48, "Warning")
-            RetVal = 32000
+            MessBox("Amount applied is greater than the document balance.", MsgBoxStyle.Exclamation, "Warning")
+            RetVal = RETURN_CANCEL
         Else
             ' With the example above, entering 450 leaves 600 - 450 = 150 unapplied.
-            bXHeader.UnAppliedAmt = FPSub(dTmp, Val(ChkStrg), -32768)
+            bXHeader.UnAppliedAmt = FPSub(dRoomLeft, Val(ChkStrg), -32768)
             bXDetail.TotApply = dAppliedAmtPur
             bXDetail.NewDocBal = FPSub(bXDetail.CuryDocBal, bXDetail.TotApply, -32768)
             DispFields(Me, PNULL, PNULL)
@@ -315,7 +313,7 @@ Partial Friend Class Form1
         'First Fetch the Customer record to get the value for Vend_Name field.
         serr1 = SqlFetch1(CSR_CUSTOMER, "select * from customer where custid = " & SParm(ChkStrg), bCustomer)
 
-        If serr1 <> 9 Then
+        If serr1 <> NOTFOUND Then
             lName.Text = bCustomer.Name
             lPhone.Text = bCustomer.BillPhone
         Else
@@ -342,8 +340,8 @@ Partial Friend Class Form1
         Dim dDiscPur As Double
 
         If bXNAHeader.Status = "P" Then
-            MessBox("Cannot modify application for a Partially Released batch.", 48, "System Message")
-            RetVal = 32000
+            MessBox("Cannot modify application for a Partially Released batch.", MsgBoxStyle.Exclamation, "System Message")
+            RetVal = RETURN_CANCEL
             Exit Sub
         End If
 
@@ -352,14 +350,14 @@ Partial Friend Class Form1
         dDiscPur = FPAdd(bXDetail.CuryApplAmt, Val(ChkStrg), -32768)
         If FPRnd(dDiscPur, -32768) > FPRnd(bXDetail.CuryDocBal, -32768) Then
             Mess(217)
-            RetVal = 32000
+            RetVal = RETURN_CANCEL
             Exit Sub
         End If
 
         ' The discount may not exceed the discount still available on the document.
         If FPRnd(Val(ChkStrg), -32768) > FPRnd(bXDetail.CuryDiscBal, -32768) Then
             Messf(15, bXDetail.CuryDiscBal, "", "", "", "", "")
-            RetVal = 32000
+            RetVal = RETURN_CANCEL
             Exit Sub
         End If
 
@@ -376,9 +374,9 @@ Partial Friend Class Form1
     Private Sub cDocDate_Chk(ByRef ChkStrg As String, ByRef RetVal As Short) Handles cDocDate.ChkEvent
         'Checks for Null value date
         If ChkStrg = "" Then
-            MessBox("You must enter a Doc Date before you can Save.", 48, "Warning")
+            MessBox("You must enter a Doc Date before you can Save.", MsgBoxStyle.Exclamation, "Warning")
             cDocDate.Focus()
-            RetVal = 32000
+            RetVal = RETURN_CANCEL
             Exit Sub
         End If
 
@@ -386,7 +384,7 @@ Partial Friend Class Form1
     Private Sub cNABatNbr_Chk(ByRef ChkStrg As String, ByRef RetVal As Short) Handles cNABatNbr.ChkEvent
 
         serr1 = PVChkFetch1(PNULL, CSR_XNAHEADER, ChkStrg, bXNAHeader)
-        If serr1 <> 9 Then
+        If serr1 <> NOTFOUND Then
             ' Open batches default to handling "H", and all others to "N".
             If bXNAHeader.Status = "O" Then
                 bXHeader.BatchHandling = "H"
@@ -438,7 +436,7 @@ Partial Friend Class Form1
         ' Uses the CustId from the header just fetched, not from the screen.
         serr1 = SqlFetch1(CSR_CUSTOMER, "Customer_all " & SParm(bXNAHeader.CustId), bCustomer)
 
-        If serr1 <> 9 Then
+        If serr1 <> NOTFOUND Then
             lName.Text = bCustomer.Name
             lPhone.Text = bCustomer.BillPhone
         Else

@@ -22,7 +22,7 @@ Partial Friend Class Form1
 
     ''' <summary>
     ''' Hands out the next free NA reference number and saves it to the setup row. Returns Nothing
-    ''' and saves nothing when the setup fetch returns 9.
+    ''' and saves nothing when the setup fetch returns NOTFOUND.
     ''' </summary>
     Private Function GetNextRefNbr() As String
         Dim sTmpRefNbr As New FixedLengthString(10)
@@ -32,7 +32,7 @@ Partial Friend Class Form1
         bGoodNbr = False
 
         serr1 = SqlFetch1(CSR_XNASETUP, "select * from xnasetup", bXNASetup)
-        If serr1 <> 9 Then
+        If serr1 <> NOTFOUND Then
             iLen = CShort(Len(Trim(bXNASetup.LastNARefNbr)))
             ' The width comes from the trimmed stored value, so its length is kept; an empty value
             ' counts as eight characters.
@@ -44,10 +44,10 @@ Partial Friend Class Form1
                 sTmpRefNbr.Value = "NA" & Trim(bXNASetup.LastNARefNbr)
                 serr1 = SqlFetch1(CSR_ARDOC, "ARDoc_Cpny_RefNbr " & VBTools.SParm("%") & VBTools.SParm(sTmpRefNbr.Value), sdoARDOC.bARDoc)
                 ' A number is taken only when both the ARDoc lookup and the XNAHeader lookup
-                ' return 9; otherwise the loop steps on to the next value.
-                If serr1 = 9 Then
+                ' return NOTFOUND; otherwise the loop steps on to the next value.
+                If serr1 = NOTFOUND Then
                     serr1 = SqlFetch1(CSR_XNAHEADERWork, "XNAHeader_RefNbr " & VBTools.SParm("%") & VBTools.SParm(sTmpRefNbr.Value) & VBTools.SParm("%"), bXNAHeaderWork)
-                    If serr1 = 9 Then bGoodNbr = True
+                    If serr1 = NOTFOUND Then bGoodNbr = True
                 End If
             Loop
             GetNextRefNbr = sTmpRefNbr.Value
@@ -123,14 +123,14 @@ Partial Friend Class Form1
     ''' Reorders the detail grid by the header sort order without losing each line's status.
     ''' </summary>
     Private Sub SortGrid()
-        Dim key As Short
+        Dim MaintFlg As Short
         Dim Stat As Short
         Dim MOrd As Short
 
         ' The grid lines are copied into a temporary array first, because sorting happens there
         ' and the grid is rebuilt from it.
         MOrd = VBTools.MOpen(True, bXDetailWork, PNULL, PNULL, PNULL)
-        serr1 = MFirst(iMemOrdDet, key)
+        serr1 = MFirst(iMemOrdDet, MaintFlg)
         MDisplay(iMemOrdDet)
         While serr1 = DBSUCCESS
             ' The line status is carried with each copy, so the grid's line flags survive the
@@ -139,7 +139,7 @@ Partial Friend Class Form1
             bXDetailWork.CopyClass(bXDetail)
             MInsert(MOrd)
             MSetLineStatus(MOrd, Stat)
-            serr1 = MNext(iMemOrdDet, key)
+            serr1 = MNext(iMemOrdDet, MaintFlg)
         End While
 
         'Build keys
@@ -169,15 +169,15 @@ Partial Friend Class Form1
         ' The grid is cleared only after the sort, then refilled in sorted order.
         MClear(iMemOrdDet)
         MDisplay(iMemOrdDet)
-        serr1 = MFirst(MOrd, key)
+        serr1 = MFirst(MOrd, MaintFlg)
         While serr1 = DBSUCCESS
             Stat = MGetLineStatus(MOrd)
             bXDetail.CopyClass(bXDetailWork)
             MInsert(iMemOrdDet)
             MSetLineStatus(iMemOrdDet, Stat)
-            serr1 = MNext(MOrd, key)
+            serr1 = MNext(MOrd, MaintFlg)
         End While
-        serr1 = MFirst(iMemOrdDet, key)
+        serr1 = MFirst(iMemOrdDet, MaintFlg)
         MDisplay(iMemOrdDet)
         MClose(MOrd)
     End Sub

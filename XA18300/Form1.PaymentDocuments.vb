@@ -5,12 +5,10 @@ Partial Friend Class Form1
 
     ' ------------------------------------------------------------------------------------------------------------------------
     Private Function InsertDoc() As Boolean
-        Dim str1 As String ' Work variable
         Dim i As Integer, n As Short
         Dim oControl As SIVControl
         Dim sLevel As String
         Dim codestate As Integer
-        Dim sdoctype As String
 
 
         On Error GoTo ErrorHandler
@@ -244,19 +242,18 @@ ErrorHandler:
 
 ' Only 6243 resumes. Any other error is logged and the sub ends without telling the caller.
 ErrorHandler:
-        g.ErrNum = Val(Err.Description)
-        g.ErrMsg = Err.Description
-        Select Case g.ErrNum
+        g_Error.ErrNum = Val(Err.Description)
+        g_Error.ErrMsg = Err.Description
+        Select Case g_Error.ErrNum
             Case 6243 : Resume Next
         End Select
-        Call InsertXNALog_Quick("Error in InsertDMApplyDoc: " & g.ErrMsg)
+        Call InsertXNALog_Quick("Error in InsertDMApplyDoc: " & g_Error.ErrMsg)
 
     End Sub
     ' --------------------------------------------------------------------------------------------------------------------------------------
     Private Sub InsertUnappliedAmt()
         Dim sLevel As String
         Dim oControl As SIVControl
-        Dim g_Last As String = "" 'Used to record the last action before error occured
         oControl = ARPayment.Controls("crefnbr")
         sLevel = CStr(oControl.Properties("Level").Value)
         If (ARPayment.GetEntityStatus(sLevel) <> sivEntityStatus.stNew And Trim(ARPayment.Controls("cCustId").Value) <> "") Then
@@ -421,9 +418,9 @@ ErrorHandler:
         bXHeader.ApplyTotal = 0
         bXHeader.DiscTotal = 0
         serr2 = MFirst(iMemOrdDet, iDummy)
-        ' Deletes rows until the call returns 9. When MFirst already returns 9, nothing is
+        ' Deletes rows until the call returns NOTFOUND. When MFirst already returns NOTFOUND, nothing is
         ' deleted.
-        While serr2 <> 9
+        While serr2 <> NOTFOUND
             serr2 = MDelete(iMemOrdDet, iDummy)
         End While
         ' Redisplays so the grid shows the emptied array.
@@ -433,9 +430,9 @@ ErrorHandler:
     Private Function ValidARDoc(ByRef strRefNbr As String, ByRef strDoctype As String, ByRef strCustID As String) As Boolean
         serr3 = SqlFetch1(CSR_ARDocWork, "UnrlsedPayCheck " & _
             SParm(strRefNbr) & SParm(strDoctype) & SParm(strCustID), bARDocWork)
-        ' Valid only when the fetch returns 9 and the company check passes. Any other fetch result
+        ' Valid only when the fetch returns NOTFOUND and the company check passes. Any other fetch result
         ' gives False.
-        If serr3 = 9 Then
+        If serr3 = NOTFOUND Then
             ' Rejected only when both the GL setup company and the AR document company differ from
             ' bpes.CpnyID.
             If Trim(sdoGLSETUP.bGLSetup.CpnyId) <> Trim(bpes.CpnyID) And _

@@ -26,7 +26,7 @@ Partial Friend Class Form1
                         ' CM and PP batches must apply a nonzero amount. Other types may go ahead
                         ' with a zero total.
                         If (Trim(bXNAHeader.TranType) = "CM" Or Trim(bXNAHeader.TranType) = "PP") And bXHeader.ApplyTotal = 0 Then
-                            MessBox("Amount applied cannot be zero.  Process terminated.", 48, "Warning")
+                            MessBox("Amount applied cannot be zero.  Process terminated.", MsgBoxStyle.Exclamation, "Warning")
                             Status(-2, 0, "", 0)
                             Exit Sub
                         End If
@@ -65,7 +65,7 @@ Partial Friend Class Form1
                             ' EventLog afterward is taken to mean the release did not happen.
                             ARMemo.[New]("Batch")
                             If Trim(ARMemo.EventLog) <> "" Then
-                                MessBox("The Solomon Credit Memo Transfer Batch was not released.", 48, "Error")
+                                MessBox("The Solomon Credit Memo Transfer Batch was not released.", MsgBoxStyle.Exclamation, "Error")
                             End If
                             ARMemo.Quit()
                             ARMemo.Dispose()
@@ -108,9 +108,9 @@ Partial Friend Class Form1
                         iRet = MFirst(iMemOrdDet, MaintFlg)
                         bNewCust = True
 
-                        ' The loop stops when MFirst/MNext return 9, or at the first invoice that
+                        ' The loop stops when MFirst/MNext return NOTFOUND, or at the first invoice that
                         ' cannot be paid.
-                        Do Until iRet = 9 Or bError
+                        Do Until iRet = NOTFOUND Or bError
                             iCount = iCount + 1
                             ' Rows with nothing applied are skipped and keep their status.
                             If bXDetail.CuryApplAmt <> 0 Then
@@ -138,7 +138,7 @@ Partial Friend Class Form1
                                 ' before MUpdate writes it back to the grid.
                                 bXDetail.ARRefNbr = ARPayment.Controls.Item("cRefNbr").Value
                                 bXDetail.Status = "C"
-                                If TestLevelChg(1) = 4 Then
+                                If TestLevelChg(1) = NOTCHANGED Then
                                     Call SetLevelChg(1, Updated)
                                 End If
                                 MUpdate(iMemOrdDet)
@@ -149,7 +149,7 @@ Partial Friend Class Form1
 
                         bXHeader.SortOrder = sSort
                         SortGrid()
-                        If TestLevelChg(1) = 4 Then
+                        If TestLevelChg(1) = NOTCHANGED Then
                             Call SetLevelChg(1, Updated)
                         End If
                         MSetRow(iMemOrdDet, iFirstRowNum)
@@ -169,7 +169,7 @@ Partial Friend Class Form1
                             ' batch number, with quotes doubled for the SQL literal. Only the
                             ' first matching row is fetched.
                             serr1 = SqlFetch1(CSR_ARDOC, "SELECT * FROM ARDoc WHERE DocDesc LIKE 'NA" & Replace(Trim(bXNAHeader.NABatNbr), "'", "''") & "%'", bARDoc)
-                            If serr1 <> 9 Then
+                            If serr1 <> NOTFOUND Then
                                 InsertDMApplyDoc()
                                 ' The memo is applied for the full ApplyTotal and is passed as a
                                 ' new customer document.
@@ -231,7 +231,7 @@ Partial Friend Class Form1
 
                         ARPayment.[New]("Batch")
                         If Trim(ARPayment.EventLog) <> "" Then
-                            MessBox("The Solomon Payment Application Batch was not released.", 48, "Error")
+                            MessBox("The Solomon Payment Application Batch was not released.", MsgBoxStyle.Exclamation, "Error")
                         End If
                         ARPayment.Quit()
                         ARPayment.Dispose()
@@ -247,7 +247,7 @@ Partial Friend Class Form1
 
                         InsertXNALog("End Release Process", "", "", "", "0803000")
                     Else
-                        MessBox("You cannot process this batch, it is closed.", 48, "System Message")
+                        MessBox("You cannot process this batch, it is closed.", MsgBoxStyle.Exclamation, "System Message")
                     End If
                     Exit Sub
 

@@ -8,7 +8,7 @@ Partial Friend Class Form1
 #Region " Code that is not attached to a PowerTalk object"
     Private Sub Update1_UpdateEvent(ByVal Level As Short, ByVal InsertFlg As Short, ByVal LevelsDone As Short, ByVal LevelsLeft As Short, ByRef RetVal As Short) Handles Update1.UpdateEvent
         On Error GoTo ErrTrap
-        Dim rowcnt As Short
+        Dim iorigrow As Short
         'UpdateEvent Code is executed during database update; anything written
         'to the database here can be rolled back with a call to TranAbort or
         'TranAbort(cErrMsg), where cErrMsg is an error message to be displayed after
@@ -30,7 +30,7 @@ Partial Friend Class Form1
                 sql(CSR_XNADETAIL_D, "XNADetail_DeleteBatch " & sparm(bXNAHeader.NABatNbr))
             End If
 
-            rowcnt = MGetRowNum(iMemOrdDet)
+            iorigrow = MGetRowNum(iMemOrdDet)
 
             'Iterate through all detail lines to write those that were not deleted
             ' but first update XADetail database timestamps (tdsLn4 is a temporary detail record that
@@ -38,15 +38,15 @@ Partial Friend Class Form1
             'Note:  We should resave all records in vah_D and vah_D here because 
             '       it is possible that records are weren't entry fields (and will not be timestamped)
             '       could have been updated during the posting process (crossrate could be selected from multiple currencies).
-            Dim RecType As Short
+            Dim MaintFlg As Short
             Dim i As Short
-            i = MFirst(iMemOrdDet, RecType)
-            ' MFirst and MNext return 9 past the last grid row. Every row is visited, and the
+            i = MFirst(iMemOrdDet, MaintFlg)
+            ' MFirst and MNext return NOTFOUND past the last grid row. Every row is visited, and the
             ' current row is restored afterwards.
-            Do While i <> 9
-                ' Rows of record type 4 keep their existing timestamps, and every other row is
+            Do While i <> NOTFOUND
+                ' Unchanged rows keep their existing timestamps, and every other row is
                 ' restamped before it is stored.
-                If Not RecType = 4 Then SetTDSFields(bXDetail.Crtd_DateTime, bXDetail.Crtd_Prog, bXDetail.Crtd_User, bXDetail.LUpd_DateTime, bXDetail.LUpd_Prog, bXDetail.LUpd_User)
+                If Not MaintFlg = NOTCHANGED Then SetTDSFields(bXDetail.Crtd_DateTime, bXDetail.Crtd_Prog, bXDetail.Crtd_User, bXDetail.LUpd_DateTime, bXDetail.LUpd_Prog, bXDetail.LUpd_User)
 
                 MUpdate(iMemOrdDet)
 
@@ -56,12 +56,12 @@ Partial Friend Class Form1
                     InsertDetail()
                 End If
 
-                i = MNext(iMemOrdDet, RecType)
+                i = MNext(iMemOrdDet, MaintFlg)
             Loop
 
             'now reset current row to the orig row number
 
-            MSetRow(iMemOrdDet, rowcnt)
+            MSetRow(iMemOrdDet, iorigrow)
             MDisplay(iMemOrdDet)
 
             RetVal = 0
@@ -72,8 +72,8 @@ Partial Friend Class Form1
 ' Every error raised in this update, whatever its cause, shows this same setup message and
 ' cancels the update, so what it wrote is rolled back.
 ErrTrap:
-        MessBox("Please setup first Batch and Reference numbers in the Setup module.", 0, "Error")
-        RetVal = 32000
+        MessBox("Please setup first Batch and Reference numbers in the Setup module.", MsgBoxStyle.OkOnly, "Error")
+        RetVal = RETURN_CANCEL
 
 
 
@@ -90,8 +90,8 @@ ErrTrap:
         Dim lErrorNumber As Integer
         ' Ctl_Last and Val_Last hold the field being set, so the error handler can log which field
         ' failed.
-        g.Ctl_Last = "Set Lvl in InsertMemo"
-        g.Val_Last = "."
+        g_Error.Ctl_Last = "Set Lvl in InsertMemo"
+        g_Error.Val_Last = "."
 
         ' Next three lines are for the Memo Invoice process
         ' First, enter the header
@@ -102,28 +102,28 @@ ErrTrap:
         ARMemo.[New](Ctl.Properties("Level").Value)
 
 
-        g.Ctl_Last = "cDocType"
-        g.Val_Last = "Debit Memo"
+        g_Error.Ctl_Last = "cDocType"
+        g_Error.Val_Last = "Debit Memo"
         ARMemo.Controls("cDocType").Value = "Debit Memo"
 
         '    If auto-ref field is turned on in the AR setup file, then get next avail ref nbr
         If bARSetup.AutoRef = 0 Then
-            g.Ctl_Last = "cRefNbr"
-            g.Val_Last = GetNextRefNbr()
-            ARMemo.Controls("cRefNbr").Value = g.Val_Last
+            g_Error.Ctl_Last = "cRefNbr"
+            g_Error.Val_Last = GetNextRefNbr()
+            ARMemo.Controls("cRefNbr").Value = g_Error.Val_Last
         End If
 
-        g.Ctl_Last = "ccustid"
-        g.Val_Last = Trim(bSourceDoc.CustId)
+        g_Error.Ctl_Last = "ccustid"
+        g_Error.Val_Last = Trim(bSourceDoc.CustId)
         ARMemo.Controls("ccustid").Value = Trim(bSourceDoc.CustId)
 
-        g.Ctl_Last = "corigdocamt"
-        g.Val_Last = bXHeader.ApplyTotal
+        g_Error.Ctl_Last = "corigdocamt"
+        g_Error.Val_Last = bXHeader.ApplyTotal
         ARMemo.Controls("corigdocamt").Value = bXHeader.ApplyTotal
 
 
-        g.Ctl_Last = ".Sec II"
-        g.Val_Last = "."
+        g_Error.Ctl_Last = ".Sec II"
+        g_Error.Val_Last = "."
 
         ' Stamp description NA batch nbr - trantype - refnbrapply.
         ' If this description is longer than 30 chars, it is truncated.  The full description will
@@ -170,12 +170,12 @@ ErrTrap:
             ARMemo.Controls("ctaxiddflt").Value = ""
         End If
 
-        g.Ctl_Last = "cPerPost L"
-        g.Val_Last = bXNAHeader.PerPost
-        ARMemo.Controls("cPerPost").Value = g.Val_Last
+        g_Error.Ctl_Last = "cPerPost L"
+        g_Error.Val_Last = bXNAHeader.PerPost
+        ARMemo.Controls("cPerPost").Value = g_Error.Val_Last
 
-        g.Ctl_Last = "."
-        g.Val_Last = "."
+        g_Error.Ctl_Last = "."
+        g_Error.Val_Last = "."
         Exit Sub
 
         ' Code to display detailed error if Solomon error occurs
@@ -189,7 +189,7 @@ InsertMemoErr:
         Else
             lErrorNumber = Err.Number
         End If
-        InsertXNALog_Quick(g.Ctl_Last & "[" & g.Val_Last & "]")
+        InsertXNALog_Quick(g_Error.Ctl_Last & "[" & g_Error.Val_Last & "]")
         InsertXNALog_Quick("Err:" & lErrorNumber)
         Select Case lErrorNumber
             Case 2048
@@ -276,7 +276,7 @@ InsertMemoErr:
     ''' <summary>
     ''' Returns True when either value is blank. The acct/sub table is checked only when GL
     ''' validation is -1, and the cash account table only when a CASetup row exists. SqlFetch1
-    ''' returns 9 when no row is found.
+    ''' returns NOTFOUND when no row is found.
     ''' </summary>
     Private Function ValidateAcctSub(ByVal sacct As String, ByVal ssub As String) As Boolean
         Dim OK As Boolean
@@ -289,10 +289,10 @@ InsertMemoErr:
             If bGLSetup.ValidateAcctSub = -1 Then
                 s = "select * from acctsub where cpnyid = " & sparm(bpes.CpnyID) & " and account = " & sparm(sacct) & " and subaccount = " & sparm(ssub)
                 ret = SqlFetch1(CSR_acctsub, s, bAcctSub)
-                If ret <> 9 Then
+                If ret <> NOTFOUND Then
                     OK = True
                 Else
-                    MessBox("Account/Sub validation is enabled and this Account/Sub combination is not defined.", 48, "Validation Error")
+                    MessBox("Account/Sub validation is enabled and this Account/Sub combination is not defined.", MsgBoxStyle.Exclamation, "Validation Error")
                     OK = False
                     ValidateAcctSub = OK
                     Exit Function
@@ -300,11 +300,11 @@ InsertMemoErr:
             End If
             s = "select * from casetup"
             ret = SqlFetch1(CSR_CASETUP, s, bCASetup)
-            If ret <> 9 Then
+            If ret <> NOTFOUND Then
                 s = "select * from cashacct where bankacct = " & sparm(sacct) & " and banksub = " & sparm(ssub) & " and cpnyid = " & sparm(bpes.CpnyID)
                 ret = SqlFetch1(CSR_cashacct, s, bCashAcct)
-                If ret = 9 Then
-                    MessBox("Cash Manager is active and the Account/Sub is not defined for this company.", 48, "Validation Error")
+                If ret = NOTFOUND Then
+                    MessBox("Cash Manager is active and the Account/Sub is not defined for this company.", MsgBoxStyle.Exclamation, "Validation Error")
                     OK = False
                 Else
                     OK = True
@@ -318,9 +318,9 @@ InsertMemoErr:
     End Function
 
     Private Sub cCashSub_ChkEvent(ByRef ChkStrg As String, ByRef RetVal As Short) Handles cCashSub.ChkEvent
-        ' 32000 rejects the entry without a second message, because ValidateAcctSub has already
+        ' RETURN_CANCEL rejects the entry without a second message, because ValidateAcctSub has already
         ' shown one.
-        If Not ValidateAcctSub(bXNAHeader.CashAcct, ChkStrg) Then RetVal = 32000
+        If Not ValidateAcctSub(bXNAHeader.CashAcct, ChkStrg) Then RetVal = RETURN_CANCEL
     End Sub
 
     Private Sub UseCashFields(ByVal UseThem As Boolean)
@@ -372,11 +372,9 @@ InsertMemoErr:
 
 #Region " Auto Apply"
     Private Sub DoTotals(ByRef OrigDocAmt As Double)
-        Dim UnapplyAmt As Double
         ' Example: original 1000 and applied 750 give 250 unapplied. Applying more than the
         ' original gives a negative value.
-        UnapplyAmt = FPSub(OrigDocAmt, bXHeader.ApplyTotal, -32768)
-        bXHeader.UnAppliedAmt = UnapplyAmt
+        bXHeader.UnAppliedAmt = FPSub(OrigDocAmt, bXHeader.ApplyTotal, -32768)
         DispField(cUnappliedAmt)
     End Sub
 
@@ -384,7 +382,7 @@ InsertMemoErr:
 
         Dim UnapplyAmt As Double
         If bXNAHeader.Status = "P" Then
-            MessBox("Cannot modify application for a Partially Released batch.", 48, "System Message")
+            MessBox("Cannot modify application for a Partially Released batch.", MsgBoxStyle.Exclamation, "System Message")
             Exit Sub
         End If
         ' originally allotted amt to a detail line
@@ -429,9 +427,9 @@ InsertMemoErr:
 
 
             DoTotals(bXNAHeader.OrigDocAmt)
-            ' Flags level 1 as changed when its state is 4, so the edited application is picked up
+            ' Flags level 1 as changed when it is NOTCHANGED, so the edited application is picked up
             ' by the next save.
-            If TestLevelChg(1) = 4 Then SetLevelChg(1, 2)
+            If TestLevelChg(1) = NOTCHANGED Then SetLevelChg(1, UPDATED)
         End If
     End Sub
 
@@ -439,7 +437,7 @@ InsertMemoErr:
 Private Sub ZeroOutApplyLine()
 
     If bXNAHeader.Status = "P" Then
-        MessBox("Cannot modify application for a Partially Released batch.", 48, "System Message")
+        MessBox("Cannot modify application for a Partially Released batch.", MsgBoxStyle.Exclamation, "System Message")
         Exit Sub
     End If
 
@@ -457,25 +455,25 @@ Private Sub ZeroOutApplyLine()
     DispField(cTotApply)
     DispField(cNewDocBal)
     DoTotals(bXNAHeader.OrigDocAmt)
-    If TestLevelChg(1) = 4 Then SetLevelChg(1, 2)
+    If TestLevelChg(1) = NOTCHANGED Then SetLevelChg(1, UPDATED)
 
 
 End Sub
 
 
-Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cbMstrApply.Click
+Private Sub cbMstrApply_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cbMstrApply.Click
     Dim iorigrow As Integer
     ' apply to a logical group of detail lines
-    Dim irow As Integer
+    Dim MaintFlg As Integer
     Dim i As Short
     Dim iResetApply As Boolean
 
     ' A filter amount, once used up, ends the apply: at 0 it would read as no filter.
     Dim bFilter As Boolean = bxUnbound.ApplyAmt > 0
     iorigrow = MGetRowNum(iMemOrdDet)
-    i = MFirst(iMemOrdDet, irow)
+    i = MFirst(iMemOrdDet, MaintFlg)
     ' With no grid rows there is nothing to apply.
-    If i = 9 Then Exit Sub
+    If i = NOTFOUND Then Exit Sub
 
     Do
         ' default to automatically include detail line under auto applications
@@ -500,7 +498,7 @@ Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As
         If bXHeader.UnAppliedAmt <= 0 Then Exit Do
         If bFilter And bxUnbound.ApplyAmt <= 0 Then Exit Do
         If Not iResetApply Then AutoApplyLine()
-    Loop While MNext(iMemOrdDet, irow) <> 9
+    Loop While MNext(iMemOrdDet, MaintFlg) <> NOTFOUND
 
     MSetRow(iMemOrdDet, iorigrow)
     MDisplay(iMemOrdDet)
@@ -508,22 +506,22 @@ End Sub
 
 Private Sub Button2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button2.Click
 
-    Dim i As Integer
-    Dim irow As Integer
+    Dim iorigrow As Integer
+    Dim MaintFlg As Integer
     Dim j As Short
 
     ' zero the amount in a group of documents
-    i = MGetRowNum(iMemOrdDet)
-    j = MFirst(iMemOrdDet, irow)
-    If j = 9 Then Exit Sub
+    iorigrow = MGetRowNum(iMemOrdDet)
+    j = MFirst(iMemOrdDet, MaintFlg)
+    If j = NOTFOUND Then Exit Sub
 
     Do
         ' Only lines with a positive application are zeroed. Lines with zero or negative amounts
         ' keep their values.
         If bXDetail.CuryApplAmt > 0 Then ZeroOutApplyLine()
-    Loop While MNext(iMemOrdDet, irow) <> 9
+    Loop While MNext(iMemOrdDet, MaintFlg) <> NOTFOUND
 
-    MSetRow(iMemOrdDet, i)
+    MSetRow(iMemOrdDet, iorigrow)
     MDisplay(iMemOrdDet)
 End Sub
 

@@ -90,7 +90,7 @@ Partial Friend Class Form1
     ''' g_LastValue.
     ''' </summary>
     Private g_Last, g_LastValue As String
-    Private g As Globals_Renamed.typeGlobal  'Declare Global Global As typeGlobal
+    Private g_Error As Globals_Renamed.typeGlobal
     ''' <summary>
     ''' Handlers attach with AddHandler or Handles. Nothing runs unless the form calls
     ''' RaiseEvent QuickPrint.
