@@ -444,7 +444,7 @@ Partial Friend Class Form1
             lPhone.Text = ""
         End If
 
-        DisableFields()
+        SetFieldsByStatus()
 
         ' NABatNbr is set before LoadGrid, which filters the details by it.
         bXNAHeader.NABatNbr = Trim(ChkStrg)
@@ -457,8 +457,8 @@ Partial Friend Class Form1
 
     End Sub
     Private Sub cNABatNbr_DefaultEvent(ByVal OldValue As String, ByRef RetVal As Short) Handles cNABatNbr.DefaultEvent
-        ' A new batch starts with the fields disabled and the customer labels blank.
-        DisableFields()
+        ' A new batch starts with the fields set by its (blank) status and the customer labels blank.
+        SetFieldsByStatus()
         lName.Text = ""
         lPhone.Text = ""
     End Sub

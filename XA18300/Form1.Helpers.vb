@@ -184,7 +184,7 @@ Partial Friend Class Form1
     ''' <summary>
     ''' Enables or locks the header fields from the batch status.
     ''' </summary>
-    Private Sub DisableFields()
+    Private Sub SetFieldsByStatus()
 
         ' Status C locks every field and turns button 6 off.
         If bXNAHeader.Status = "C" Then

@@ -243,7 +243,7 @@ Partial Friend Class Form1
                         Edit_Save()
                         DispFields(Me, cStatus, cStatus)
                         DispFields(Me, cBatchHandling, cBatchHandling)
-                        DisableFields()
+                        SetFieldsByStatus()
 
                         InsertXNALog("End Release Process", "", "", "", "0803000")
                     Else

@@ -138,11 +138,9 @@ ErrTrap:
                       & Trim(bXNAHeader.RefNbrToApply), 30)
         ARMemo.Controls("cdocdesc").Value = sDesc
 
-        Dim cErr As String
         ' The project is filled with g_NoPostProj only when the memo screen reports a blank
         ' project as an error. BlankErr is compared as the string "True".
-        cErr = ARMemo.Controls("cProjectID_Hdr").Properties("BlankErr").Value()
-        If Trim(cErr) = "True" Then
+        If Trim(ARMemo.Controls("cProjectID_Hdr").Properties("BlankErr").Value()) = "True" Then
             ARMemo.Controls("cProjectID_Hdr").Value = g_NoPostProj
         End If
 
