@@ -156,8 +156,8 @@ Namespace Microsoft.Dynamics.SL.Controls
             Ref = New SLRef(spec.Procedure)
             If Ref.Entry Is Nothing Then Ref = Nothing
             ' A name that the buffer lacks: the field at the FieldName's byte offset, as the host binds.
-            Dim at As String() = FieldName.Split(";"c)
-            If Ref IsNot Nothing AndAlso Ref.Entry.Buffer.Field(Ref.FieldName) Is Nothing AndAlso at.Length > 1 AndAlso IsNumeric(at(1)) AndAlso Ref.Entry.Buffer.FieldAt(CInt(Val(at(1)))) IsNot Nothing Then Ref.FieldName = Ref.Entry.Buffer.FieldAt(CInt(Val(at(1)))).Name
+            Dim parts As String() = FieldName.Split(";"c)
+            If Ref IsNot Nothing AndAlso Ref.Entry.Buffer.Field(Ref.FieldName) Is Nothing AndAlso parts.Length > 1 AndAlso IsNumeric(parts(1)) AndAlso Ref.Entry.Buffer.FieldAt(CInt(Val(parts(1)))) IsNot Nothing Then Ref.FieldName = Ref.Entry.Buffer.FieldAt(CInt(Val(parts(1)))).Name
             If TypeOf Me Is DSLMaskedText AndAlso MaxChars > 0 Then CType(Editor, TextBox).MaxLength = MaxChars ' no more than its mask holds
         End Sub
 
@@ -212,11 +212,11 @@ Namespace Microsoft.Dynamics.SL.Controls
 
         ''' <summary>Runs the field's check on a new value: true when it is taken.</summary>
         Public Function Check(ByVal v As String) As Boolean
-            Dim retVal As Short = 0
+            Dim ret As Short = 0
             Dim chk As String = v
             CheckingField = Me
-            RaiseEvent ChkEvent(chk, retVal)
-            If retVal = RETURN_CANCEL Then Return False
+            RaiseEvent ChkEvent(chk, ret)
+            If ret = RETURN_CANCEL Then Return False
             Dim old As Object = If(Ref Is Nothing, Nothing, Ref.Value())
             Store(chk)
             RunTriggers(Me, old)

@@ -11,7 +11,6 @@ Namespace Solomon.Kernel
         Public ScrnNbr As String = ""
         Public DBName As String = ""
         Public BaseCuryID As String = "USD"
-        Public CpnyName As String = ""
     End Class
 
     Public Module Db
@@ -113,7 +112,7 @@ Namespace Solomon.Kernel
             Dim f As FieldLayout = If(buffer.Field(column), buffer.Field(column & "_Renamed"))
             If f Is Nothing Then Return Nothing
             Dim v As Object = buffer.GetField(f.Name)
-            If TypeOf v Is Date AndAlso CDate(v) < #1/1/1900# Then v = #1/1/1900#
+            If TypeOf v Is Date AndAlso CDate(v) < NULLDATE Then v = NULLDATE
             ' A record's string holds its StringSize characters, as the host's fixed-length buffer does.
             If TypeOf v Is String AndAlso f.StringSize > 0 AndAlso CStr(v).Length > f.StringSize Then v = CStr(v).Substring(0, f.StringSize)
             Return v

@@ -17,7 +17,7 @@ Namespace Microsoft.Dynamics.SL.Controls
         Public Property OcxState As AxHost.State
         Public Memory As MemArray
         Private columnsOf As New List(Of SLField)
-        Private showing As Boolean
+        Private displaying As Boolean
         ''' <summary>The line that the user is on, whether it changed since its check took it, and whether its check runs now.</summary>
         Private lineRow As Integer = -1
         Private lineChanged As Boolean
@@ -70,7 +70,7 @@ Namespace Microsoft.Dynamics.SL.Controls
         ''' <summary>Shows every row of the memory array, then one blank line for a new row.</summary>
         Friend Sub ShowRows()
             If Memory Is Nothing Then Return
-            showing = True
+            displaying = True
             Dim keep As Integer = Memory.Current, column As Integer = If(View.CurrentCell Is Nothing, 0, View.CurrentCell.ColumnIndex)
             View.Rows.Clear()
             For i As Integer = 0 To Memory.Rows.Count - 1
@@ -82,7 +82,7 @@ Namespace Microsoft.Dynamics.SL.Controls
             If keep >= 0 AndAlso keep < View.Rows.Count AndAlso column < View.Columns.Count Then View.CurrentCell = View.Rows(keep).Cells(column) ' the user stays on the line
             lineRow = -1
             lineChanged = False
-            showing = False
+            displaying = False
         End Sub
 
         ''' <summary>The blank new line's start: each column takes its default.</summary>
@@ -94,16 +94,16 @@ Namespace Microsoft.Dynamics.SL.Controls
 
         Friend Sub RefreshCurrentRow()
             If Memory Is Nothing OrElse Memory.Current < 0 OrElse Memory.Current >= View.Rows.Count Then Return
-            showing = True
+            displaying = True
             For i As Integer = 0 To columnsOf.Count - 1
                 View.Rows(Memory.Current).Cells(i).Value = columnsOf(i).BufferText()
             Next
-            showing = False
+            displaying = False
         End Sub
 
         ''' <summary>Entering another line first checks the line left; refused, the user is put back on it.</summary>
         Private Sub OnRowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
-            If showing OrElse Memory Is Nothing Then Return
+            If displaying OrElse Memory Is Nothing Then Return
             ActiveLevel = Level
             If e.RowIndex = lineRow Then Return ' a move within the line
             If Not LineOk() Then
@@ -136,12 +136,12 @@ Namespace Microsoft.Dynamics.SL.Controls
 
         ''' <summary>A cell's new value goes through its control's check; refused, the old value is back.</summary>
         Private Sub OnCellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
-            If showing OrElse Memory Is Nothing OrElse e.RowIndex < 0 Then Return
+            If displaying OrElse Memory Is Nothing OrElse e.RowIndex < 0 Then Return
             If lineRow <> e.RowIndex Then OnRowEnter(sender, e)
             If lineRow <> e.RowIndex Then ' the line left was refused: the value is not taken
-                showing = True
+                displaying = True
                 View.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Nothing
-                showing = False
+                displaying = False
                 Return
             End If
             Dim c As SLField = columnsOf(e.ColumnIndex)
@@ -154,9 +154,9 @@ Namespace Microsoft.Dynamics.SL.Controls
                         Memory.Buffers(0).SetField(f.Name, last + 1)
                     End If
                     MInsert(Memory.Handle)
-                    showing = True
+                    displaying = True
                     View.Rows.Add()
-                    showing = False
+                    displaying = False
                 Else
                     MUpdate(Memory.Handle)
                 End If
@@ -167,7 +167,7 @@ Namespace Microsoft.Dynamics.SL.Controls
 
         ''' <summary>Checks a changed line through LineChkEvent, on leaving it or at Save: false when refused (RetVal 32000), and it stays to be mended.</summary>
         Friend Function LineOk() As Boolean
-            If showing OrElse checking OrElse Not lineChanged OrElse Memory Is Nothing Then Return True
+            If displaying OrElse checking OrElse Not lineChanged OrElse Memory Is Nothing Then Return True
             If Memory.Current <> lineRow Then Memory.Load(lineRow)
             Dim action As Short = UPDATED, flg As Short = MGetLineStatus(Memory.Handle), ret As Short = 0
             If flg = INSERTED Then action = INSERTED
@@ -187,7 +187,7 @@ Namespace Microsoft.Dynamics.SL.Controls
             Dim flg As Short = Memory.Rows(Memory.Current).Status, action As Short = DELETED, ret As Short = 0
             RaiseEvent LineChkEvent(action, flg, ret)
             If ret = RETURN_CANCEL Then Return False
-            If flg <> INSERTED Then Memory.Deleted.Add(Memory.Rows(Memory.Current))
+            If flg <> INSERTED Then Memory.DeletedRows.Add(Memory.Rows(Memory.Current))
             Memory.Rows.RemoveAt(Memory.Current)
             ShowRows()
             LevelChanged(Level) = UPDATED
@@ -310,15 +310,15 @@ Namespace Microsoft.Dynamics.SL.Controls
         Private Function RequiredFilled(ByVal levels As List(Of Short)) As Boolean
             For Each level As Short In levels.Where(Function(l) TableOf(l) <> "")
                 Dim required = ControlsOf(FindForm()).Where(Function(c) c.Blankerr AndAlso c.Enabled AndAlso c.Ref IsNot Nothing AndAlso c.Entry.Level = level).ToList()
-                Dim grid As MemArray = FormGrids().FirstOrDefault(Function(m) m.Level = level)
+                Dim memory As MemArray = FormGrids().FirstOrDefault(Function(m) m.Level = level)
                 Dim blank As SLField = Nothing
-                If grid Is Nothing Then
+                If memory Is Nothing Then
                     blank = required.FirstOrDefault(Function(c) c.IsBlank(c.Ref.Value()))
                 Else
-                    blank = required.FirstOrDefault(Function(c) grid.Rows.Any(Function(r) c.IsBlank(r.Values(Array.IndexOf(grid.Buffers, c.Entry.Buffer)).GetField(c.Ref.FieldName))))
+                    blank = required.FirstOrDefault(Function(c) memory.Rows.Any(Function(r) c.IsBlank(r.Values(Array.IndexOf(memory.Buffers, c.Entry.Buffer)).GetField(c.Ref.FieldName))))
                 End If
                 If blank IsNot Nothing Then
-                    MessBox(If(grid IsNot Nothing AndAlso blank.Heading <> "", blank.Heading, blank.Caption) & " is required: enter a value before saving.", MsgBoxStyle.Exclamation, "System Message")
+                    MessBox(If(memory IsNot Nothing AndAlso blank.Heading <> "", blank.Heading, blank.Caption) & " is required: enter a value before saving.", MsgBoxStyle.Exclamation, "System Message")
                     Return False
                 End If
             Next
@@ -333,18 +333,18 @@ Namespace Microsoft.Dynamics.SL.Controls
         Private Sub WriteLevel(ByVal level As Short)
             Dim table As String = TableOf(level)
             If table = "" OrElse table.Contains(",") Then Return
-            Dim grid As MemArray = FormGrids().FirstOrDefault(Function(m) m.Level = level)
-            If grid Is Nothing Then
+            Dim memory As MemArray = FormGrids().FirstOrDefault(Function(m) m.Level = level)
+            If memory Is Nothing Then
                 For Each b As BufferEntry In Buffers.Values.Where(Function(x) x.Level = level)
                     Db.WriteRecord(table, b.Buffer)
                 Next
                 Return
             End If
-            For Each row As MemRow In grid.Deleted
+            For Each row As MemRow In memory.DeletedRows
                 Db.DeleteRecord(table, row.Values(0))
             Next
-            grid.Deleted.Clear()
-            For Each row As MemRow In grid.Rows
+            memory.DeletedRows.Clear()
+            For Each row As MemRow In memory.Rows
                 Db.WriteRecord(table, row.Values(0))
                 row.Status = NOTCHANGED
             Next
@@ -352,9 +352,9 @@ Namespace Microsoft.Dynamics.SL.Controls
 
         ''' <summary>Deletes the current grid line, or the level-0 record with every detail line.</summary>
         Public Sub Delete()
-            Dim grid As MemArray = FormGrids().FirstOrDefault(Function(m) m.Level = ActiveLevel AndAlso ActiveLevel > 0)
-            If grid IsNot Nothing Then
-                grid.Grid.DeleteLine()
+            Dim memory As MemArray = FormGrids().FirstOrDefault(Function(m) m.Level = ActiveLevel AndAlso ActiveLevel > 0)
+            If memory IsNot Nothing Then
+                memory.Grid.DeleteLine()
                 Return
             End If
             Dim ret As Short = 0
@@ -363,7 +363,7 @@ Namespace Microsoft.Dynamics.SL.Controls
             Dim table As String = TableOf(0)
             For Each m As MemArray In FormGrids()
                 Dim t As String = TableOf(m.Level)
-                For Each row As MemRow In m.Rows.Concat(m.Deleted)
+                For Each row As MemRow In m.Rows.Concat(m.DeletedRows)
                     If t <> "" Then Db.DeleteRecord(t, row.Values(0))
                 Next
             Next
@@ -395,7 +395,7 @@ Namespace Microsoft.Dynamics.SL.Controls
             RaiseEvent NewLevelEvent(0, ret)
             For Each m As MemArray In FormGrids()
                 m.Rows.Clear()
-                m.Deleted.Clear()
+                m.DeletedRows.Clear()
                 m.Current = -1
                 m.Grid.ShowRows()
             Next

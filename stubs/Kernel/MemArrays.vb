@@ -11,7 +11,7 @@ Namespace Solomon.Kernel
         Public Buffers As SolomonDataObject()
         Public Handle As Short
         Public Rows As New List(Of MemRow)
-        Public Deleted As New List(Of MemRow)
+        Public DeletedRows As New List(Of MemRow)
         Public Current As Integer = -1
         Public Grid As Microsoft.Dynamics.SL.Controls.DSLGrid
         Public Cursor As Short
@@ -89,7 +89,7 @@ Namespace Solomon.Kernel
         Public Sub MClear(ByVal handle As Short)
             Dim m As MemArray = MemOf(handle)
             m.Rows.Clear()
-            m.Deleted.Clear()
+            m.DeletedRows.Clear()
             m.Current = -1
         End Sub
 
@@ -101,7 +101,7 @@ Namespace Solomon.Kernel
             If index < 0 OrElse index >= m.Rows.Count Then Return NOTFOUND
             m.Load(index)
             status = m.Rows(index).Status
-            Return 0
+            Return DBSUCCESS
         End Function
 
         Public Function MFirst(ByVal handle As Short, ByRef status As Short) As Short
@@ -145,9 +145,8 @@ Namespace Solomon.Kernel
         End Function
 
         Public Function MSetRow(ByVal handle As Short, ByVal rowNum As Short) As Short
-            Dim m As MemArray = MemOf(handle)
-            m.Load(rowNum - 1)
-            Return 0
+            MemOf(handle).Load(rowNum - 1)
+            Return DBSUCCESS
         End Function
 
         Public Function MGetLineStatus(ByVal handle As Short) As Short

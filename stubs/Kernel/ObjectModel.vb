@@ -177,12 +177,12 @@ Namespace Microsoft.Dynamics.SL.ObjectModel
         ''' the discount off its discount balance, and its amount off the paying document, each rounded to
         ''' the currency's 2 places; a document with nothing left is closed.</summary>
         Private Sub Release(ByVal bat As String)
-            Dim lines = "FROM ARTran t WHERE t.BatNbr = @0 AND t.Rlsed = 0 AND t.CustId = d.CustId AND "
-            Sql("UPDATE ARDoc d SET CuryDocBal = ROUND(CuryDocBal - (SELECT SUM(t.CuryTranAmt + t.CuryUnitPrice) " & lines & "t.CostType = d.DocType AND t.SiteId = d.RefNbr), 2), " &
-                "CuryDiscBal = ROUND(CuryDiscBal - (SELECT SUM(t.CuryUnitPrice) " & lines & "t.CostType = d.DocType AND t.SiteId = d.RefNbr), 2), OpenDoc = CuryDocBal > 0 " &
-                "WHERE EXISTS (SELECT 1 " & lines & "t.CostType = d.DocType AND t.SiteId = d.RefNbr)", bat)
-            Sql("UPDATE ARDoc d SET CuryDocBal = ROUND(CuryDocBal - (SELECT SUM(t.CuryTranAmt) " & lines & "t.TranType = d.DocType AND t.RefNbr = d.RefNbr), 2), OpenDoc = CuryDocBal > 0 " &
-                "WHERE EXISTS (SELECT 1 " & lines & "t.TranType = d.DocType AND t.RefNbr = d.RefNbr)", bat)
+            Dim batchLines = "FROM ARTran t WHERE t.BatNbr = @0 AND t.Rlsed = 0 AND t.CustId = d.CustId AND "
+            Sql("UPDATE ARDoc d SET CuryDocBal = ROUND(CuryDocBal - (SELECT SUM(t.CuryTranAmt + t.CuryUnitPrice) " & batchLines & "t.CostType = d.DocType AND t.SiteId = d.RefNbr), 2), " &
+                "CuryDiscBal = ROUND(CuryDiscBal - (SELECT SUM(t.CuryUnitPrice) " & batchLines & "t.CostType = d.DocType AND t.SiteId = d.RefNbr), 2), OpenDoc = CuryDocBal > 0 " &
+                "WHERE EXISTS (SELECT 1 " & batchLines & "t.CostType = d.DocType AND t.SiteId = d.RefNbr)", bat)
+            Sql("UPDATE ARDoc d SET CuryDocBal = ROUND(CuryDocBal - (SELECT SUM(t.CuryTranAmt) " & batchLines & "t.TranType = d.DocType AND t.RefNbr = d.RefNbr), 2), OpenDoc = CuryDocBal > 0 " &
+                "WHERE EXISTS (SELECT 1 " & batchLines & "t.TranType = d.DocType AND t.RefNbr = d.RefNbr)", bat)
             Sql("UPDATE ARDoc SET Rlsed = 1 WHERE BatNbr = @0", bat)
             Sql("UPDATE ARTran SET Rlsed = 1 WHERE BatNbr = @0", bat)
         End Sub

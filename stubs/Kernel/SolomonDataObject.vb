@@ -79,11 +79,11 @@ Namespace Solomon.Kernel
         Private Shared Function BuildLayout(ByVal t As Type) As List(Of FieldLayout)
             Dim found As New List(Of KeyValuePair(Of Integer, FieldLayout))
             For Each p As PropertyInfo In t.GetProperties()
-                Dim db As DataBindingAttribute = p.GetCustomAttribute(Of DataBindingAttribute)()
-                If db Is Nothing Then Continue For
-                Dim da As DataArrayAttribute = p.GetCustomAttribute(Of DataArrayAttribute)()
-                Dim f As New FieldLayout With {.Name = p.Name, .FieldType = p.PropertyType, .StringSize = db.StringSize, .Count = If(da Is Nothing, 1, da.UpperBound + 1)}
-                found.Add(New KeyValuePair(Of Integer, FieldLayout)(db.PropertyIndex, f))
+                Dim binding As DataBindingAttribute = p.GetCustomAttribute(Of DataBindingAttribute)()
+                If binding Is Nothing Then Continue For
+                Dim arrayBinding As DataArrayAttribute = p.GetCustomAttribute(Of DataArrayAttribute)()
+                Dim f As New FieldLayout With {.Name = p.Name, .FieldType = p.PropertyType, .StringSize = binding.StringSize, .Count = If(arrayBinding Is Nothing, 1, arrayBinding.UpperBound + 1)}
+                found.Add(New KeyValuePair(Of Integer, FieldLayout)(binding.PropertyIndex, f))
             Next
             found.Sort(Function(a, b) a.Key.CompareTo(b.Key))
             Dim offset As Integer = 0

@@ -9,8 +9,6 @@ Namespace Solomon.Kernel
         Public Const MB_YESNO As Integer = 4
         Public Const IDYES As Integer = 6
         Public CNULL As Object = Nothing
-        ''' <summary>The last Status message, shown in the form's caption.</summary>
-        Public StatusText As String = ""
         Friend LastResponse As Integer
 
         ''' <summary>The answer to the last message that asked a question.</summary>
@@ -40,7 +38,6 @@ Namespace Solomon.Kernel
 
         ''' <summary>Shows a progress or error message where the user sees it (-2 clears it).</summary>
         Public Sub Status(ByVal kind As Integer, ByVal a As Integer, ByVal text As String, ByVal b As Integer)
-            StatusText = If(kind = -2, "", text)
             If Form.ActiveForm IsNot Nothing AndAlso text <> "" Then Form.ActiveForm.Text = text
         End Sub
 
@@ -83,12 +80,12 @@ Namespace Solomon.Kernel
         ''' <summary>Writes a record to the table named (inserted or updated by its key).</summary>
         Public Function SInsert1(ByVal cursor As Short, ByVal table As String, ByVal buffer As SolomonDataObject, Optional ByVal size As Integer = 0) As Short
             Db.WriteRecord(table, buffer)
-            Return 0
+            Return DBSUCCESS
         End Function
 
         Public Function SUpdate1(ByVal cursor As Short, ByVal table As String, ByVal buffer As SolomonDataObject, Optional ByVal size As Integer = 0) As Short
             Db.WriteRecord(table, buffer)
-            Return 0
+            Return DBSUCCESS
         End Function
 
         ''' <summary>Fetches the first row of the cursor's last statement (a procedure that sums a group).</summary>
@@ -144,8 +141,7 @@ Namespace Solomon.Kernel
             Dim m As MemArray = MemOf(handle)
             Dim i As Integer = Array.FindIndex(m.Buffers, Function(b) b IsNot Nothing)
             Dim sorted = m.Rows.OrderBy(Function(r) 0)
-            For Each k In m.SortKeys
-                Dim key = k
+            For Each key In m.SortKeys
                 If key.Key Is Nothing Then Continue For
                 Dim sel As Func(Of MemRow, Object) = Function(r) r.Values(i).GetField(key.Key.Name)
                 sorted = If(key.Value, sorted.ThenBy(sel), sorted.ThenByDescending(sel))

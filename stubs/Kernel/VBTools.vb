@@ -25,7 +25,7 @@ Namespace Solomon.Kernel
         Public Const NOTFOUND As Short = 9
         Public Const RETURN_CANCEL As Short = 32000
         Public Const NOLEVEL As Short = 15
-        Public serr1, serr2, serr3, serr4, serr5, serr6, serr7, serr8, serr9, serr10, serr11, serr12, serr As Short
+        Public serr1, serr2, serr3 As Short
         Public PNULL As Object = Nothing
         Public bpes As New SessionValues
         Public ReadOnly Buffers As New Dictionary(Of String, BufferEntry)(StringComparer.OrdinalIgnoreCase)
@@ -83,14 +83,14 @@ Namespace Solomon.Kernel
             Return SFetch1(cursor, buffer)
         End Function
 
-        ''' <summary>Fills the buffer from the cursor's next row; 9 when there is none.</summary>
+        ''' <summary>Fills the buffer from the cursor's next row; NOTFOUND when there is none.</summary>
         Public Function SFetch1(ByVal cursor As Short, ByVal buffer As SolomonDataObject, Optional ByVal size As Integer = 0) As Short
             Dim c As CursorEntry = CursorOf(cursor)
             c.Found = c.Position < c.Rows.Count
             If Not c.Found Then Return NOTFOUND
             Db.Fill(buffer, c.Rows(c.Position))
             c.Position += 1
-            Return 0
+            Return DBSUCCESS
         End Function
 
         ''' <summary>Runs a statement on a cursor, keeping any rows that it returns for SFetch1.</summary>
