@@ -7,7 +7,7 @@ Public Class CustomersScreenTests
     Private Const Nag As String = "This unlicensed, demonstration version of National Accounts has not been registered."
 
     ''' <summary>Customers T2P1 (children T2C1, T2C2) and T2P2 (child T2C3) are national accounts; T2P5 and T2C4 are not.</summary>
-    Private Shared Sub Seed()
+    Private Shared Sub StoreCustomers()
         Sql("DELETE FROM XSSREG WHERE MODULE = 'NATACCT'")
         Sql("DELETE FROM Customer WHERE CustId LIKE 'T2%'")
         Sql("DELETE FROM XNACustP WHERE PrimaryCustId LIKE 'T2%'")
@@ -33,7 +33,7 @@ Public Class CustomersScreenTests
     End Function
 
     <Fact> Public Sub EnteringAParentLoadsItAndItsChildren()
-        Seed()
+        StoreCustomers()
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
                 Type(f, "cPrimaryCustId", "T2P1")
@@ -44,7 +44,7 @@ Public Class CustomersScreenTests
     End Sub
 
     <Fact> Public Sub AChildOfAnotherAccountIsRefusedAsParent()
-        Seed()
+        StoreCustomers()
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
                 Type(f, "cPrimaryCustId", "T2C3")
@@ -55,7 +55,7 @@ Public Class CustomersScreenTests
     End Sub
 
     <Fact> Public Sub AddingAChildLineShowsItsCustomerAndRefusesTheParentAndOtherAccounts()
-        Seed()
+        StoreCustomers()
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
                 Type(f, "cPrimaryCustId", "T2P1")
@@ -72,7 +72,7 @@ Public Class CustomersScreenTests
     End Sub
 
     <Fact> Public Sub SaveWritesTheParentAndItsStampedChildren()
-        Seed()
+        StoreCustomers()
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
                 Type(f, "cPrimaryCustId", "T2P5")
@@ -86,7 +86,7 @@ Public Class CustomersScreenTests
 
     ''' <summary>After Save the blank line is the new line: it shows nothing, and a child typed there is saved as typed.</summary>
     <Fact> Public Sub AfterSaveTheBlankLineIsNewAndTakesAnotherChild()
-        Seed()
+        StoreCustomers()
         Sql("INSERT INTO Customer (CustId, Name, City, State, Phone, StmtCycleId) VALUES ('T2C5', 'Child Five', 'Ely', 'NV', '7755550107', '01')")
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
@@ -104,7 +104,7 @@ Public Class CustomersScreenTests
     End Sub
 
     <Fact> Public Sub SaveWithNoChildLineIsToldAndRefused()
-        Seed()
+        StoreCustomers()
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
                 Type(f, "cPrimaryCustId", "T2P5")
@@ -118,7 +118,7 @@ Public Class CustomersScreenTests
     ''' <summary>The screen has no control for the finance-charge flag (a customised screen would add
     ''' one): the test sets the field in the parent's buffer as such a control would.</summary>
     <Fact> Public Sub AChangedFinanceChargeGoesToTheChildrenOnce()
-        Seed()
+        StoreCustomers()
         Dim flags = Function() Rows("SELECT ApplFinChrg FROM Customer WHERE CustId IN ('T2C1', 'T2C2', 'T2C3') ORDER BY CustId").Select(Function(r) r(0)).ToList()
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
@@ -134,7 +134,7 @@ Public Class CustomersScreenTests
     End Sub
 
     <Fact> Public Sub StatementIsClearedWhenAChildsCycleDiffers()
-        Seed()
+        StoreCustomers()
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
                 Type(f, "cPrimaryCustId", "T2P1")
@@ -147,7 +147,7 @@ Public Class CustomersScreenTests
     End Sub
 
     <Fact> Public Sub DeleteRemovesTheParentWithItsChildren()
-        Seed()
+        StoreCustomers()
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
                 Type(f, "cPrimaryCustId", "T2P1")
@@ -160,7 +160,7 @@ Public Class CustomersScreenTests
     End Sub
 
     <Fact> Public Sub DeletingAChildLineAndSavingRemovesThatChild()
-        Seed()
+        StoreCustomers()
         Run(Sub()
                 Dim f = OpenScreen("XA18100")
                 Type(f, "cPrimaryCustId", "T2P1")

@@ -10,7 +10,7 @@ Public Class InquiryScreenTests
 
     ''' <summary>Batches I5B1..I5B4 of NA customer I5PARENT (checks I5CHK1..4), each applying AR check
     ''' I5AR1 of child I5CHILD to invoice I5INV and, in I5B1 only, to I5INV2..I5INV4 as well.</summary>
-    Private Sub SaveBatches()
+    Private Sub StoreBatches()
         Dispose()
         For b As Integer = 1 To 4
             Sql("INSERT INTO XNAHeader (NABatNbr, GARROBEX1, Status, CustId, RefNbr, OrigDocAmt, DocDate, ARBatNbr) VALUES (@0, 'NP', 'C', 'I5PARENT', @1, @2, @3, @4)",
@@ -46,7 +46,7 @@ Public Class InquiryScreenTests
     End Function
 
     <Fact> Public Sub SearchByInvoiceListsItsLinesWithTheirBatchHeaders()
-        SaveBatches()
+        StoreBatches()
         Run(Sub()
                 Dim f = OpenScreen("XA18800")
                 Choose(f, "_optSearchType_2")
@@ -67,7 +67,7 @@ Public Class InquiryScreenTests
 
     ''' <summary>The search type's Default, C, is chosen at start.</summary>
     <Fact> Public Sub SearchByNACustomerAndCheckListsTheBatchLines()
-        SaveBatches()
+        StoreBatches()
         Run(Sub()
                 Dim f = OpenScreen("XA18800")
                 Assert.True(CType(Find(Of DSLOption)(f, "_optSearchType_0").Controls(0), RadioButton).Checked)
@@ -86,7 +86,7 @@ Public Class InquiryScreenTests
     End Sub
 
     <Fact> Public Sub SearchByARCustomerAndCheckListsItsLines()
-        SaveBatches()
+        StoreBatches()
         Sql("UPDATE XNADetail SET ARRefNbr = 'I5AR9' WHERE NABatNbr = 'I5B4'")
         Run(Sub()
                 Dim f = OpenScreen("XA18800")
@@ -124,7 +124,7 @@ Public Class InquiryScreenTests
     End Sub
 
     <Fact> Public Sub ASearchWithARequiredFieldEmptyShowsItsMessageAndAnEmptyGrid()
-        SaveBatches()
+        StoreBatches()
         Run(Sub()
                 Dim f = OpenScreen("XA18800")
                 Choose(f, "_optSearchType_2")

@@ -32,11 +32,6 @@ Public Class PaymentScreenTests
         Sql("INSERT INTO XNADetail (NABatNbr, CustId, DocType, RefNbr, CuryApplAmt) VALUES ('000050', 'C2', 'IN', 'INV005', 15)")
     End Sub
 
-    Private Shared Function GridRows(ByVal f As Form) As List(Of String)
-        Dim v = Find(Of Microsoft.Dynamics.SL.Controls.DSLGrid)(f, "Spread1").View
-        Return v.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells("cRefNbr").Value) <> "").Select(Function(r) CStr(r.Cells("cRefNbr").Value)).ToList()
-    End Function
-
     Private Shared Function Column(ByVal f As Form, ByVal name As String) As List(Of String)
         Dim v = Find(Of Microsoft.Dynamics.SL.Controls.DSLGrid)(f, "Spread1").View
         Return v.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CStr(r.Cells("cRefNbr").Value) <> "").Select(Function(r) CStr(r.Cells(name).Value)).ToList()

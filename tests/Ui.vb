@@ -9,7 +9,7 @@ Imports MySqlConnector
 ''' presses the toolbar's buttons, answers the dialogs, and reads the database.</summary>
 Public Module Ui
     Private uiThread As Thread
-    Private host As Form
+    Private uiForm As Form
     ''' <summary>The text of every dialog shown, in order; each is answered with the first of Answers, else its first button.</summary>
     Public ReadOnly Dialogs As New List(Of String)
     Public ReadOnly Answers As New Queue(Of String)
@@ -17,11 +17,11 @@ Public Module Ui
     Public ReadOnly OnModal As New Queue(Of Action(Of Form))
 
     Private Sub Start()
-        If host IsNot Nothing Then Return
+        If uiForm IsNot Nothing Then Return
         Dim ready As New ManualResetEvent(False)
         uiThread = New Thread(Sub()
-                                  host = New Form With {.ShowInTaskbar = False}
-                                  Dim h = host.Handle
+                                  uiForm = New Form With {.ShowInTaskbar = False}
+                                  Dim h = uiForm.Handle
                                   Dim t As New Windows.Forms.Timer With {.Interval = 150}
                                   AddHandler t.Tick, AddressOf AnswerDialogs
                                   t.Start()
@@ -41,14 +41,14 @@ Public Module Ui
         Answers.Clear()
         OnModal.Clear()
         Dim failure As Exception = Nothing
-        host.Invoke(Sub()
+        uiForm.Invoke(Sub()
                         Try
                             steps()
                         Catch ex As Exception
                             failure = ex
                         Finally
                             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                If f IsNot host Then f.Dispose()
+                                If f IsNot uiForm Then f.Dispose()
                             Next
                         End Try
                     End Sub)
