@@ -35,8 +35,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=0, StringSize:=1)> _
         Public Property AcctType() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("AcctType"), String)
-                Return _val
+                Return CType(GetPropertyValue("AcctType"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("AcctType", Val)
@@ -46,8 +45,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=1, StringSize:=10)> _
         Public Property ARBatNbr() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("ARBatNbr"), String)
-                Return _val
+                Return CType(GetPropertyValue("ARBatNbr"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("ARBatNbr", Val)
@@ -57,8 +55,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=2, StringSize:=10)> _
         Public Property BankAcct() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("BankAcct"), String)
-                Return _val
+                Return CType(GetPropertyValue("BankAcct"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("BankAcct", Val)
@@ -68,8 +65,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=3, StringSize:=24)> _
         Public Property BankSub() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("BankSub"), String)
-                Return _val
+                Return CType(GetPropertyValue("BankSub"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("BankSub", Val)
@@ -79,8 +75,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=4, StringSize:=10)> _
         Public Property CashAcct() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("CashAcct"), String)
-                Return _val
+                Return CType(GetPropertyValue("CashAcct"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("CashAcct", Val)
@@ -90,8 +85,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=5, StringSize:=24)> _
         Public Property CashSub() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("CashSub"), String)
-                Return _val
+                Return CType(GetPropertyValue("CashSub"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("CashSub", Val)
@@ -101,8 +95,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=6, StringSize:=10)> _
         Public Property CpnyId() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("CpnyId"), String)
-                Return _val
+                Return CType(GetPropertyValue("CpnyId"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("CpnyId", Val)
@@ -118,8 +111,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=7)> _
         Public Property CRTD_DateTime() As Integer
             Get
-                Dim _val As Integer = CType(GetPropertyValue("CRTD_DateTime"), Integer)
-                Return _val
+                Return CType(GetPropertyValue("CRTD_DateTime"), Integer)
             End Get
             Set(ByVal Val As Integer)
                 SetPropertyValue("CRTD_DateTime", Val)
@@ -133,8 +125,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=8, StringSize:=8)> _
         Public Property CRTD_Prog() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("CRTD_Prog"), String)
-                Return _val
+                Return CType(GetPropertyValue("CRTD_Prog"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("CRTD_Prog", Val)
@@ -144,8 +135,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=9, StringSize:=10)> _
         Public Property CRTD_User() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("CRTD_User"), String)
-                Return _val
+                Return CType(GetPropertyValue("CRTD_User"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("CRTD_User", Val)
@@ -159,8 +149,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=10)> _
         Public Property CuryApplAmt() As Double
             Get
-                Dim _val As Double = CType(GetPropertyValue("CuryApplAmt"), Double)
-                Return _val
+                Return CType(GetPropertyValue("CuryApplAmt"), Double)
             End Get
             Set(ByVal Val As Double)
                 SetPropertyValue("CuryApplAmt", Val)
@@ -170,8 +159,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=11)> _
         Public Property CuryDiscBal() As Double
             Get
-                Dim _val As Double = CType(GetPropertyValue("CuryDiscBal"), Double)
-                Return _val
+                Return CType(GetPropertyValue("CuryDiscBal"), Double)
             End Get
             Set(ByVal Val As Double)
                 SetPropertyValue("CuryDiscBal", Val)
@@ -184,8 +172,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=12, StringSize:=4)> _
         Public Property CuryId() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("CuryId"), String)
-                Return _val
+                Return CType(GetPropertyValue("CuryId"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("CuryId", Val)
@@ -195,8 +182,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=13, StringSize:=15)> _
         Public Property CustId() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("CustId"), String)
-                Return _val
+                Return CType(GetPropertyValue("CustId"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("CustId", Val)
@@ -206,8 +192,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=14)> _
         Public Property DocDate() As Integer
             Get
-                Dim _val As Integer = CType(GetPropertyValue("DocDate"), Integer)
-                Return _val
+                Return CType(GetPropertyValue("DocDate"), Integer)
             End Get
             Set(ByVal Val As Integer)
                 SetPropertyValue("DocDate", Val)
@@ -220,8 +205,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=15, StringSize:=2)> _
         Public Property DocType() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("DocType"), String)
-                Return _val
+                Return CType(GetPropertyValue("DocType"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("DocType", Val)
@@ -231,8 +215,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=16)> _
         Public Property LUPD_DateTime() As Integer
             Get
-                Dim _val As Integer = CType(GetPropertyValue("LUPD_DateTime"), Integer)
-                Return _val
+                Return CType(GetPropertyValue("LUPD_DateTime"), Integer)
             End Get
             Set(ByVal Val As Integer)
                 SetPropertyValue("LUPD_DateTime", Val)
@@ -242,8 +225,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=17, StringSize:=8)> _
         Public Property LUPD_Prog() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("LUPD_Prog"), String)
-                Return _val
+                Return CType(GetPropertyValue("LUPD_Prog"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("LUPD_Prog", Val)
@@ -253,8 +235,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=18, StringSize:=10)> _
         Public Property LUPD_User() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("LUPD_User"), String)
-                Return _val
+                Return CType(GetPropertyValue("LUPD_User"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("LUPD_User", Val)
@@ -264,8 +245,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=19, StringSize:=10)> _
         Public Property NABatNbr() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("NABatNbr"), String)
-                Return _val
+                Return CType(GetPropertyValue("NABatNbr"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("NABatNbr", Val)
@@ -275,8 +255,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=20)> _
         Public Property NoteId() As Integer
             Get
-                Dim _val As Integer = CType(GetPropertyValue("NoteId"), Integer)
-                Return _val
+                Return CType(GetPropertyValue("NoteId"), Integer)
             End Get
             Set(ByVal Val As Integer)
                 SetPropertyValue("NoteId", Val)
@@ -286,8 +265,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=21)> _
         Public Property OrigDocAmt() As Double
             Get
-                Dim _val As Double = CType(GetPropertyValue("OrigDocAmt"), Double)
-                Return _val
+                Return CType(GetPropertyValue("OrigDocAmt"), Double)
             End Get
             Set(ByVal Val As Double)
                 SetPropertyValue("OrigDocAmt", Val)
@@ -300,8 +278,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=22, StringSize:=6)> _
         Public Property PerPost() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("PerPost"), String)
-                Return _val
+                Return CType(GetPropertyValue("PerPost"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("PerPost", Val)
@@ -311,8 +288,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=23, StringSize:=10)> _
         Public Property RefNbr() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("RefNbr"), String)
-                Return _val
+                Return CType(GetPropertyValue("RefNbr"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("RefNbr", Val)
@@ -326,8 +302,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=24, StringSize:=10)> _
         Public Property RefNbrToApply() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("RefNbrToApply"), String)
-                Return _val
+                Return CType(GetPropertyValue("RefNbrToApply"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("RefNbrToApply", Val)
@@ -340,8 +315,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=25)> _
         Public Property Rlsed() As Short
             Get
-                Dim _val As Short = CType(GetPropertyValue("Rlsed"), Short)
-                Return _val
+                Return CType(GetPropertyValue("Rlsed"), Short)
             End Get
             Set(ByVal Val As Short)
                 SetPropertyValue("Rlsed", Val)
@@ -354,8 +328,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=26, StringSize:=15)> _
         Public Property SrcDocCustID() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("SrcDocCustID"), String)
-                Return _val
+                Return CType(GetPropertyValue("SrcDocCustID"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("SrcDocCustID", Val)
@@ -369,8 +342,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=27, StringSize:=30)> _
         Public Property GARROBEX1() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("GARROBEX1"), String)
-                Return _val
+                Return CType(GetPropertyValue("GARROBEX1"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("GARROBEX1", Val)
@@ -380,8 +352,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=28, StringSize:=30)> _
         Public Property GARROBEX2() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("GARROBEX2"), String)
-                Return _val
+                Return CType(GetPropertyValue("GARROBEX2"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("GARROBEX2", Val)
@@ -395,8 +366,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=29)> _
         Public Property GARROBEX3() As Double
             Get
-                Dim _val As Double = CType(GetPropertyValue("GARROBEX3"), Double)
-                Return _val
+                Return CType(GetPropertyValue("GARROBEX3"), Double)
             End Get
             Set(ByVal Val As Double)
                 SetPropertyValue("GARROBEX3", Val)
@@ -406,8 +376,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=30)> _
         Public Property GARROBEX4() As Short
             Get
-                Dim _val As Short = CType(GetPropertyValue("GARROBEX4"), Short)
-                Return _val
+                Return CType(GetPropertyValue("GARROBEX4"), Short)
             End Get
             Set(ByVal Val As Short)
                 SetPropertyValue("GARROBEX4", Val)
@@ -417,8 +386,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=31)> _
         Public Property GARROBEX5() As Integer
             Get
-                Dim _val As Integer = CType(GetPropertyValue("GARROBEX5"), Integer)
-                Return _val
+                Return CType(GetPropertyValue("GARROBEX5"), Integer)
             End Get
             Set(ByVal Val As Integer)
                 SetPropertyValue("GARROBEX5", Val)
@@ -431,8 +399,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=32, StringSize:=1)> _
         Public Property Status() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("Status"), String)
-                Return _val
+                Return CType(GetPropertyValue("Status"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("Status", Val)
@@ -442,8 +409,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=33, StringSize:=10)> _
         Public Property TranType() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("TranType"), String)
-                Return _val
+                Return CType(GetPropertyValue("TranType"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("TranType", Val)
@@ -453,8 +419,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=34, StringSize:=30)> _
         Public Property User1() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("User1"), String)
-                Return _val
+                Return CType(GetPropertyValue("User1"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("User1", Val)
@@ -468,8 +433,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=35)> _
         Public Property User10() As Short
             Get
-                Dim _val As Short = CType(GetPropertyValue("User10"), Short)
-                Return _val
+                Return CType(GetPropertyValue("User10"), Short)
             End Get
             Set(ByVal Val As Short)
                 SetPropertyValue("User10", Val)
@@ -479,8 +443,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=36, StringSize:=30)> _
         Public Property User2() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("User2"), String)
-                Return _val
+                Return CType(GetPropertyValue("User2"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("User2", Val)
@@ -490,8 +453,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=37, StringSize:=30)> _
         Public Property User3() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("User3"), String)
-                Return _val
+                Return CType(GetPropertyValue("User3"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("User3", Val)
@@ -501,8 +463,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=38, StringSize:=30)> _
         Public Property User4() As String
             Get
-                Dim _val As String = CType(GetPropertyValue("User4"), String)
-                Return _val
+                Return CType(GetPropertyValue("User4"), String)
             End Get
             Set(ByVal Val As String)
                 SetPropertyValue("User4", Val)
@@ -512,8 +473,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=39)> _
         Public Property User5() As Integer
             Get
-                Dim _val As Integer = CType(GetPropertyValue("User5"), Integer)
-                Return _val
+                Return CType(GetPropertyValue("User5"), Integer)
             End Get
             Set(ByVal Val As Integer)
                 SetPropertyValue("User5", Val)
@@ -523,8 +483,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=40)> _
         Public Property User6() As Integer
             Get
-                Dim _val As Integer = CType(GetPropertyValue("User6"), Integer)
-                Return _val
+                Return CType(GetPropertyValue("User6"), Integer)
             End Get
             Set(ByVal Val As Integer)
                 SetPropertyValue("User6", Val)
@@ -534,8 +493,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=41)> _
         Public Property User7() As Double
             Get
-                Dim _val As Double = CType(GetPropertyValue("User7"), Double)
-                Return _val
+                Return CType(GetPropertyValue("User7"), Double)
             End Get
             Set(ByVal Val As Double)
                 SetPropertyValue("User7", Val)
@@ -545,8 +503,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=42)> _
         Public Property User8() As Double
             Get
-                Dim _val As Double = CType(GetPropertyValue("User8"), Double)
-                Return _val
+                Return CType(GetPropertyValue("User8"), Double)
             End Get
             Set(ByVal Val As Double)
                 SetPropertyValue("User8", Val)
@@ -556,8 +513,7 @@ Module ModuleXNAHeaderDH
         <DataBinding(PropertyIndex:=43)> _
         Public Property User9() As Short
             Get
-                Dim _val As Short = CType(GetPropertyValue("User9"), Short)
-                Return _val
+                Return CType(GetPropertyValue("User9"), Short)
             End Get
             Set(ByVal Val As Short)
                 SetPropertyValue("User9", Val)
