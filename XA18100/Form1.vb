@@ -177,7 +177,7 @@ Partial Friend Class Form1
 
         If Level = 32000 And bXNACustP.Statement = 1 Then
             Dim iCurrRec As Short, iNext As Short
-            Dim iCont As Boolean = True
+            Dim bCont As Boolean = True
 
             ' The parent customer is read into bCustomerWork so the detail rows' bCustomer buffer
             ' is not overwritten. When no parent customer row is found (NOTFOUND), the cycle check is
@@ -191,11 +191,11 @@ Partial Friend Class Form1
                 ' The loop stops at the first child whose cycle differs from the parent's.
                 ' bCustomer holds each detail row's customer fields as MFirst and MNext move
                 ' through the rows.
-                Do While iNext <> NOTFOUND And iCont = True
+                Do While iNext <> NOTFOUND And bCont = True
                     If Trim(bCustomer.StmtCycleId) = Trim(bCustomerWork.StmtCycleId) Then
                         'Same Statement.  Do Nothing.
                     Else
-                        iCont = False
+                        bCont = False
                     End If
                     iNext = MNext(iMemOrdDet, MaintFlg)
                 Loop
@@ -203,7 +203,7 @@ Partial Friend Class Form1
                 Call VBTools.MSetRow(iMemOrdDet, iCurrRec)
                 Call VBTools.MDisplay(iMemOrdDet)
 
-                If iCont = False Then
+                If bCont = False Then
                     'Flag to stop consolidation since the statement is set up differently.
                     Call VBTools.MessBox("Statement cycles do not match the parent.  Please update the child customer records and re-set the check box.", vbOKOnly + vbExclamation, "Warning")
 

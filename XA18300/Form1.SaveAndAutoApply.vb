@@ -464,7 +464,7 @@ Private Sub cbMstrApply_Click(ByVal eventSender As System.Object, ByVal eventArg
     ' apply to a logical group of detail lines
     Dim MaintFlg As Integer
     Dim i As Short
-    Dim iResetApply As Boolean
+    Dim bSkipLine As Boolean
 
     ' A filter amount, once used up, ends the apply: at 0 it would read as no filter.
     Dim bFilter As Boolean = bxUnbound.ApplyAmt > 0
@@ -475,13 +475,13 @@ Private Sub cbMstrApply_Click(ByVal eventSender As System.Object, ByVal eventArg
 
     Do
         ' default to automatically include detail line under auto applications
-        iResetApply = 0
+        bSkipLine = False
 
         'only modify amount for detail invoice lines which have the same dates
         If bxUnbound.DueDate <> nxUnbound.DueDate Then
             ' The date filter is in effect only when bxUnbound.DueDate differs from
             ' nxUnbound.DueDate. Lines due after the filter date are skipped.
-            If bXDetail.DueDate > bxUnbound.DueDate Then iResetApply = 1
+            If bXDetail.DueDate > bxUnbound.DueDate Then bSkipLine = True
         End If
 
         ' only modify amount for detail invoice lines which have the same description
@@ -489,13 +489,13 @@ Private Sub cbMstrApply_Click(ByVal eventSender As System.Object, ByVal eventArg
         ' and description in bXDetail are blank - all lines are considered the same.
         If bxUnbound.DocDesc <> nxUnbound.DocDesc Then
             ' The description filter requires an exact match, including spacing.
-            If bXDetail.DocDesc <> bxUnbound.DocDesc Then iResetApply = 1
+            If bXDetail.DocDesc <> bxUnbound.DocDesc Then bSkipLine = True
         End If
 
         ' stop when complete; otherwise reset applications under the conditions for exit above
         If bXHeader.UnAppliedAmt <= 0 Then Exit Do
         If bFilter And bxUnbound.ApplyAmt <= 0 Then Exit Do
-        If Not iResetApply Then AutoApplyLine()
+        If Not bSkipLine Then AutoApplyLine()
     Loop While MNext(iMemOrdDet, MaintFlg) <> NOTFOUND
 
     MSetRow(iMemOrdDet, iorigrow)
